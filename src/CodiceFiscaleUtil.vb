@@ -138,7 +138,7 @@ Public Class CodiceFiscaleUtil
 
     Public Shared Function getComuneNascita(ByVal cf As String) As String
         Dim datiNascita As DatiNascita = CodiceFiscaleUtil.getDatiNascita(cf)
-        Dim comune As String = datiNascita.b
+        Dim comune As String = datiNascita.Comune
         Return comune
     End Function
 
@@ -278,9 +278,9 @@ Public Class Comune
     End Sub
 
     ' Property setter and getter for comu 
-    Property b() As String
+    Property Comune() As String
         Get
-            b = comu
+            Comune = comu
         End Get
         Set(ByVal value As String)
             comu = value

@@ -219,7 +219,7 @@ Partial Public Class FrmAnagrafica
                 ' A new application is created only for an "R0" subject with no existing
                 ' application. Its date is passed as text in dd/MM/yyyy form.
                 If cboTipSog.SelectedValue = "R0" And Not DomandaEsistente() Then
-                    INSERISCIDomanda(gLOBALI.Glob_AnnoCorrente, gLOBALI.Glob_CodicePatronato, gLOBALI.Glob_CodiceUfficio, gLOBALI.Glob_NumeroDomanda, , , , , , , , txtCognome.Text.Trim, txtCodfisc.Text, Date.Now.ToString("dd/MM/yyyy"))
+                    INSERISCIDomanda(gLOBALI.Glob_AnnoCorrente, gLOBALI.Glob_CodicePatronato, gLOBALI.Glob_CodiceUfficio, gLOBALI.Glob_NumeroDomanda, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, txtCognome.Text.Trim, txtCodfisc.Text, Date.Now.ToString("dd/MM/yyyy"))
                 End If
 
                 ' The row is matched on TipoSoggetto_Ori, the type it was last saved with, while
@@ -272,7 +272,7 @@ Partial Public Class FrmAnagrafica
                     TipoSoggetto_Ori = cboTipSog.SelectedValue
 
                 Else
-                    INSERISCISoggetto(gLOBALI.Glob_AnnoCorrente, gLOBALI.Glob_CodicePatronato, gLOBALI.Glob_CodiceUfficio, gLOBALI.Glob_NumeroDomanda, Nothing, txtCodfisc.Text, cboTipSog.SelectedValue, txtCognome.Text, txtNome.Text, mskDatNas.Text, txtSecCognome.Text, sesso, cboProvNas.SelectedValue, , , , , , StatoC, txtDisplayDatAcq.Text)
+                    INSERISCISoggetto(gLOBALI.Glob_AnnoCorrente, gLOBALI.Glob_CodicePatronato, gLOBALI.Glob_CodiceUfficio, gLOBALI.Glob_NumeroDomanda, Nothing, txtCodfisc.Text, cboTipSog.SelectedValue, txtCognome.Text, txtNome.Text, mskDatNas.Text, txtSecCognome.Text, sesso, cboProvNas.SelectedValue, Nothing, Nothing, Nothing, Nothing, Nothing, StatoC, txtDisplayDatAcq.Text)
 
                     ' The display fields are refreshed only when a new "R0" subject is inserted.
                     If cboTipSog.SelectedValue = "R0" Then

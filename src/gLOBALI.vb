@@ -1,6 +1,12 @@
 Module gLOBALI
 
-    Public ModalitaFlusso As Integer = 0
+    Public Enum TipoModalitaFlusso
+        Variazione = 0
+        Consultazione = 1
+        ProgDB1 = 1
+    End Enum
+
+    Public ModalitaFlusso As TipoModalitaFlusso = 0
 
     Public Cn_Domande As New OleDb.OleDbConnection
     Public Cn_Decod As New OleDb.OleDbConnection
@@ -14,6 +20,7 @@ Module gLOBALI
     Public path_ArchivioCertificati As String = ""
 
     Public Glob_CodiceUfficio As String = ""
+    Public Glob_CodiceSede As String = ""
     Public Glob_CodicePatronato As String = ""
     Public Glob_NumeroDomanda As String = ""
     Public Glob_NumeroCertificato As String = ""

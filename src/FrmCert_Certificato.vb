@@ -1,6 +1,6 @@
 Option Explicit On
 
-Public Class FrmCert_CertificatoIntegr
+Public Class FrmCert_Certificato
     Private Inibisci As Boolean
 
     Private Sub btnICD9_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnICD9_1.Click

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class FrmCert_CertificatoIntegr
+Partial Class FrmCert_Certificato
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -984,7 +984,7 @@ Partial Class FrmCert_CertificatoIntegr
         Me.txtDiagnosi.TabIndex = 72
         Me.txtDiagnosi.Text = ""
         '
-        'FrmCert_CertificatoIntegr
+        'FrmCert_Certificato
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -1014,7 +1014,7 @@ Partial Class FrmCert_CertificatoIntegr
         Me.Controls.Add(Me.gbxText)
         Me.Controls.Add(Me.gbxSpec)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
-        Me.Name = "FrmCert_CertificatoIntegr"
+        Me.Name = "FrmCert_Certificato"
         Me.Text = "Acquisizione Certificato Medico - DATI CERTIFICATO"
         Me.gbxCertifica.ResumeLayout(False)
         Me.gbxCertifica.PerformLayout()
