@@ -50,6 +50,7 @@ Public Class MenuTests
     <Fact>
     Public Sub M8_NuovaDomandaPassesTheVersionGateAndAsksForThePatronato()
         Ui.BeginClick(Ui.Run(Function() Forms.FrmMenu.btnNewDomanda))
+        Assert.Contains("impostare i dati dell'ufficio del Patronato", Ui.Answer())
         Assert.NotNull(Ui.WaitFor(Of FrmPatronato)())
     End Sub
 

@@ -15,11 +15,6 @@ Friend Module Ui
     Private Sub Start()
         If pump IsNot Nothing Then Return
         Environment.CurrentDirectory = Folder
-        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub()
-                                                           For Each f As String In StartupFiles
-                                                               IO.File.Delete(IO.Path.Combine(Application.StartupPath, f))
-                                                           Next
-                                                       End Sub
         Dim ready As New ManualResetEvent(False)
         Dim t As New Thread(Sub()
                                 Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
