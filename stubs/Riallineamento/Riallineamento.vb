@@ -1,9 +1,12 @@
 ' Stand-in for the database realignment program that the INI's [Riallineamento] names: the real
-' one updates the lookup tables from INPS; this one only says that it was started.
+' one updates the lookup tables from INPS; this one only says that it was started, on the console
+' and in Riallineamento.log beside it.
 Module Riallineamento
 
     Sub Main()
-        Console.WriteLine("Riallineamento DB: programma sostitutivo avviato, nessun aggiornamento eseguito.")
+        Dim message As String = "Riallineamento DB: programma sostitutivo avviato, nessun aggiornamento eseguito."
+        Console.WriteLine(message)
+        IO.File.AppendAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Riallineamento.log"), message & Environment.NewLine)
     End Sub
 
 End Module

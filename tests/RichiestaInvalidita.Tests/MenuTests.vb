@@ -48,10 +48,91 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub M2_ConfigureShowsAndSavesThePaths()
+        Ui.BeginClick(Ui.Run(Function() Forms.FrmMenu.btnConfig))
+        Dim config As FrmConfig = Ui.WaitFor(Of FrmConfig)()
+        Assert.Equal("Database\Domande.mdb", Ui.Run(Function() config.txtDBDomande.Text))
+        Assert.Equal("./ControlloFile.exe", Ui.Run(Function() config.txtContrStampa.Text))
+        Ui.Run(Sub() config.txtDomande.Text = "Archivio2")
+        Ui.BeginClick(config.btnSalva)
+        Assert.Equal("Dati salvati con successo.", Ui.Answer())
+        Dim ini As String = IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "InvCivConfig.ini"))
+        Assert.Contains("[ArchivioFile]=Archivio2", ini)
+        Assert.Contains("[MdbDecodifica]=Database\Decodifica.mdb", ini)
+        Assert.Equal("Archivio2", Ui.Run(Function() gLOBALI.path_ArchivioFile))
+    End Sub
+
+    <Fact>
+    Public Sub M3_PatronatiWebSiteGoesToTheShell()
+        Dim said As New IO.StringWriter()
+        Dim before As IO.TextWriter = Console.Out
+        Console.SetOut(said)
+        Try
+            Ui.Click(Ui.Run(Function() Forms.FrmMenu.btnPatronati))
+        Finally
+            Console.SetOut(before)
+        End Try
+        Assert.Contains("Shell.Application: apertura di http://www.inps.it/servizi/patronati/main.htm", said.ToString())
+    End Sub
+
+    ' The menu's button starts the program that the INI names; its stand-in leaves its word in
+    ' a log beside it.
+    <Theory>
+    <InlineData("btnChkDomanda", "ControlloFile.log", "nessun file indicato")>
+    <InlineData("btnRiallineaDB", "Riallineamento.log", "programma sostitutivo avviato")>
+    Public Sub M4_M5_CheckAndRealignButtonsStartTheirPrograms(ByVal button As String, ByVal log As String, ByVal said As String)
+        Dim path As String = IO.Path.Combine(Ui.Folder, log)
+        IO.File.Delete(path)
+        Ui.Run(Sub() Forms.FrmMenu.ReadINI())
+        Ui.Click(Ui.Run(Function() CType(Forms.FrmMenu.Controls.Find(button, True)(0), Button)))
+        Dim until As Date = Date.Now.AddSeconds(20)
+        While Not IO.File.Exists(path) AndAlso Date.Now < until
+            Threading.Thread.Sleep(200)
+        End While
+        Assert.Contains(said, IO.File.ReadAllText(path))
+    End Sub
+
+    <Fact>
+    Public Sub M4_CheckButtonWithoutTheProgramSaysSo()
+        Ui.Run(Sub() gLOBALI.path_ControlloFile = "Manca.exe")
+        Ui.BeginClick(Ui.Run(Function() Forms.FrmMenu.btnChkDomanda))
+        Assert.StartsWith("Inpossibile trovare il file.", Ui.Answer())
+    End Sub
+
+    <Fact>
+    Public Sub M6_EsciEndsTheProgram()
+        WithProgram("", "Domande di invalidit", Sub(p, w)
+                                                      Dim geometry As String = Tool("xdotool", "getwindowgeometry " & w)
+                                                      ' Esci is the last button of the menu, at the bottom of the window.
+                                                      Tool("xdotool", "mousemove --window " & w & " 260 555 click 1")
+                                                      Assert.True(p.WaitForExit(15000), "the program did not end: " & geometry)
+                                                  End Sub)
+    End Sub
+
+    <Theory>
+    <InlineData("""001;UFF1""", "MENU GENERALE")>
+    <InlineData("CERT", "Acquisizione Certificato Medico")>
+    Public Sub M7_CommandLineOpensTheList(ByVal arguments As String, ByVal title As String)
+        WithProgram(arguments, title, Sub(p, w) Assert.False(p.HasExited))
+    End Sub
+
+    <Fact>
     Public Sub M8_NuovaDomandaPassesTheVersionGateAndAsksForThePatronato()
         Ui.BeginClick(Ui.Run(Function() Forms.FrmMenu.btnNewDomanda))
         Assert.Contains("impostare i dati dell'ufficio del Patronato", Ui.Answer())
         Assert.NotNull(Ui.WaitFor(Of FrmPatronato)())
+    End Sub
+
+    <Fact>
+    Public Sub M8_AnotherVersionStopsNuovaDomanda()
+        Ui.Run(Sub()
+                   Forms.FrmMenu.ReadINI()
+                   gLOBALI.CheckConnessione()
+               End Sub)
+        Ui.Rows("update Versione set Decodifica = '0.9.0.0'", "Decodifica")
+        Ui.BeginClick(Ui.Run(Function() Forms.FrmMenu.btnNewDomanda))
+        Assert.StartsWith("Impossibile procedere all acquisizione della domanda", Ui.Answer())
+        Assert.False(Ui.Run(Function() Application.OpenForms.OfType(Of FrmAcquisizioneMain)().Any()))
     End Sub
 
 End Class
