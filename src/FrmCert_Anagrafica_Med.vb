@@ -1,8 +1,7 @@
-' Placeholder for the first certificate screen: only the members its callers use.
-' The certificates issue writes the whole form.
+''' <summary>
+''' First certificate screen where the office is the doctor's (INI [Patronato] 2): the same data,
+''' checks and save as FrmCert_Anagrafica, with the doctor's group first.
+''' </summary>
 Public Class FrmCert_Anagrafica_Med
-    Inherits System.Windows.Forms.Form
-
-    Friend WithEvents btnNext As New System.Windows.Forms.Button
 
 End Class

@@ -111,7 +111,7 @@ Partial Class FrmCert_Certificato
         '
         'GroupBox4
         '
-        Me.GroupBox4.Location = New System.Drawing.Point(11, 629)
+        Me.GroupBox4.Location = New System.Drawing.Point(11, 618)
         Me.GroupBox4.Name = "GroupBox4"
         Me.GroupBox4.Size = New System.Drawing.Size(718, 42)
         Me.GroupBox4.TabIndex = 12
@@ -120,7 +120,7 @@ Partial Class FrmCert_Certificato
         'btnFine
         '
         Me.btnFine.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnFine.Location = New System.Drawing.Point(624, 366)
+        Me.btnFine.Location = New System.Drawing.Point(624, 626)
         Me.btnFine.Name = "btnFine"
         Me.btnFine.Size = New System.Drawing.Size(88, 26)
         Me.btnFine.TabIndex = 24
@@ -130,7 +130,7 @@ Partial Class FrmCert_Certificato
         'btnPrev
         '
         Me.btnPrev.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnPrev.Location = New System.Drawing.Point(534, 366)
+        Me.btnPrev.Location = New System.Drawing.Point(534, 626)
         Me.btnPrev.Name = "btnPrev"
         Me.btnPrev.Size = New System.Drawing.Size(88, 26)
         Me.btnPrev.TabIndex = 25
@@ -156,10 +156,10 @@ Partial Class FrmCert_Certificato
         Me.gbxCertifica.Controls.Add(Me.chkGravita)
         Me.gbxCertifica.Controls.Add(Me.chkNeoplastica)
         Me.gbxCertifica.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.gbxCertifica.Location = New System.Drawing.Point(384, 169)
+        Me.gbxCertifica.Location = New System.Drawing.Point(384, 313)
         Me.gbxCertifica.Margin = New System.Windows.Forms.Padding(0)
         Me.gbxCertifica.Name = "gbxCertifica"
-        Me.gbxCertifica.Size = New System.Drawing.Size(335, 133)
+        Me.gbxCertifica.Size = New System.Drawing.Size(335, 265)
         Me.gbxCertifica.TabIndex = 66
         Me.gbxCertifica.TabStop = False
         Me.gbxCertifica.Text = "Si certifica che la persona è:"
@@ -379,9 +379,9 @@ Partial Class FrmCert_Certificato
         Me.gbxTipodom.Controls.Add(Me.chkCieco)
         Me.gbxTipodom.Controls.Add(Me.chkInvCiv)
         Me.gbxTipodom.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.gbxTipodom.Location = New System.Drawing.Point(232, 296)
+        Me.gbxTipodom.Location = New System.Drawing.Point(740, 162)
         Me.gbxTipodom.Name = "gbxTipodom"
-        Me.gbxTipodom.Size = New System.Drawing.Size(18, 17)
+        Me.gbxTipodom.Size = New System.Drawing.Size(200, 182)
         Me.gbxTipodom.TabIndex = 65
         Me.gbxTipodom.TabStop = False
         Me.gbxTipodom.Text = "Tipo Domanda Invalidità"
@@ -518,7 +518,7 @@ Partial Class FrmCert_Certificato
         Me.gbxText.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.gbxText.Location = New System.Drawing.Point(11, 51)
         Me.gbxText.Name = "gbxText"
-        Me.gbxText.Size = New System.Drawing.Size(718, 96)
+        Me.gbxText.Size = New System.Drawing.Size(718, 256)
         Me.gbxText.TabIndex = 63
         Me.gbxText.TabStop = False
         Me.gbxText.Text = "Dati Certificato"
@@ -527,7 +527,7 @@ Partial Class FrmCert_Certificato
         '
         Me.RichTextBox2.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.RichTextBox2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.RichTextBox2.Location = New System.Drawing.Point(119, 75)
+        Me.RichTextBox2.Location = New System.Drawing.Point(119, 236)
         Me.RichTextBox2.Name = "RichTextBox2"
         Me.RichTextBox2.ReadOnly = True
         Me.RichTextBox2.ScrollBars = System.Windows.Forms.RichTextBoxScrollBars.None
@@ -539,7 +539,7 @@ Partial Class FrmCert_Certificato
         '
         Me.Label10.AutoSize = True
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
-        Me.Label10.Location = New System.Drawing.Point(60, 167)
+        Me.Label10.Location = New System.Drawing.Point(60, 196)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(49, 15)
         Me.Label10.TabIndex = 9
@@ -549,7 +549,7 @@ Partial Class FrmCert_Certificato
         '
         Me.Label6.AutoSize = True
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
-        Me.Label6.Location = New System.Drawing.Point(53, 27)
+        Me.Label6.Location = New System.Drawing.Point(53, 20)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(56, 15)
         Me.Label6.TabIndex = 8
@@ -559,7 +559,7 @@ Partial Class FrmCert_Certificato
         '
         Me.Label5.AutoSize = True
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
-        Me.Label5.Location = New System.Drawing.Point(78, 128)
+        Me.Label5.Location = New System.Drawing.Point(78, 152)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(31, 15)
         Me.Label5.TabIndex = 7
@@ -569,7 +569,7 @@ Partial Class FrmCert_Certificato
         '
         Me.Label4.AutoSize = True
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
-        Me.Label4.Location = New System.Drawing.Point(135, 34)
+        Me.Label4.Location = New System.Drawing.Point(47, 64)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(62, 15)
         Me.Label4.TabIndex = 6
@@ -579,7 +579,7 @@ Partial Class FrmCert_Certificato
         '
         Me.Label2.AutoSize = True
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
-        Me.Label2.Location = New System.Drawing.Point(135, 49)
+        Me.Label2.Location = New System.Drawing.Point(49, 108)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(60, 15)
         Me.Label2.TabIndex = 5
@@ -603,9 +603,9 @@ Partial Class FrmCert_Certificato
         Me.gbxICD9.Controls.Add(Me.txtICD9_1)
         Me.gbxICD9.Controls.Add(Me.btnICD9_1)
         Me.gbxICD9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.gbxICD9.Location = New System.Drawing.Point(202, 291)
+        Me.gbxICD9.Location = New System.Drawing.Point(740, 3)
         Me.gbxICD9.Name = "gbxICD9"
-        Me.gbxICD9.Size = New System.Drawing.Size(24, 23)
+        Me.gbxICD9.Size = New System.Drawing.Size(200, 155)
         Me.gbxICD9.TabIndex = 62
         Me.gbxICD9.TabStop = False
         Me.gbxICD9.Text = "Codici ICD9"
@@ -770,7 +770,7 @@ Partial Class FrmCert_Certificato
         Me.mskData.BackColor = System.Drawing.Color.White
         Me.mskData.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
         Me.mskData.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.mskData.Location = New System.Drawing.Point(627, 327)
+        Me.mskData.Location = New System.Drawing.Point(627, 588)
         Me.mskData.Mask = "00/00/0000"
         Me.mskData.Name = "mskData"
         Me.mskData.Size = New System.Drawing.Size(88, 21)
@@ -781,7 +781,7 @@ Partial Class FrmCert_Certificato
         '
         Me.txtLuogo.BackColor = System.Drawing.Color.White
         Me.txtLuogo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
-        Me.txtLuogo.Location = New System.Drawing.Point(399, 327)
+        Me.txtLuogo.Location = New System.Drawing.Point(389, 588)
         Me.txtLuogo.MaxLength = 30
         Me.txtLuogo.Name = "txtLuogo"
         Me.txtLuogo.Size = New System.Drawing.Size(226, 21)
@@ -791,7 +791,7 @@ Partial Class FrmCert_Certificato
         '
         Me.Label11.AutoSize = True
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label11.Location = New System.Drawing.Point(300, 330)
+        Me.Label11.Location = New System.Drawing.Point(290, 591)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(93, 15)
         Me.Label11.TabIndex = 69
@@ -800,40 +800,40 @@ Partial Class FrmCert_Certificato
         'txtTerapia
         '
         Me.txtTerapia.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtTerapia.Location = New System.Drawing.Point(130, 240)
+        Me.txtTerapia.Location = New System.Drawing.Point(130, 242)
         Me.txtTerapia.MaxLength = 1000
         Me.txtTerapia.Name = "txtTerapia"
-        Me.txtTerapia.Size = New System.Drawing.Size(18, 10)
+        Me.txtTerapia.Size = New System.Drawing.Size(592, 40)
         Me.txtTerapia.TabIndex = 74
         Me.txtTerapia.Text = ""
         '
         'txtAltro
         '
         Me.txtAltro.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtAltro.Location = New System.Drawing.Point(130, 201)
+        Me.txtAltro.Location = New System.Drawing.Point(130, 198)
         Me.txtAltro.MaxLength = 1000
         Me.txtAltro.Name = "txtAltro"
-        Me.txtAltro.Size = New System.Drawing.Size(18, 10)
+        Me.txtAltro.Size = New System.Drawing.Size(592, 40)
         Me.txtAltro.TabIndex = 73
         Me.txtAltro.Text = ""
         '
         'txtObiettivita
         '
         Me.txtObiettivita.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtObiettivita.Location = New System.Drawing.Point(130, 123)
+        Me.txtObiettivita.Location = New System.Drawing.Point(130, 154)
         Me.txtObiettivita.MaxLength = 1000
         Me.txtObiettivita.Name = "txtObiettivita"
-        Me.txtObiettivita.Size = New System.Drawing.Size(10, 10)
+        Me.txtObiettivita.Size = New System.Drawing.Size(592, 40)
         Me.txtObiettivita.TabIndex = 71
         Me.txtObiettivita.Text = ""
         '
         'txtAnamnesi
         '
         Me.txtAnamnesi.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtAnamnesi.Location = New System.Drawing.Point(130, 84)
+        Me.txtAnamnesi.Location = New System.Drawing.Point(130, 110)
         Me.txtAnamnesi.MaxLength = 1000
         Me.txtAnamnesi.Name = "txtAnamnesi"
-        Me.txtAnamnesi.Size = New System.Drawing.Size(10, 10)
+        Me.txtAnamnesi.Size = New System.Drawing.Size(592, 40)
         Me.txtAnamnesi.TabIndex = 70
         Me.txtAnamnesi.Text = ""
         '
@@ -841,9 +841,9 @@ Partial Class FrmCert_Certificato
         '
         Me.gbxSpec.Controls.Add(Me.cboSpec)
         Me.gbxSpec.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.gbxSpec.Location = New System.Drawing.Point(11, 238)
+        Me.gbxSpec.Location = New System.Drawing.Point(740, 350)
         Me.gbxSpec.Name = "gbxSpec"
-        Me.gbxSpec.Size = New System.Drawing.Size(30, 29)
+        Me.gbxSpec.Size = New System.Drawing.Size(200, 50)
         Me.gbxSpec.TabIndex = 75
         Me.gbxSpec.TabStop = False
         Me.gbxSpec.Text = "Specializzazione"
@@ -855,9 +855,9 @@ Partial Class FrmCert_Certificato
         Me.cboSpec.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
         Me.cboSpec.ForeColor = System.Drawing.SystemColors.WindowText
         Me.cboSpec.FormattingEnabled = True
-        Me.cboSpec.Location = New System.Drawing.Point(41, 15)
+        Me.cboSpec.Location = New System.Drawing.Point(8, 18)
         Me.cboSpec.Name = "cboSpec"
-        Me.cboSpec.Size = New System.Drawing.Size(10, 23)
+        Me.cboSpec.Size = New System.Drawing.Size(184, 23)
         Me.cboSpec.TabIndex = 15
         '
         'gbxGiustificativo
@@ -865,7 +865,7 @@ Partial Class FrmCert_Certificato
         Me.gbxGiustificativo.Controls.Add(Me.chkGiustificativo)
         Me.gbxGiustificativo.Controls.Add(Me.RichTextBox10)
         Me.gbxGiustificativo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.gbxGiustificativo.Location = New System.Drawing.Point(12, 159)
+        Me.gbxGiustificativo.Location = New System.Drawing.Point(12, 313)
         Me.gbxGiustificativo.Margin = New System.Windows.Forms.Padding(0)
         Me.gbxGiustificativo.Name = "gbxGiustificativo"
         Me.gbxGiustificativo.Size = New System.Drawing.Size(344, 150)
@@ -900,7 +900,7 @@ Partial Class FrmCert_Certificato
         '
         Me.chkIllecito.AutoSize = True
         Me.chkIllecito.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.chkIllecito.Location = New System.Drawing.Point(12, 587)
+        Me.chkIllecito.Location = New System.Drawing.Point(12, 392)
         Me.chkIllecito.Name = "chkIllecito"
         Me.chkIllecito.Size = New System.Drawing.Size(15, 14)
         Me.chkIllecito.TabIndex = 76
@@ -910,11 +910,11 @@ Partial Class FrmCert_Certificato
         '
         Me.RichTextBox6.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.RichTextBox6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.RichTextBox6.Location = New System.Drawing.Point(33, 582)
+        Me.RichTextBox6.Location = New System.Drawing.Point(33, 388)
         Me.RichTextBox6.Name = "RichTextBox6"
         Me.RichTextBox6.ReadOnly = True
         Me.RichTextBox6.ScrollBars = Global.System.Windows.Forms.RichTextBoxScrollBars.None
-        Me.RichTextBox6.Size = New System.Drawing.Size(696, 26)
+        Me.RichTextBox6.Size = New System.Drawing.Size(340, 80)
         Me.RichTextBox6.TabIndex = 77
         Me.RichTextBox6.Text = "Per gli effetti di cui all’art. 41 Legge n. 183/2010, una o più infermità, per le " & _
             "quali si chiede il riconoscimento dello stato invalidante, potrebbero dipendere d" & _
@@ -924,7 +924,7 @@ Partial Class FrmCert_Certificato
         '
         Me.RichTextBox8.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.RichTextBox8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.RichTextBox8.Location = New System.Drawing.Point(34, 554)
+        Me.RichTextBox8.Location = New System.Drawing.Point(34, 316)
         Me.RichTextBox8.Name = "RichTextBox8"
         Me.RichTextBox8.ReadOnly = True
         Me.RichTextBox8.ScrollBars = Global.System.Windows.Forms.RichTextBoxScrollBars.None
@@ -936,7 +936,7 @@ Partial Class FrmCert_Certificato
         '
         Me.CheckBox1.AutoSize = True
         Me.CheckBox1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.CheckBox1.Location = New System.Drawing.Point(12, 553)
+        Me.CheckBox1.Location = New System.Drawing.Point(12, 319)
         Me.CheckBox1.Name = "CheckBox1"
         Me.CheckBox1.Size = New System.Drawing.Size(15, 14)
         Me.CheckBox1.TabIndex = 79
@@ -946,9 +946,9 @@ Partial Class FrmCert_Certificato
         '
         Me.gbxPatologia.Controls.Add(Me.txtCodicePatologiaPsichiatrica)
         Me.gbxPatologia.Controls.Add(Me.btnCodicePatologiaPsichiatrica)
-        Me.gbxPatologia.Location = New System.Drawing.Point(329, 540)
+        Me.gbxPatologia.Location = New System.Drawing.Point(34, 338)
         Me.gbxPatologia.Name = "gbxPatologia"
-        Me.gbxPatologia.Size = New System.Drawing.Size(224, 35)
+        Me.gbxPatologia.Size = New System.Drawing.Size(224, 42)
         Me.gbxPatologia.TabIndex = 82
         Me.gbxPatologia.TabStop = False
         Me.gbxPatologia.Text = "Codici ICD9"
@@ -977,10 +977,10 @@ Partial Class FrmCert_Certificato
         'txtDiagnosi
         '
         Me.txtDiagnosi.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtDiagnosi.Location = New System.Drawing.Point(130, 87)
+        Me.txtDiagnosi.Location = New System.Drawing.Point(130, 66)
         Me.txtDiagnosi.MaxLength = 1000
         Me.txtDiagnosi.Name = "txtDiagnosi"
-        Me.txtDiagnosi.Size = New System.Drawing.Size(592, 33)
+        Me.txtDiagnosi.Size = New System.Drawing.Size(592, 40)
         Me.txtDiagnosi.TabIndex = 72
         Me.txtDiagnosi.Text = ""
         '
@@ -988,7 +988,7 @@ Partial Class FrmCert_Certificato
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(739, 411)
+        Me.ClientSize = New System.Drawing.Size(952, 668)
         Me.ControlBox = False
         Me.Controls.Add(Me.btnFine)
         Me.Controls.Add(Me.btnPrev)

@@ -651,12 +651,13 @@ Public Class FrmCert_Certificato
     End Sub
 
     Private Sub btnPrev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrev.Click
-        ' Glob_CertPatronato selects which registry form the Back button returns to.
+        ' Glob_CertPatronato selects which registry form the Back button returns to, as
+        ' FrmCert_AcquisizioneMain chose it.
         Select Case gLOBALI.Glob_CertPatronato
-            Case True
+            Case 4, 5
                 FrmCert_Anagrafica.Show()
                 Exit Select
-            Case False
+            Case 2
                 FrmCert_Anagrafica_Med.Show()
                 Exit Select
         End Select

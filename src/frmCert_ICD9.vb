@@ -193,14 +193,14 @@ Public Class FrmCert_ICD9
 
     ''' <summary>
     ''' In both table modes a section and a disease must be chosen in the branch lists before
-    ''' saving, whichever search mode is active.
+    ''' saving in branch mode; the ICD9 description search takes the code found there instead.
     ''' </summary>
     Private Sub btnSalva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalva.Click
 
         'idCodice
         Dim idCodice As String = ""
 
-        If flgCodicePatologiaPsichiatrica = False Then
+        If flgCodicePatologiaPsichiatrica = False And rdbProgr.Checked Then
             If cboSezione.SelectedIndex < 0 Then
                 MsgBox("Attenzione! Selezionare una sezione patologia.", MsgBoxStyle.Exclamation)
                 Exit Sub
