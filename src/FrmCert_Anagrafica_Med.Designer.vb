@@ -37,9 +37,6 @@ Partial Class FrmCert_Anagrafica_Med
         '
         'FrmCert_Anagrafica_Med
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(584, 380)
         Me.Name = "FrmCert_Anagrafica_Med"
         Me.Text = "Acquisizione Certificato Medico - DATI MEDICO E PAZIENTE"
         Me.ResumeLayout(False)

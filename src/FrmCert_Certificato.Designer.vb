@@ -988,7 +988,7 @@ Partial Class FrmCert_Certificato
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(952, 668)
+        Me.ClientSize = New System.Drawing.Size(952, 700)
         Me.ControlBox = False
         Me.Controls.Add(Me.btnFine)
         Me.Controls.Add(Me.btnPrev)
