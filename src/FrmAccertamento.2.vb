@@ -256,6 +256,7 @@ Partial Public Class FrmAccertamento
             ' SelectedValue is the sede_prov column, so txtSedGes receives that value, not the
             ' displayed office name.
             txtSedGes.Text = cboSedGes.SelectedValue
+            Glob_CodiceSede = txtSedGes.Text
             AbilitaConferma()
         End If
     End Sub

@@ -780,8 +780,7 @@ Partial Public Class FrmAccertamento
                         AggiungiParametriPratica(comando_select)
                         reader = comando_select.ExecuteReader
 
-                        If reader.Read = True Then
-                            If reader.HasRows = True Then
+                            If reader.Read = True AndAlso reader.HasRows = True Then
 
 
                                 ' Answering no leaves Quadro B untouched and does not open
@@ -844,7 +843,6 @@ Partial Public Class FrmAccertamento
                                 reader.Close()
                                 FrmQuadroA.Show()
                             End If
-                        End If
 
                     End If
                 End If

@@ -113,14 +113,19 @@ Partial Public Class FrmAccertamento
 
     ''' <summary>
     ''' With none of civil, blind or deaf invalidity checked, all subrogation controls are hidden
-    ''' and reset, including both radio buttons. With one checked and rdbSi selected, visibility is
-    ''' left as it is. With one checked and rdbSi not selected, only the buttons and description are
-    ''' hidden.
+    ''' and reset, including both radio buttons. With one checked and rdbSi selected, the panel and
+    ''' both buttons show, enabled. With one checked and rdbSi not selected, only the buttons and
+    ''' description are hidden.
     ''' </summary>
     Private Sub Abilita_Surroga()
 
         If chkInvCiv.Checked = True Or chkCieco.Checked = True Or chkSordo.Checked = True Then
             If rdbSi.Checked = True Then
+                PnlSurroghe.Visible = True
+                Btn_SurrogheQuadroA.Visible = True
+                Btn_SurrogheQuadroB.Visible = True
+                Btn_SurrogheQuadroA.Enabled = True
+                Btn_SurrogheQuadroB.Enabled = True
             Else
                 Btn_SurrogheQuadroA.Visible = False
                 Btn_SurrogheQuadroB.Visible = False

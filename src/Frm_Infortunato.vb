@@ -360,7 +360,7 @@ Public Class Frm_Infortunato
     ''' formatted result is discarded; only the parse matters.
     ''' </summary>
     Function ControllaDati_I() As Boolean
-        If TxtScadTrasportato.Text <> "" Then
+        If TxtScadTrasportato.Text <> "  /  /" Then
             Try
                 Format(CDate(TxtScadTrasportato.Text), "dd/MM/yyyy")
             Catch ex As Exception

@@ -1,0 +1,160 @@
+Imports System.Xml
+
+' The subrogation jobs (S1-S3): FrmAccertamento's art. 41 question opens section A (FrmQuadroA
+' and its four sub-forms) or section B (FrmQuadroB and its two), and the sections reach the
+' application's XML file. Each application is set up through the program's own ModQuery
+' functions; FrmAccertamento is then filled and saved as a user does.
+Public Class SurrogheTests
+    Implements IDisposable
+
+    Public Sub New()
+        Ui.Reset()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Reset()
+    End Sub
+
+    ' Clicks the button and answers every message it brings (OK, or Yes to a question); returns
+    ' the messages' texts.
+    Private Shared Function Clic(ByVal button As Control, Optional ByVal risposta As String = "Yes") As String
+        Dim h As IAsyncResult = Ui.BeginClick(button)
+        Dim msgs As New List(Of String)
+        While Not h.AsyncWaitHandle.WaitOne(200)
+            Try
+                msgs.Add(Ui.Answer("OK", 1))
+            Catch ex As TimeoutException
+            Catch ex As Exception ' a question: no OK button
+                msgs.Add(Ui.Answer(risposta, 1))
+            End Try
+        End While
+        Ui.Finish(h)
+        Return String.Join(" / ", msgs)
+    End Function
+
+    Private Shared Function Riga(ByVal sql As String) As DataRow
+        Dim t As DataTable = Ui.Rows(sql)
+        Assert.Equal(1, t.Rows.Count)
+        Return t.Rows(0)
+    End Function
+
+    ' A saved application with an adult applicant, open on FrmAccertamento with civil
+    ' invalidity, office, certificate and the answer Si, saved.
+    Private Shared Function Accertamento(ByVal num As String) As FrmAccertamento
+        Ui.Run(Sub()
+                   Forms.FrmMenu.ReadINI()
+                   CheckConnessione()
+                   Glob_AnnoCorrente = CStr(Date.Today.Year)
+                   Glob_CodicePatronato = "001"
+                   Glob_CodiceUfficio = "01"
+                   Glob_NumeroDomanda = num
+                   ModalitaFlusso = 0
+                   INSERISCIDomanda(Glob_AnnoCorrente, "001", "01", num, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, "ROSSI", "RSSMRA70A01H501U", Date.Today.ToString("dd/MM/yyyy"))
+                   INSERISCISoggetto(Glob_AnnoCorrente, "001", "01", num, 1, "RSSMRA70A01H501U", "R0", "ROSSI", "MARIO", "01/01/1970", "", "M", "RM", "H501", "RM", "VIA ROMA", "1", "00185", "1", Date.Today.ToString("dd/MM/yyyy"))
+                   Forms.FrmAccertamento.Show()
+               End Sub)
+        Dim f As FrmAccertamento = Ui.WaitFor(Of FrmAccertamento)()
+        Ui.Run(Sub()
+                   f.rdbRic.Checked = True
+                   f.cboSedGes.SelectedValue = "7000"
+                   f.chkInvCiv.Checked = True
+                   f.txtNumCer.Text = "ABC12345678"
+                   f.rdbSi.Checked = True
+               End Sub)
+        Assert.True(Ui.Run(Function() f.PnlSurroghe.Visible And f.Btn_SurrogheQuadroA.Enabled And f.Btn_SurrogheQuadroB.Enabled))
+        Assert.Equal("Dati Accertamento correttamente salvati", Clic(f.btnSalva))
+        Return f
+    End Function
+
+    ' Section A's own data: a road accident in Rome, the injured person in the given role.
+    Private Shared Function QuadroA(ByVal f As FrmAccertamento, ByVal ruolo As String) As FrmQuadroA
+        Ui.BeginClick(f.Btn_SurrogheQuadroA)
+        Dim q As FrmQuadroA = Ui.WaitFor(Of FrmQuadroA)()
+        Ui.Run(Sub()
+                   q.cboSuProA.SelectedValue = "RM"
+                   q.cboComInfortunioA.SelectedValue = "H501"
+                   q.txtDataInfortunio.Text = "10/03/2023"
+                   q.txtOraInfortunio.Text = "10:30"
+                   q.rdbVeicolo.Checked = True
+                   q.ChkIdentificato.Checked = True
+                   If ruolo = "C" Then q.rdbConducente.Checked = True Else q.rdbTrasportato.Checked = True
+                   q.TxtTipoMezzo.Text = "AUTOVETTURA"
+                   q.TxtTarga.Text = "ab123cd"
+                   q.TxtCompagnia.Text = "ASSICURA SPA"
+                   q.TxtPolizza.Text = "P-77"
+                   q.txtScadenzaPolizza.Text = "31/12/2023"
+               End Sub)
+        Assert.Equal("Dati correttamente salvati", Clic(q.btnSalva))
+        Return q
+    End Function
+
+    ' The event description of a section (Frm_DescEvento_A or Frm_DescEvento), saved.
+    Private Shared Sub Descrizione(ByVal bottone As Button, ByVal testo As String)
+        Ui.Click(bottone)
+        Dim d As Form = Ui.Run(Function() Application.OpenForms.Cast(Of Form)().Last(Function(x) x.Name.StartsWith("Frm_DescEvento")))
+        Ui.Run(Sub()
+                   d.Controls.Find("TxtDescrizioneEvento", True)(0).Text = testo
+                   d.Controls.Find("TxtTestimoni", True)(0).Text = "NESSUNO"
+                   CType(d.Controls.Find("ChkDenunciaAss", True)(0), CheckBox).Checked = True
+               End Sub)
+        Assert.Equal("Dati correttamente salvati", Clic(d.Controls.Find("btnSalva", True)(0)))
+    End Sub
+
+    ' The lawyer collecting the damages (Frm_IncaRiscossione_A or Frm_IncaricatoRiscossione_A).
+    Private Shared Sub Incaricato(ByVal bottone As Button)
+        Ui.Click(bottone)
+        Dim d As Form = Ui.Run(Function() Application.OpenForms.Cast(Of Form)().Last(Function(x) x.Name.StartsWith("Frm_Inca")))
+        Ui.Run(Sub()
+                   d.Controls.Find("TxtCognomeProfessionista", True)(0).Text = "BIANCHI"
+                   d.Controls.Find("TxtNomeProfessionista", True)(0).Text = "LUCA"
+                   CType(d.Controls.Find("CmbProvProfessionista", True)(0), ComboBox).SelectedValue = "RM"
+                   CType(d.Controls.Find("CmbCittaProfessionista", True)(0), ComboBox).SelectedValue = "H501"
+                   CType(d.Controls.Find("CmbCAPProfessionista", True)(0), ComboBox).SelectedIndex = 0
+                   d.Controls.Find("TxtViaProfessionista", True)(0).Text = "VIA DEL CORSO"
+                   CType(d.Controls.Find("ChkReato", True)(0), CheckBox).Checked = True
+               End Sub)
+        Assert.Equal("Dati correttamente salvati", Clic(d.Controls.Find("btnSalva", True)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub S1_SectionAWithItsFourSubFormsIsEnteredThenDeleted()
+        Dim q As FrmQuadroA = QuadroA(Accertamento("1"), "T")
+        Assert.True(Ui.Run(Function() q.Btn_Conducente.Enabled And q.Btn_Infortunato.Enabled And q.Btn_DescEvento.Enabled And q.Btn_IncRisarcimento.Enabled))
+
+        Ui.Click(q.Btn_Conducente)
+        Dim c As Frm_Conducente = Ui.WaitFor(Of Frm_Conducente)()
+        Ui.Run(Sub()
+                   c.txtCognomeConducente.Text = "verdi"
+                   c.TxtNomeConducente.Text = "anna"
+                   c.TxtTipoMezzoResp.Text = "FURGONE"
+                   c.txtTargaMezzoResp.Text = "ZZ999ZZ"
+                   c.TxtCompagniaConducente.Text = "ALTRA SPA"
+               End Sub)
+        Assert.Equal("Effettuato inserimento Conducente/Proprietario", Clic(c.btnSalvaConducente))
+        Ui.Click(c.btnAnnulla)
+
+        Ui.Click(q.Btn_Infortunato)
+        Dim i As Frm_Infortunato = Ui.WaitFor(Of Frm_Infortunato)()
+        Ui.Run(Sub()
+                   i.TxtCognomeTrasp.Text = "NERI"
+                   i.TxtNomeTrasportato.Text = "GINO"
+                   i.TxtTipoMezzoCond.Text = "MOTO"
+                   i.TxtAssiTrasportato.Text = "TERZA SPA"
+               End Sub)
+        Assert.Equal("Effettuato inserimento Conducente", Clic(i.btnSalvaTrasp))
+        Descrizione(q.Btn_DescEvento, "TAMPONAMENTO")
+        Incaricato(q.Btn_IncRisarcimento)
+
+        Dim a As DataRow = Riga("select * from Surroga_A where Numero_Domanda = '1'")
+        Assert.Equal({"H501", "10:30", "V", "True", "T", "", "TAMPONAMENTO", "S", "S", "BIANCHI", "FURGONE", "MOTO"},
+                     {a("Cod_Fisco_Comune"), a("Ora"), a("Mezzo_Causante"), a("Is_Identificato"), a("TipoInfortunato"), a("TargaMezzo"), a("DescrizioneEvento"), a("Denuncia"), a("reato"), a("CognProf"), a("TipoMezzo_Responsabile"), a("TipoMezzo_CondInfortunato")})
+        Assert.Equal("A", Riga("select Indice_Surroga from Dati_domanda where Num_Domanda = '1'")(0))
+        Assert.Equal(2, Ui.Rows("select * from Dati_SoggettoSurroga where Num_Domanda = '1'").Rows.Count)
+        Assert.Equal(2, Ui.Rows("select * from Assicurazione").Rows.Count)
+
+        Assert.Equal("La Surroga Quadro A della domanda verrà eliminata definitivamente. Proseguire con l'operazione? / La domanda di surroga A è stata eliminata definitivamente.", Clic(q.btnCancella))
+        Assert.Equal(0, Ui.Rows("select * from Surroga_A").Rows.Count + Ui.Rows("select * from Dati_SoggettoSurroga").Rows.Count + Ui.Rows("select * from Assicurazione").Rows.Count)
+        Assert.Equal(" ", Riga("select Indice_Surroga from Dati_domanda where Num_Domanda = '1'")(0))
+    End Sub
+
+End Class
