@@ -15,9 +15,10 @@ Public Class SurrogheTests
         Ui.Reset()
     End Sub
 
-    ' Clicks the button and answers every message it brings (OK, or Yes to a question); returns
-    ' the messages' texts.
-    Private Shared Function Clic(ByVal button As Control, Optional ByVal risposta As String = "Yes") As String
+    ' Clicks the button and answers every message it brings (OK, or to the questions the given
+    ' answers in turn, then Yes); returns the messages' texts.
+    Private Shared Function Clic(ByVal button As Control, ByVal ParamArray risposte() As String) As String
+        Dim q As New Queue(Of String)(risposte)
         Dim h As IAsyncResult = Ui.BeginClick(button)
         Dim msgs As New List(Of String)
         While Not h.AsyncWaitHandle.WaitOne(200)
@@ -25,7 +26,7 @@ Public Class SurrogheTests
                 msgs.Add(Ui.Answer("OK", 1))
             Catch ex As TimeoutException
             Catch ex As Exception ' a question: no OK button
-                msgs.Add(Ui.Answer(risposta, 1))
+                msgs.Add(Ui.Answer(If(q.Count > 0, q.Dequeue(), "Yes"), 1))
             End Try
         End While
         Ui.Finish(h)
@@ -155,6 +156,50 @@ Public Class SurrogheTests
         Assert.Equal("La Surroga Quadro A della domanda verrà eliminata definitivamente. Proseguire con l'operazione? / La domanda di surroga A è stata eliminata definitivamente.", Clic(q.btnCancella))
         Assert.Equal(0, Ui.Rows("select * from Surroga_A").Rows.Count + Ui.Rows("select * from Dati_SoggettoSurroga").Rows.Count + Ui.Rows("select * from Assicurazione").Rows.Count)
         Assert.Equal(" ", Riga("select Indice_Surroga from Dati_domanda where Num_Domanda = '1'")(0))
+    End Sub
+
+    <Fact>
+    Public Sub S2_SectionBWithItsTwoSubForms()
+        Dim f As FrmAccertamento = Accertamento("2")
+        Ui.BeginClick(f.Btn_SurrogheQuadroB)
+        Dim q As FrmQuadroB = Ui.WaitFor(Of FrmQuadroB)()
+        Ui.Run(Sub()
+                   q.cboSuProB.SelectedValue = "RM"
+                   q.cboComInfortunioB.SelectedValue = "G811"
+                   q.TxtLuogoInfortunioB.Text = "VIA DEI CASTELLI"
+                   q.cboCapInfortunioB.SelectedIndex = 0
+                   q.txtDataInfortunio.Text = "05/02/2023"
+                   q.txtOraInfortunio.Text = "08:15"
+                   q.txtCognome.Text = "GIALLI"
+                   q.TxtNome.Text = "PIO"
+               End Sub)
+        Assert.Equal("Dati correttamente salvati", Clic(q.btnSalva))
+        Descrizione(q.Btn_DescEvento, "CADUTA DA IMPALCATURA")
+        Incaricato(q.Btn_IncRisarcimento)
+
+        Dim b As DataRow = Riga("select * from Surroga_B where Numero_Pratica = '2'")
+        Assert.Equal({"G811", "00040", "08:15", "CADUTA DA IMPALCATURA", "S", "BIANCHI"}, {b("Cod_Fisco_Comune"), b("Cap"), b("Ora"), b("DescrizioneEvento"), b("Denuncia"), b("CognProf")})
+        Assert.Equal("GIALLI", Riga("select Cognome from Dati_SoggettoSurroga where ID_SoggettoSurroga = " & b("IdSoggettoSurroga").ToString)(0))
+        Assert.Equal("B", Riga("select Indice_Surroga from Dati_domanda where Num_Domanda = '2'")(0))
+    End Sub
+
+    <Fact>
+    Public Sub S3_TheApplicationXmlHoldsQuadroAWithItsNotizieGenerali()
+        Dim f As FrmAccertamento = Accertamento("3")
+        Dim q As FrmQuadroA = QuadroA(f, "C")
+        Descrizione(q.Btn_DescEvento, "URTO IN INCROCIO")
+        Ui.Click(q.btnAnnulla)
+        Assert.Contains("Si vuole procedere alla creazione del file? / File generato con successo", Clic(f.btnNext, "Yes", "No"))
+
+        Dim x As New XmlDocument()
+        x.Load(IO.Directory.GetFiles(IO.Path.Combine(Ui.Folder, "Archivio"), "*.xml").Single())
+        Dim a As XmlNode = x.SelectSingleNode("//Surroghe/QuadroA")
+        Assert.Null(x.SelectSingleNode("//Surroghe/QuadroB"))
+        Assert.Equal({"ROMA", "10-03-2023", "10:30", "S", "S", "S", "AUTOVETTURA", "AB123CD", "ASSICURA SPA"},
+                     {a("Luogo").InnerText, a("Data").InnerText, a("Ora").InnerText, a("Causato").Attributes("DaVeicolo").Value, a("Mezzo").Attributes("Identificato").Value,
+                      a("Infortunato").Attributes("Conducente").Value, a("TipoMezzo").InnerText, a("Targa").InnerText, a("Assicurazione").Attributes("NomeCompagnia").Value})
+        Dim n As XmlNode = x.SelectSingleNode("//Surroghe/NotizieGenerali")
+        Assert.Equal({"URTO IN INCROCIO", "NESSUNO", "S"}, {n("DescrizioneEvento").InnerText, n("Testimoni").InnerText, n("DenunciaAssicurazione").InnerText})
     End Sub
 
 End Class
