@@ -202,4 +202,55 @@ Public Class SurrogheTests
         Assert.Equal({"URTO IN INCROCIO", "NESSUNO", "S"}, {n("DescrizioneEvento").InnerText, n("Testimoni").InnerText, n("DenunciaAssicurazione").InnerText})
     End Sub
 
+    ' Opening one section on an application that holds the other asks first: No keeps it, Yes
+    ' deletes it (and its Indice_Surroga) and opens the section asked for.
+    <Fact>
+    Public Sub OpeningTheOtherSectionDeletesThisOneOnlyOnConfirmation()
+        Dim f As FrmAccertamento = Accertamento("4")
+        Ui.Click(QuadroA(f, "C").btnAnnulla)
+        Dim domanda As String = "Esiste già per la pratica il Quadro A: si vuole procedere con il Quadro B e perdere le informazioni relative al Quadro A?"
+        Assert.Equal(domanda, Clic(f.Btn_SurrogheQuadroB, "No"))
+        Assert.Equal(1, Ui.Rows("select * from Surroga_A").Rows.Count)
+        Assert.Equal(domanda, Clic(f.Btn_SurrogheQuadroB, "Yes"))
+        Ui.WaitFor(Of FrmQuadroB)()
+        Assert.Equal(0, Ui.Rows("select * from Surroga_A").Rows.Count)
+        Assert.Equal("NULL", Riga("select quote(Indice_Surroga) from Dati_domanda where Num_Domanda = '4'")(0))
+    End Sub
+
+    ' Each form's own check stops the save at one harmless mistake, with nothing written.
+    <Fact>
+    Public Sub EachSectionFormStopsAtItsOwnMistake()
+        Dim f As FrmAccertamento = Accertamento("5")
+        Ui.BeginClick(f.Btn_SurrogheQuadroA)
+        Dim a As FrmQuadroA = Ui.WaitFor(Of FrmQuadroA)()
+        Ui.Run(Sub()
+                   a.cboSuProA.SelectedValue = "RM"
+                   a.cboComInfortunioA.SelectedValue = "H501"
+                   a.txtDataInfortunio.Text = Date.Today.AddDays(1).ToString("dd/MM/yyyy")
+                   a.txtOraInfortunio.Text = "10:30"
+               End Sub)
+        Process.Start("import", "-window root /tmp/surr_quadroA.png").WaitForExit()
+        Assert.Equal("La data infortunio non può essere maggiore della data odierna", Clic(a.btnSalva))
+        Assert.Equal(0, Ui.Rows("select * from Surroga_A").Rows.Count)
+        Ui.Click(a.btnAnnulla)
+
+        Dim q As FrmQuadroA = QuadroA(f, "T")
+        Ui.Click(q.Btn_Conducente)
+        Dim c As Frm_Conducente = Ui.WaitFor(Of Frm_Conducente)()
+        Ui.Run(Sub() c.txtScadenzaPolizzaCond.Text = "31/02/2024")
+        Assert.Equal("La data non è congruente", Clic(c.btnSalvaConducente))
+        Ui.Click(c.btnAnnulla)
+        Ui.Click(q.Btn_Infortunato)
+        Dim i As Frm_Infortunato = Ui.WaitFor(Of Frm_Infortunato)()
+        Ui.Run(Sub() i.TxtScadTrasportato.Text = "31/02/2024")
+        Process.Start("import", "-window root /tmp/surr_infortunato.png").WaitForExit()
+        Assert.Equal("La data non è congruente", Clic(i.btnSalvaTrasp))
+        Ui.Click(q.Btn_DescEvento)
+        Assert.Equal("Inserire la descrizione dell'evento", Clic(Ui.WaitFor(Of Frm_DescEvento_A)().btnSalva))
+        Ui.Click(q.Btn_IncRisarcimento)
+        Assert.Equal("Inserire i dati dell'incaricato", Clic(Ui.WaitFor(Of Frm_IncaRiscossione_A)().btnSalva))
+        Assert.Equal(0, Ui.Rows("select * from Dati_SoggettoSurroga").Rows.Count)
+        Assert.Equal(0, Ui.Rows("select * from Surroga_A where DescrizioneEvento is not null or CognProf is not null").Rows.Count)
+    End Sub
+
 End Class
