@@ -488,12 +488,12 @@ Partial Class FrmAccertamento
         '
         Me.Txt_DescSurroghe.Location = New System.Drawing.Point(3, 6)
         Me.Txt_DescSurroghe.Name = "Txt_DescSurroghe"
-        Me.Txt_DescSurroghe.Size = New System.Drawing.Size(140, 20)
+        Me.Txt_DescSurroghe.Size = New System.Drawing.Size(120, 20)
         Me.Txt_DescSurroghe.TabIndex = 0
         '
         'Btn_SurrogheQuadroA
         '
-        Me.Btn_SurrogheQuadroA.Location = New System.Drawing.Point(150, 3)
+        Me.Btn_SurrogheQuadroA.Location = New System.Drawing.Point(130, 3)
         Me.Btn_SurrogheQuadroA.Name = "Btn_SurrogheQuadroA"
         Me.Btn_SurrogheQuadroA.Size = New System.Drawing.Size(80, 26)
         Me.Btn_SurrogheQuadroA.TabIndex = 1
@@ -502,7 +502,7 @@ Partial Class FrmAccertamento
         '
         'Btn_SurrogheQuadroB
         '
-        Me.Btn_SurrogheQuadroB.Location = New System.Drawing.Point(236, 3)
+        Me.Btn_SurrogheQuadroB.Location = New System.Drawing.Point(216, 3)
         Me.Btn_SurrogheQuadroB.Name = "Btn_SurrogheQuadroB"
         Me.Btn_SurrogheQuadroB.Size = New System.Drawing.Size(80, 26)
         Me.Btn_SurrogheQuadroB.TabIndex = 2
