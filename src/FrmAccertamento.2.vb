@@ -153,9 +153,9 @@ Partial Public Class FrmAccertamento
         ' date of someone exactly 17 years 6 months old today.
         Dim annoMin As Date = Date.Today.AddYears(-18).AddDays(+1)
         Dim annoMax As Date = Date.Today.AddYears(-17).AddMonths(-6)
-        ' The two tests reduce to a birth date later than annoMax, so only someone younger than 17
-        ' years 6 months goes back to Frm_Art25; everyone else goes back to FrmAnagrafica.
-        If DateDiff(DateInterval.Day, annoMin, gLOBALI.DataNascita) > -1 And DateDiff(DateInterval.Day, gLOBALI.DataNascita, annoMax) < 0 Then
+        ' A birth date from annoMin to annoMax (aged 17 1/2 to 18) goes back to Frm_Art25;
+        ' everyone else goes back to FrmAnagrafica.
+        If DateDiff(DateInterval.Day, annoMin, gLOBALI.DataNascita) > -1 And DateDiff(DateInterval.Day, gLOBALI.DataNascita, annoMax) > -1 Then
             Frm_Art25.Show()
             Me.Close()
         Else

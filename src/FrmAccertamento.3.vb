@@ -398,8 +398,8 @@ Partial Class FrmAccertamento
 
     ''' <summary>
     ''' Each later tick overwrites PrestazioneBraille, so when several are ticked the last one wins:
-    ''' "2" over "1" over "0". When none is ticked the value stays "". The function always returns
-    ''' True.
+    ''' "2" over "1" over "0". When none is ticked the value stays "". When one is ticked,
+    ''' FrmBraille opens modal to set the Braille choice. The function always returns True.
     ''' </summary>
     Private Function CheckForBraille() As Boolean
         PrestazioneBraille = ""
@@ -415,6 +415,7 @@ Partial Class FrmAccertamento
             PrestazioneBraille = "2"
             FrmBraille.TxtMailBraille.Text = AnagraficaMail
         End If
+        If PrestazioneBraille <> "" Then FrmBraille.ShowDialog()
 
         Return True
 

@@ -54,8 +54,8 @@ Partial Public Class FrmAnagrafica
 
         ' With today as T, DataDa is T minus 18 years plus one day, and DataA is T minus 17
         ' years and 6 months. This test is true when DataNascita is on or after DataDa and
-        ' strictly later than DataA.
-        If DateDiff(DateInterval.Day, DataDa, DataNascita) > -1 And DateDiff(DateInterval.Day, DataNascita, DataA) < 0 Then
+        ' on or before DataA.
+        If DateDiff(DateInterval.Day, DataDa, DataNascita) > -1 And DateDiff(DateInterval.Day, DataNascita, DataA) > -1 Then
             Frm_Art25.Show()
             '-- se è minorenne 
 

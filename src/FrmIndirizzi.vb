@@ -348,7 +348,7 @@ Public Class FrmIndirizzi
             Return False
         End If
         'verifica solo se la provincia è filtrata
-        If cbolocdim.SelectedText.Trim <> "" And cbolocdim.SelectedValue Is Nothing Then
+        If cbolocdim.Text.Trim <> "" And cbolocdim.SelectedValue Is Nothing Then
             MsgBox("La località del domicilio non è stata indicata correttamente.", MsgBoxStyle.Exclamation)
             Return False
         End If
@@ -388,14 +388,14 @@ Public Class FrmIndirizzi
         End If
 
         ' A domicile with province, town, CAP and civic number also needs its ASL.
-        If cboprodim.SelectedIndex <> -1 And cbolocdim.SelectedIndex <> -1 And CboCAPdim.SelectedText.Trim <> "" And TXTcivdim.Text.Trim <> "" And cboAslDim.SelectedIndex = -1 Then
+        If cboprodim.SelectedIndex <> -1 And cbolocdim.SelectedIndex <> -1 And CboCAPdim.Text.Trim <> "" And TXTcivdim.Text.Trim <> "" And cboAslDim.SelectedIndex = -1 Then
             MsgBox("Nel caso venga indicato il domicilio è obbligatorio selezionare la ASL di competenza.", MsgBoxStyle.Exclamation)
             Return False
         End If
 
         ' A complete domicile address must also name one reference: a person, a residential
         ' facility or a hospital.
-        If cboprodim.SelectedIndex <> -1 And cbolocdim.SelectedIndex <> -1 And CboCAPdim.SelectedText.Trim <> "" And TXTcivdim.Text.Trim <> "" And cboAslDim.SelectedIndex <> -1 And txtnomdim.Text = "" And txtcogdim.Text = "" And txtresidenziale.Text = "" And txtricovero.Text = "" Then
+        If cboprodim.SelectedIndex <> -1 And cbolocdim.SelectedIndex <> -1 And CboCAPdim.Text.Trim <> "" And TXTcivdim.Text.Trim <> "" And cboAslDim.SelectedIndex <> -1 And txtnomdim.Text = "" And txtcogdim.Text = "" And txtresidenziale.Text = "" And txtricovero.Text = "" Then
             MsgBox("Nel caso venga indicato il domicilio è obbligatorio inserire il nome oppure il cognome o la Struttura resid. o ricoverato presso.", MsgBoxStyle.Exclamation)
             Return False
         End If

@@ -194,8 +194,7 @@ Module ModQuery
 
 
     ''' <summary>
-    ''' Inserts the applicant's declaration. Consenso, Nominativo1 and Nominativo2 are received but
-    ''' not part of the statement.
+    ''' Inserts the applicant's declaration.
     ''' </summary>
     Public Function INSERISCIDichiarazione(ByVal anno, _
                                            ByVal Cod_PatrAss, _
@@ -223,16 +222,16 @@ Module ModQuery
 
             cmd.CommandText = "insert into dati_dichiarazione " & _
                                 "(anno, Cod_PatrAss, Cod_Ufficio, Num_Domanda,Flag_Cittadinanza, Num_Permesso,Data_Val_Permesso, " + _
-                                "Num_Carta, Data_Val_Carta, Professione, Data_Acquisizione, Email, Num_Tel_Fisso, Num_Tel_Cell , Data_Iscr_Anagrafe, Des_Comune_Iscr_Anag, Data_Ric_Rinnovo)" & _
+                                "Num_Carta, Data_Val_Carta, Professione, Data_Acquisizione, Email, Num_Tel_Fisso, Num_Tel_Cell , Data_Iscr_Anagrafe, Des_Comune_Iscr_Anag, Consenso, Nominativo1, Nominativo2, Data_Ric_Rinnovo)" & _
                                 " values (@anno, @Cod_PatrAss, @Cod_Ufficio, @Num_Domanda, @Flag_Cittadinanza,  @Num_Permesso, " + _
                                 "@Data_Val_Permesso, @Num_Carta, @Data_Val_Carta, @Professione, " & _
-                                "@Data_Acquisizione,@Email, @Num_Tel_Fisso, @Num_Tel_Cell, @Data_Iscr_Anagrafe, @Des_Comune_Iscr_Anag, @Data_Ric_Rinnovo)"
+                                "@Data_Acquisizione,@Email, @Num_Tel_Fisso, @Num_Tel_Cell, @Data_Iscr_Anagrafe, @Des_Comune_Iscr_Anag, @Consenso, @Nominativo1, @Nominativo2, @Data_Ric_Rinnovo)"
 
             cmd.Connection = gLOBALI.Cn_Domande
 
             cmd.Parameters.Clear()
 
-            ' Seventeen parameters must match the seventeen placeholders one for one. Email sits
+            ' Twenty parameters must match the twenty placeholders one for one. Email sits
             ' between Data_Acquisizione and Num_Tel_Fisso in both lists.
             cmd.Parameters.AddWithValue("@anno", (getValue(anno)))
             cmd.Parameters.AddWithValue("@Cod_PatrAss", (getValue(Cod_PatrAss)))
@@ -250,6 +249,9 @@ Module ModQuery
             cmd.Parameters.AddWithValue("@Num_Tel_Cell", (getValue(Num_Tel_Cell)))
             cmd.Parameters.AddWithValue("@Data_Iscr_Anagrafe", (getValue(Data_Iscr_Anagrafe)))
             cmd.Parameters.AddWithValue("@Des_Comune_Iscr_Anag", (getValue(Des_Comune_Iscr_Anag)))
+            cmd.Parameters.AddWithValue("@Consenso", (getValue(Consenso)))
+            cmd.Parameters.AddWithValue("@Nominativo1", (getValue(Nominativo1)))
+            cmd.Parameters.AddWithValue("@Nominativo2", (getValue(Nominativo2)))
             cmd.Parameters.AddWithValue("@Data_Ric_Rinnovo", (getValue(Data_Ric_Rinnovo)))
             '--- esecuzione comando
             cmd.ExecuteNonQuery()
