@@ -689,7 +689,7 @@ Public Class FrmIndirizzi
             Else
                 FrmAnagrafica.btnNext.Enabled = False
             End If
-            Me.Dispose()
+            Me.Close() : Me.Dispose()
         Catch ex As Exception
             MsgBox("Errore: " & ex.Message, MsgBoxStyle.Critical)
         End Try
@@ -704,11 +704,11 @@ Public Class FrmIndirizzi
                     Me.Close()
                 Else
                     If MsgBox("I dati non salvati andranno persi. Proseguire?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                        Me.Dispose()
+                        Me.Close() : Me.Dispose()
                     End If
                 End If
             Case 1
-                Me.Dispose()
+                Me.Close() : Me.Dispose()
         End Select
     End Sub
 

@@ -114,7 +114,7 @@ Public Class FrmPatronato
         FrmAcquisizioneMain.txtUfficio.Text = txtufficio.Text
         Glob_CodicePatronato = txtcodpatr.Text
         Glob_CodiceUfficio = txtufficio.Text
-        Me.Dispose()
+        Me.Close() : Me.Dispose()
     End Sub
 
     Private Sub cboUfficio_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboUfficio.SelectedIndexChanged

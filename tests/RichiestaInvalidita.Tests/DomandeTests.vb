@@ -33,6 +33,11 @@ Public Class DomandeTests
         Ui.Run(Sub() GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New CancelEventArgs()}))
     End Sub
 
+    ' Clicks a menu item without waiting.
+    Private Shared Function Menu(ByVal item As ToolStripItem) As IAsyncResult
+        Return Ui.Begin(Sub() GetType(ToolStripItem).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(item, {EventArgs.Empty}))
+    End Function
+
     ' Nuova domanda from the menu: the first time the patronato and office are set in FrmPatronato.
     Private Shared Function OpenList(Optional ByVal first As Boolean = True) As FrmAcquisizioneMain
         Dim h As IAsyncResult = Ui.BeginClick(Ui.Run(Function() Forms.FrmMenu.btnNewDomanda))
@@ -103,6 +108,7 @@ Public Class DomandeTests
         Assert.Equal("Dati Soggetto correttamente salvati", Ui.Answer())
         Indirizzi("VIA ROMA", True)
         Ui.Finish(h)
+        Assert.True(Ui.Run(Function() a.Enabled))
         Return a
     End Function
 
@@ -140,6 +146,138 @@ Public Class DomandeTests
         Return f
     End Function
 
+    ' A whole new application, ended by Fine without the file.
+    Private Shared Sub Nuova(ByVal list As FrmAcquisizioneMain, ByVal num As String, ByVal cf As String, ByVal cognome As String, ByVal nome As String)
+        Dim f As FrmAccertamento = Accertamento(Anagrafica(list, num, cf, cognome, nome))
+        Ui.BeginClick(f.btnNext)
+        Assert.Contains("creazione del file", Ui.Answer("No"))
+        Assert.Equal("Sessione terminata con successo.", Ui.Answer())
+    End Sub
+
+    Private Shared Function Count(ByVal num As String) As Integer
+        Return {"dati_domanda where Num_Domanda", "dati_dichiarazione where Num_Domanda", "dati_visita where Num_Domanda", "dati_soggetto where Num_Pratica"}.Sum(Function(t) Ui.Rows("select * from " & t & " = '" & num & "'").Rows.Count)
+    End Function
+
+    <Fact>
+    Public Sub A1_PatronatoFirstSetupThenANewOffice()
+        Dim list As FrmAcquisizioneMain = OpenList()
+        Assert.Equal({"001", "UFF1", "PATRONATO INCA"}, Ui.Rows("select cod_patronato, cod_ufficio, nome_patrass from dati_patronato").Rows(0).ItemArray.Select(Function(o) CStr(o)).ToArray())
+        Assert.Equal({"001", "UFF1"}, Ui.Run(Function() {list.txtPatronato.Text, list.txtUfficio.Text}))
+        Dim h As IAsyncResult = Menu(list.mnuInsPatronato)
+        Dim p As FrmPatronato = Ui.WaitFor(Of FrmPatronato)()
+        Assert.Equal({"001", "False"}, Ui.Run(Function() {p.txtcodpatr.Text, p.cbopatronato.Enabled.ToString}))
+        Ui.Run(Sub() p.txtufficio.Text = "UFF2")
+        Ui.Click(p.txtsalva)
+        Ui.Finish(h)
+        Assert.Equal(2, Ui.Rows("select * from dati_patronato where cod_patronato = '001'").Rows.Count)
+        Assert.Equal("UFF2", Ui.Run(Function() list.txtUfficio.Text))
+    End Sub
+
+    <Fact>
+    Public Sub A2_A4_A5_A6_A7_SearchModifyViewDeleteAndTheListsFile()
+        Dim list As FrmAcquisizioneMain = OpenList()
+        Nuova(list, "201", Rossi, "Rossi", "Mario")
+        list = OpenList(False)
+        Nuova(list, "202", Verdi, "Verdi", "Luca")
+        list = OpenList(False)
+        ' A2: by number range, by acquisition date, by surname.
+        Dim found = Function(setup As Action) As String()
+                        Ui.Run(Sub()
+                                   list.chknumero.Checked = False : list.chkdata.Checked = False : list.chkcognome.Checked = False
+                                   setup()
+                               End Sub)
+                        Ui.Click(list.btnCerca)
+                        Return Ui.Run(Function() list.dgwDomande.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value) & " " & CStr(r.Cells(1).Value)).ToArray())
+                    End Function
+        Assert.Equal({"202 Verdi"}, found(Sub()
+                                              list.chknumero.Checked = True : list.txtNumDa.Text = "202" : list.txtNumA.Text = "299"
+                                          End Sub))
+        Assert.Equal({"201 Rossi", "202 Verdi"}, found(Sub()
+                                                           list.chkdata.Checked = True : list.mskDataDa.Text = Date.Today.ToString("dd/MM/yyyy") : list.mskDataA.Text = Date.Today.ToString("dd/MM/yyyy")
+                                                       End Sub))
+        Assert.Empty(found(Sub()
+                               list.chkdata.Checked = True : list.mskDataDa.Text = "01/01/2000" : list.mskDataA.Text = Date.Today.AddDays(-1).ToString("dd/MM/yyyy")
+                           End Sub))
+        Assert.Equal({"201 Rossi"}, found(Sub()
+                                              list.chkcognome.Checked = True : list.txtcognome.Text = "oss"
+                                          End Sub))
+
+        ' A4: modify 201 from the grid's menu: contacts and civil status, then the assessment.
+        Ui.Run(Sub() list.dgwDomande.Rows(0).Selected = True)
+        Ui.Finish(Menu(list.mnuModifica))
+        Dim a As FrmAnagrafica = Ui.WaitFor(Of FrmAnagrafica)()
+        Assert.Equal({"Rossi", "15/03/1960", "061234567", "True", "LUIGI"}, Ui.Run(Function() {a.txtCognome.Text, a.mskDatNas.Text, a.txtTelefono.Text, a.chkConsenso.Checked.ToString, a.txtNominativo1.Text}))
+        Ui.Run(Sub()
+                   a.txtSecCognome.Text = "Neri"
+                   a.rdbconiugato.Checked = True
+                   a.txtCellulare.Text = "3331234567"
+               End Sub)
+        Ui.BeginClick(a.btnSalva)
+        Assert.Contains("recapito telefonico non agevola", Ui.Answer())
+        Assert.Equal("Dati Soggetto correttamente salvati", Ui.Answer())
+        Ui.Click(a.btnNext)
+        Dim f As FrmAccertamento = Ui.WaitFor(Of FrmAccertamento)()
+        Assert.Equal({"True", "True", "12345678901", "True"}, Ui.Run(Function() {f.chkInvCiv.Checked.ToString, f.chkCieco.Checked.ToString, f.txtNumCer.Text, f.Lunedi_Mattina.Checked.ToString}))
+        Ui.Run(Sub()
+                   f.chkSordo.Checked = True
+                   f.Sabato_Mattina.Checked = True
+               End Sub)
+        Dim h As IAsyncResult = Ui.BeginClick(f.btnSalva)
+        Ui.Click(Ui.WaitFor(Of FrmBraille)().btnSalva)
+        Assert.Equal("Dati Accertamento correttamente salvati", Ui.Answer())
+        Ui.Finish(h)
+        Ui.BeginClick(f.btnNext)
+        Ui.Answer("No")
+        Ui.Answer()
+        Assert.Equal({"Neri", "2", "3331234567"}, {CStr(Ui.Rows("select Secondo_Cognome from dati_soggetto where Num_Pratica = '201'").Rows(0)(0)),
+                                                   CStr(Ui.Rows("select Stato_Civile from dati_soggetto where Num_Pratica = '201'").Rows(0)(0)),
+                                                   CStr(Ui.Rows("select Num_Tel_Cell from dati_dichiarazione where Num_Domanda = '201'").Rows(0)(0))})
+        Assert.Equal({"S", "1"}, {CStr(Ui.Rows("select Accertamento_SordoCiv from dati_domanda where Num_Domanda = '201'").Rows(0)(0)), CStr(Ui.Rows("select SA_mattina from dati_visita where Num_Domanda = '201'").Rows(0)(0))})
+
+        ' A5: view 202 read-only: nothing can be saved, Fine writes no file.
+        list = OpenList(False)
+        Ui.Run(Sub() list.txtNumDomanda.Text = "202")
+        Ui.Click(list.btnVis)
+        a = Ui.WaitFor(Of FrmAnagrafica)()
+        Assert.Equal({"Verdi", "False", "False"}, Ui.Run(Function() {a.txtCognome.Text, a.btnSalva.Visible.ToString, a.gbxAnagrafica.Enabled.ToString}))
+        Ui.Click(a.btnNext)
+        f = Ui.WaitFor(Of FrmAccertamento)()
+        Assert.Equal({"True", "False"}, Ui.Run(Function() {f.chkInvCiv.Checked.ToString, (f.btnSalva.Enabled And f.btnSalva.Visible).ToString}))
+        Ui.Click(f.btnNext)
+        Assert.Empty(IO.Directory.GetFiles(IO.Path.Combine(Ui.Folder, "Archivio")))
+
+        ' A7 from the list: the file of 201 holds the modified data; no check program.
+        list = OpenList(False)
+        Ui.Run(Sub() list.txtFile.Text = "201")
+        Ui.BeginClick(list.btnOkFile)
+        Assert.Equal("File generato con successo", Ui.Answer())
+        Assert.Contains("controllo del file", Ui.Answer("No"))
+        Assert.Equal("Sessione terminata con successo.", Ui.Answer())
+        Dim xml As String = IO.File.ReadAllText(IO.Directory.GetFiles(IO.Path.Combine(Ui.Folder, "Archivio"), "Rossi_*.xml").Single())
+        For Each part As String In {"<NumeroDomanda>201</NumeroDomanda>", "<SordoCivile>S</SordoCivile>", "<StatoCivile>2</StatoCivile>", "<EsclusioneSaMattina>S</EsclusioneSaMattina>", "<NumeroTelefonoMobile>3331234567</NumeroTelefonoMobile>"}
+            Assert.Contains(part, xml)
+        Next
+
+        ' A6: delete 202, every row of it.
+        Ui.Run(Sub() list.txtNumDomanda.Text = "202")
+        Ui.BeginClick(list.btnDel)
+        Assert.Contains("La domanda N° 202 verrà eliminata", Ui.Answer("Yes"))
+        Assert.Contains("La domanda N° 202 è stata eliminata", Ui.Answer())
+        Assert.Equal(0, Count("202"))
+        Assert.Equal(4, Count("201"))
+    End Sub
+
+    <Fact>
+    Public Sub A8_AboutBoxFromTheList()
+        Dim list As FrmAcquisizioneMain = OpenList()
+        Dim h As IAsyncResult = Menu(list.VersioneToolStripMenuItem1)
+        Dim about As FrmAbout = Ui.WaitFor(Of FrmAbout)()
+        Assert.StartsWith("Versione " & GetType(FrmAbout).Assembly.GetName().Version.ToString, Ui.Run(Function() about.LabelVersion.Text))
+        Assert.StartsWith("Informazioni su", Ui.Run(Function() about.Text))
+        Ui.Click(about.OKButton)
+        Ui.Finish(h)
+    End Sub
+
     <Fact>
     Public Sub A3_NewApplicationWithTwoPersonsAddressesAndAssessment()
         Dim list As FrmAcquisizioneMain = OpenList()
@@ -169,11 +307,30 @@ Public Class DomandeTests
         Assert.Equal({"R0", "ROSSI", "MARIO", "M"}, {s.Rows(0)(0), CStr(s.Rows(0)(1)).ToUpper, CStr(s.Rows(0)(2)).ToUpper, s.Rows(0)(3)})
         Assert.Equal({"T0", "F", "VIA MILANO"}, {s.Rows(1)(0), s.Rows(1)(3), s.Rows(1)(5)})
         Dim d As DataTable = Ui.Rows("select Consenso, Nominativo1, Via_Dimora, Denom_Ist_Ricovero, Via_Com, Cognome_Com, CodASLDim from dati_dichiarazione where Num_Domanda = '101'")
-        Assert.Equal({"1", "LUIGI", "VIA DEL MARE", "CLINICA SOLE", "VIALE EUROPA", "NERI", "120106"}, d.Rows(0).ItemArray.Select(Function(x) CStr(x)).ToArray())
+        Assert.Equal({"1", "LUIGI", "VIA DEL MARE", "CLINICA SOLE", "VIALE EUROPA", "NERI", "120106"}, d.Rows(0).ItemArray.Select(Function(o) CStr(o)).ToArray())
         Dim m As DataTable = Ui.Rows("select Accertamento_InvCiv, Accertamento_CiecoCiv, Accertamento_CheckBraille, Accertamento_MailBraille from dati_domanda where Num_Domanda = '101'")
-        Assert.Equal({"S", "S", "S", "braille@example.it"}, m.Rows(0).ItemArray.Select(Function(x) CStr(x)).ToArray())
+        Assert.Equal({"S", "S", "S", "braille@example.it"}, m.Rows(0).ItemArray.Select(Function(o) CStr(o)).ToArray())
         Dim v As DataTable = Ui.Rows("select LU_mattina, LU_pomeriggio, VE_pomeriggio from dati_visita where Num_Domanda = '101'")
-        Assert.Equal({"1", "0", "1"}, v.Rows(0).ItemArray.Select(Function(x) CStr(x)).ToArray())
+        Assert.Equal({"1", "0", "1"}, v.Rows(0).ItemArray.Select(Function(o) CStr(o)).ToArray())
+
+        ' A7 from Fine: the file, then the check program on it.
+        IO.File.Delete(IO.Path.Combine(Ui.Folder, "ControlloFile.log"))
+        Dim h2 As IAsyncResult = Ui.BeginClick(f.btnNext)
+        Assert.Contains("creazione del file", Ui.Answer("Yes"))
+        Assert.Equal("File generato con successo", Ui.Answer())
+        Assert.Contains("controllo del file", Ui.Answer("Yes"))
+        Ui.Finish(h2, 60)
+        Dim xml As String = IO.File.ReadAllText(IO.Directory.GetFiles(IO.Path.Combine(Ui.Folder, "Archivio"), "Rossi_*.xml").Single())
+        For Each part As String In {"<NumeroDomanda>101</NumeroDomanda>", "<CodiceFiscale>" & Rossi & "</CodiceFiscale>", "<Responsabile TipoResponsabile=""T"">",
+                                    "<CodiceFiscale>" & Bianchi & "</CodiceFiscale>", "<Via>VIA MILANO</Via>", "<CodiceAsl>120101</CodiceAsl>",
+                                    "<DescrizioneIstitutoRicovero>CLINICA SOLE</DescrizioneIstitutoRicovero>", "<Via>VIALE EUROPA</Via>",
+                                    "<InvalidoCivile MinoratoPsichico=""N"">S</InvalidoCivile>", "<CiecoCivile>S</CiecoCivile>", "<SordoCivile>N</SordoCivile>",
+                                    "CodiceUnivocoCertificato=""12345678901""", "CodiceUnivocoCertificato=""10987654321""", "<Consenso>N</Consenso>",
+                                    "<Nominativo1>LUIGI</Nominativo1>", "<EsclusioneLuMattina>S</EsclusioneLuMattina>", "<EsclusioneVePomeriggio>S</EsclusioneVePomeriggio>",
+                                    "<EsclusioneSaMattina>N</EsclusioneSaMattina>"}
+            Assert.Contains(part, xml)
+        Next
+        Assert.Contains("ben formato", IO.File.ReadAllText(IO.Path.Combine(Ui.Folder, "ControlloFile.log")))
     End Sub
 
 End Class
