@@ -218,10 +218,9 @@ Public Class DomandeTests
         Ui.Click(a.btnNext)
         Dim f As FrmAccertamento = Ui.WaitFor(Of FrmAccertamento)()
         Assert.Equal({"True", "True", "12345678901", "True"}, Ui.Run(Function() {f.chkInvCiv.Checked.ToString, f.chkCieco.Checked.ToString, f.txtNumCer.Text, f.Lunedi_Mattina.Checked.ToString}))
-        Ui.Run(Sub()
-                   f.chkSordo.Checked = True
-                   f.Sabato_Mattina.Checked = True
-               End Sub)
+        Ui.Begin(Sub() f.chkSordo.Checked = True)
+        Assert.Contains("casella 'Sordo Civile'", Ui.Answer())
+        Ui.Run(Sub() f.Sabato_Mattina.Checked = True)
         Dim h As IAsyncResult = Ui.BeginClick(f.btnSalva)
         Ui.Click(Ui.WaitFor(Of FrmBraille)().btnSalva)
         Assert.Equal("Dati Accertamento correttamente salvati", Ui.Answer())
