@@ -87,12 +87,19 @@ Public Class DomandeTests
     End Sub
 
     ' The applicant (R0) of a new application, saved, then the addresses.
-    Private Shared Function Anagrafica(ByVal list As FrmAcquisizioneMain, ByVal num As String, ByVal cf As String, ByVal cognome As String, ByVal nome As String) As FrmAnagrafica
+    Private Shared Function Anagrafica(ByVal list As FrmAcquisizioneMain, ByVal num As String, ByVal cf As String, ByVal cognome As String, ByVal nome As String, Optional ByVal nato As String = Nothing) As FrmAnagrafica
         Ui.Run(Sub() list.txtNumDomanda.Text = num)
         Ui.Click(list.btnIns)
         Dim a As FrmAnagrafica = Ui.WaitFor(Of FrmAnagrafica)()
         Ui.Run(Sub() a.txtCodfisc.Text = cf)
-        Validate(a.txtCodfisc)
+        If nato Is Nothing Then
+            Validate(a.txtCodfisc)
+        Else
+            ' Born in this century: the two year digits are ambiguous and the date is typed.
+            Ui.Begin(Sub() GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a.txtCodfisc, {New CancelEventArgs()}))
+            Assert.Equal("Codice fiscale ambiguo, controllare la data di nascita.", Ui.Answer())
+            Ui.Run(Sub() a.mskDatNas.Text = nato)
+        End If
         Ui.Run(Sub()
                    a.txtCognome.Text = cognome
                    a.txtNome.Text = nome
@@ -330,6 +337,94 @@ Public Class DomandeTests
             Assert.Contains(part, xml)
         Next
         Assert.Contains("ben formato", IO.File.ReadAllText(IO.Path.Combine(Ui.Folder, "ControlloFile.log")))
+    End Sub
+
+    ' A tax code of MARIO ROSSI born in Rome on the day given.
+    Private Shared Function NatoIl(ByVal d As Date) As String
+        Return Cf("RSSMRA" & d.ToString("yy") & "ABCDEHLMPRST"(d.Month - 1) & d.ToString("dd") & "H501")
+    End Function
+
+    <Fact>
+    Public Sub Art25ComesOnlyFrom17AndAHalfTo18()
+        Dim list As FrmAcquisizioneMain = OpenList()
+        Dim nato As Date = Date.Today.AddYears(-17).AddMonths(-9)
+        Ui.BeginClick(Anagrafica(list, "301", NatoIl(nato), "Rossi", "Mario", nato.ToString("dd/MM/yyyy")).btnNext)
+        Assert.Equal("Codice fiscale ambiguo, controllare la data di nascita.", Ui.Answer())
+        Assert.NotNull(Ui.WaitFor(Of Frm_Art25)())
+        Ui.Run(Sub() Ui.Forms.Frm_Art25.Dispose())
+        list = OpenList(False)
+        nato = Date.Today.AddYears(-10)
+        Ui.BeginClick(Anagrafica(list, "302", NatoIl(nato), "Rossi", "Mario", nato.ToString("dd/MM/yyyy")).btnNext)
+        Assert.Equal("Codice fiscale ambiguo, controllare la data di nascita.", Ui.Answer())
+        Assert.NotNull(Ui.WaitFor(Of FrmAccertamento)())
+        Assert.False(Ui.Run(Function() Application.OpenForms.OfType(Of Frm_Art25)().Any()))
+    End Sub
+
+    <Fact>
+    Public Sub TaxCodeAgainstSurnameAndName()
+        Dim msg As String = ""
+        Assert.True(gLOBALI.ControllaCognomeNome("Rossi", "Mario", Rossi, msg))
+        Assert.True(gLOBALI.ControllaCognomeNome("Rossi", "Gianfranco", Cf("RSSGFR60C15H501"), msg))
+        Assert.True(gLOBALI.ControllaCognomeNome("Fo", "Ugo", Cf("FOXGUO60C15H501"), msg))
+        Assert.False(gLOBALI.ControllaCognomeNome("Bassi", "Mario", Rossi, msg))
+        Assert.Equal("Incongruenza tra il cognome ed il codice fiscale.", msg)
+        Assert.False(gLOBALI.ControllaCognomeNome("Rossi", "Marco", Rossi, msg))
+        Assert.Equal("Incongruenza tra il nome ed il codice fiscale.", msg)
+        Assert.False(gLOBALI.ControllaCognomeNome("", "Mario", Rossi, msg))
+        Assert.Equal("Dati incompleti.", msg)
+    End Sub
+
+    <Fact>
+    Public Sub BirthDataFromTheTaxCode()
+        Ui.Run(Sub()
+                   Forms.FrmMenu.ReadINI()
+                   gLOBALI.CheckConnessione()
+               End Sub)
+        Dim d As DatiNascita = Ui.Run(Function() CodiceFiscaleUtil.getDatiNascita(Bianchi))
+        Assert.Equal({"20/07/1965", "ROMA", "RM"}, {d.Data.ToString("dd/MM/yyyy"), d.Comune, d.Provincia})
+        Assert.Equal("POMEZIA", Ui.Run(Function() CodiceFiscaleUtil.getDatiNascita(Verdi).Comune))
+        Ui.Begin(Sub() CodiceFiscaleUtil.getDatiNascita(Rossi.Substring(0, 15) & If(Rossi.EndsWith("A"), "B", "A")))
+        Assert.Equal("Codice Fiscale non valido", Ui.Answer())
+    End Sub
+
+    <Fact>
+    Public Sub CheckFormsRefuseAMistakeAndWriteNothing()
+        Dim list As FrmAcquisizioneMain = OpenList()
+        Ui.Run(Sub() list.txtNumDomanda.Text = "401")
+        Ui.Click(list.btnIns)
+        Dim a As FrmAnagrafica = Ui.WaitFor(Of FrmAnagrafica)()
+        Ui.Run(Sub() a.txtCodfisc.Text = Rossi)
+        Validate(a.txtCodfisc)
+        Ui.Run(Sub()
+                   a.txtCognome.Text = "Rossi"
+                   a.txtNome.Text = "Mario"
+                   a.cboCittadinanza.SelectedValue = 0
+               End Sub)
+        Ui.BeginClick(a.btnSalva)
+        Assert.Equal("E' necessario indicare un tipo cittadinanza valido.", Ui.Answer())
+        Assert.Equal(0, Count("401"))
+        Ui.Run(Sub() a.Dispose())
+
+        Ui.Click(Anagrafica(OpenList(False), "402", Rossi, "Rossi", "Mario").btnNext)
+        Dim f As FrmAccertamento = Ui.WaitFor(Of FrmAccertamento)()
+        Ui.Run(Sub()
+                   f.rdbRic.Checked = True
+                   f.chkInvCiv.Checked = True
+               End Sub)
+        Ui.BeginClick(f.btnSalva)
+        Assert.Equal("E' necessario selezionare la sede di gestione.", Ui.Answer())
+        Assert.True(Ui.Rows("select Cod_Sede_INPS from dati_domanda where Num_Domanda = '402'").Rows(0).IsNull(0))
+    End Sub
+
+    <Fact>
+    Public Sub GetValueEmptiesToNullTrimsAndCapsDates()
+        Assert.Equal(DBNull.Value, ModQuery.getValue(Nothing))
+        Assert.Equal(DBNull.Value, ModQuery.getValue("   "))
+        Assert.Equal("X", ModQuery.getValue("   ", "X"))
+        Assert.Equal("ABC", ModQuery.getValue(" ABC "))
+        Assert.Equal(DBNull.Value, ModQuery.getValue(New Date()))
+        Assert.Equal(New Date(2049, 12, 31, 23, 59, 0), ModQuery.getValue(New Date(2050, 3, 15)))
+        Assert.Equal(0, ModQuery.getValue(0))
     End Sub
 
 End Class

@@ -34,7 +34,7 @@ Public Class MenuTests
                 window = Tool("xdotool", "search --onlyvisible --name """ & title & """").Trim()
             End While
             Assert.NotEqual("", window)
-            check(p, window.Split(ControlChars.Lf)(0))
+            check(p, window.Split(ControlChars.Lf).Last())
         Finally
             If Not p.HasExited Then p.Kill()
         End Try

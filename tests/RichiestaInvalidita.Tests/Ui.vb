@@ -38,15 +38,17 @@ Friend Module Ui
         End Get
     End Property
 
-    ' Runs the action on the UI thread and waits for it.
+    ' Runs the action on the UI thread and waits for it; a message box left unanswered makes it
+    ' fail after a minute instead of holding the run.
     Public Sub Run(ByVal action As Action)
-        Start()
-        pump.Invoke(action)
+        Finish(Begin(action), 60)
     End Sub
 
     Public Function Run(Of T)(ByVal f As Func(Of T)) As T
         Start()
-        Return CType(pump.Invoke(f), T)
+        Dim started As IAsyncResult = pump.BeginInvoke(f)
+        If Not started.AsyncWaitHandle.WaitOne(60000) Then Throw New TimeoutException("The UI action did not end.")
+        Return CType(pump.EndInvoke(started), T)
     End Function
 
     ' Starts the action on the UI thread without waiting: for actions that open a modal window.
