@@ -25,7 +25,7 @@ Public Class DomandeTests
         Return first15 & ChrW(65 + sum Mod 26)
     End Function
 
-    Private Shared ReadOnly Rossi As String = Cf("RSSMRA60C15H501")
+    Friend Shared ReadOnly Rossi As String = Cf("RSSMRA60C15H501")
     Private Shared ReadOnly Bianchi As String = Cf("BNCNNA65L60H501")
     Private Shared ReadOnly Verdi As String = Cf("VRDLCU75E10G811")
 
@@ -39,7 +39,7 @@ Public Class DomandeTests
     End Function
 
     ' Nuova domanda from the menu: the first time the patronato and office are set in FrmPatronato.
-    Private Shared Function OpenList(Optional ByVal first As Boolean = True) As FrmAcquisizioneMain
+    Friend Shared Function OpenList(Optional ByVal first As Boolean = True) As FrmAcquisizioneMain
         Dim h As IAsyncResult = Ui.BeginClick(Ui.Run(Function() Forms.FrmMenu.btnNewDomanda))
         If first Then
             Assert.Contains("impostare i dati dell'ufficio del Patronato", Ui.Answer())
@@ -87,7 +87,7 @@ Public Class DomandeTests
     End Sub
 
     ' The applicant (R0) of a new application, saved, then the addresses.
-    Private Shared Function Anagrafica(ByVal list As FrmAcquisizioneMain, ByVal num As String, ByVal cf As String, ByVal cognome As String, ByVal nome As String, Optional ByVal nato As String = Nothing) As FrmAnagrafica
+    Friend Shared Function Anagrafica(ByVal list As FrmAcquisizioneMain, ByVal num As String, ByVal cf As String, ByVal cognome As String, ByVal nome As String, Optional ByVal nato As String = Nothing) As FrmAnagrafica
         Ui.Run(Sub() list.txtNumDomanda.Text = num)
         Ui.Click(list.btnIns)
         Dim a As FrmAnagrafica = Ui.WaitFor(Of FrmAnagrafica)()

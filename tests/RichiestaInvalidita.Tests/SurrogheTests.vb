@@ -39,21 +39,10 @@ Public Class SurrogheTests
         Return t.Rows(0)
     End Function
 
-    ' A saved application with an adult applicant, open on FrmAccertamento with civil
-    ' invalidity, office, certificate and the answer Si, saved.
+    ' A new application from FrmMenu's Nuova domanda, its adult applicant saved, open on
+    ' FrmAccertamento with civil invalidity, office, certificate and the answer Si, saved.
     Private Shared Function Accertamento(ByVal num As String) As FrmAccertamento
-        Ui.Run(Sub()
-                   Forms.FrmMenu.ReadINI()
-                   CheckConnessione()
-                   Glob_AnnoCorrente = CStr(Date.Today.Year)
-                   Glob_CodicePatronato = "001"
-                   Glob_CodiceUfficio = "01"
-                   Glob_NumeroDomanda = num
-                   ModalitaFlusso = 0
-                   INSERISCIDomanda(Glob_AnnoCorrente, "001", "01", num, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, "ROSSI", "RSSMRA70A01H501U", Date.Today.ToString("dd/MM/yyyy"))
-                   INSERISCISoggetto(Glob_AnnoCorrente, "001", "01", num, 1, "RSSMRA70A01H501U", "R0", "ROSSI", "MARIO", "01/01/1970", "", "M", "RM", "H501", "RM", "VIA ROMA", "1", "00185", "1", Date.Today.ToString("dd/MM/yyyy"))
-                   Forms.FrmAccertamento.Show()
-               End Sub)
+        Ui.Click(DomandeTests.Anagrafica(DomandeTests.OpenList(), num, DomandeTests.Rossi, "Rossi", "Mario").btnNext)
         Dim f As FrmAccertamento = Ui.WaitFor(Of FrmAccertamento)()
         Ui.Run(Sub()
                    f.rdbRic.Checked = True
