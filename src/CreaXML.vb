@@ -1579,6 +1579,8 @@ Public Module CreaXML
                 ' read. Cert_Soggetto and Cert_Medico below are read the same way.
                 codFiscMedico = reader(1).ToString
                 CodFiscPaziente = reader(2).ToString
+                ' The certificate's own type, as its screen reads it, chooses tipoCertif below.
+                If Not IsDBNull(reader("IsIntrasportabilita")) Then Glob_Intrasportabilità = CBool(reader("IsIntrasportabilita"))
 
                 ' rimuove i vincoli di chiave primaria sulle tabelle del dataset
                 dataSet1.EnforceConstraints = False

@@ -289,7 +289,7 @@ Public Class FrmAcquisizioneMain
                 Next
             End If
 
-            If gLOBALI.Parametri IsNot Nothing AndAlso UBound(gLOBALI.Parametri) > 1 Then
+            If gLOBALI.Parametri IsNot Nothing AndAlso UBound(gLOBALI.Parametri) >= 1 Then
                 If gLOBALI.Parametri(1) <> Nothing AndAlso gLOBALI.Parametri(1).ToString.Trim <> "" Then
                     str_Uffici = str_Uffici & "?"
                     lstUffici.Add(gLOBALI.Parametri(1))
@@ -592,6 +592,6 @@ Public Class FrmAcquisizioneMain
         gLOBALI.Glob_CodiceUfficio = txtUfficio.Text
         gLOBALI.ModalitaFlusso = 0
         FrmAnagrafica.Show()
-        Me.Close()
+        Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
     End Sub
 End Class

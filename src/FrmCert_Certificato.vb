@@ -613,6 +613,7 @@ Public Class FrmCert_Certificato
                     chkControindicazioni.Visible = False
                     RichTextBox4.Visible = False
                     RichTextBox7.Visible = False
+                    gbxCertifica.Height = 133
 
                 End If
 

@@ -73,14 +73,16 @@ Public Class FrmConfig
     Private Sub btnSalva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalva.Click
         ' The key spellings and the "=" must match the fixed offsets in ReadINI. The certificate keys,
         ' which this form does not show, are kept as they are.
-        Dim altre = File.ReadAllLines(Windows.Forms.Application.StartupPath + "\InvCivConfig.ini").Where(Function(r) r.StartsWith("[ArchivioCert]") Or r.StartsWith("[Patronato]")).ToList
+        Dim altre As String() = File.ReadAllLines(Windows.Forms.Application.StartupPath + "\InvCivConfig.ini")
         Dim objWriter As New StreamWriter(Windows.Forms.Application.StartupPath + "\InvCivConfig.ini")
         objWriter.WriteLine("[ArchivioFile]=" & txtDomande.Text.Trim)
         objWriter.WriteLine("[ControlloFile]=" & txtContrStampa.Text.Trim)
         objWriter.WriteLine("[Riallineamento]=" & txtRiallinea.Text.Trim)
         objWriter.WriteLine("[MdbDomande]=" & txtDBDomande.Text.Trim)
         objWriter.WriteLine("[MdbDecodifica]=" & txtDBdecod.Text.Trim)
-        altre.ForEach(AddressOf objWriter.WriteLine)
+        For Each riga As String In altre
+            If riga.StartsWith("[ArchivioCert]") Or riga.StartsWith("[Patronato]") Then objWriter.WriteLine(riga)
+        Next
         objWriter.Close()
         ' The shared settings are updated only after the file is written.
         path_ArchivioFile = txtDomande.Text.Trim

@@ -341,7 +341,9 @@ Public Class FrmQuadroA
             CheckIncidente_A.Close()
 
             If IdAssicurazione <> 0 Then
-                Dim DR As OleDbDataReader = New OleDbCommand("select * from Assicurazione where IDAssicurazione = " & IdAssicurazione, Cn_Domande).ExecuteReader
+                Dim cmdAss As New OleDbCommand("select * from Assicurazione where IDAssicurazione = ?", Cn_Domande)
+                cmdAss.Parameters.AddWithValue("?", IdAssicurazione)
+                Dim DR As OleDbDataReader = cmdAss.ExecuteReader
                 If DR.Read AndAlso DR.HasRows Then
                     TxtCompagnia.Text = DR("Compagnia").ToString
                     TxtAgenzia.Text = DR("Agenzia").ToString

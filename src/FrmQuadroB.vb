@@ -208,9 +208,9 @@ Public Class FrmQuadroB
                 If Not IsDBNull(ReadInc("MaxId")) Then
                     IdSoggettoSurrogaL = ReadInc("MaxId") + 1
                 End If
-                If IdSoggettoSurrogaL = "0" Then
-                    IdSoggettoSurrogaL = "1"
-                End If
+            End If
+            If IdSoggettoSurrogaL = "0" Then
+                IdSoggettoSurrogaL = "1"
             End If
             ReadInc.Close()
 

@@ -46,7 +46,7 @@ Public Class FrmText
 
     Private Sub btnAnnulla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnulla.Click
         ' Closes without copying back, so edits are discarded.
-        Me.Dispose()
+        Me.Close() : Me.Dispose()
     End Sub
 
     Private Sub btnSalva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalva.Click
@@ -63,6 +63,6 @@ Public Class FrmText
             Case "TER"
                 FrmCert_Certificato.txtTerapia.Text = txtTesto.Text.Trim
         End Select
-        Me.Dispose()
+        Me.Close() : Me.Dispose()
     End Sub
 End Class

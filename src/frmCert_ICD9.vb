@@ -246,9 +246,9 @@ Public Class FrmCert_ICD9
             Case 6 : FrmCert_Certificato.txtCodicePatologiaPsichiatrica.Text = idCodice
         End Select
 
-        ' Disposing closes the dialog after the chosen code has been written into
+        ' Closing ends the dialog after the chosen code has been written into
         ' FrmCert_Certificato.
-        Me.Dispose()
+        Me.Close() : Me.Dispose()
 
     End Sub
 
@@ -306,7 +306,7 @@ Public Class FrmCert_ICD9
     End Sub
 
     Private Sub btnAnnulla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnulla.Click
-        Me.Dispose()
+        Me.Close() : Me.Dispose()
     End Sub
 
     ''' <summary>

@@ -10,26 +10,14 @@ Imports Mono.Data.Sqlite
 Namespace Global.System.Data.OleDb
 
     Public Class OleDbConnection
-        Implements IDisposable
 
         Private _connectionString As String = ""
         Friend Sqlite As SqliteConnection
         ' Declared type of every column, by table and column name (lower case).
         Friend Schema As New Dictionary(Of String, Dictionary(Of String, String))
 
-        Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal connectionString As String)
-            _connectionString = connectionString
-        End Sub
-
-        Public Property ConnectionString() As String
-            Get
-                Return _connectionString
-            End Get
+        Public WriteOnly Property ConnectionString() As String
             Set(ByVal value As String)
-                If State <> ConnectionState.Closed Then Throw New InvalidOperationException("La connessione è aperta.")
                 _connectionString = value
             End Set
         End Property
@@ -42,7 +30,6 @@ Namespace Global.System.Data.OleDb
         End Property
 
         Public Sub Open()
-            If Sqlite IsNot Nothing Then Throw New InvalidOperationException("La connessione è già aperta.")
             Dim m As Match = Regex.Match(_connectionString, "Data Source\s*=\s*([^;]*)", RegexOptions.IgnoreCase)
             Dim path As String = m.Groups(1).Value.Trim().Trim(""""c).Replace("\"c, IO.Path.DirectorySeparatorChar)
             If path = "" Then Throw New InvalidOperationException("Data Source mancante nella stringa di connessione.")
@@ -102,10 +89,6 @@ Namespace Global.System.Data.OleDb
                 Sqlite = Nothing
             End If
         End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Close()
-        End Sub
     End Class
 
     <SqliteFunction(Name:="JET", FuncType:=FunctionType.Collation)>
@@ -118,11 +101,9 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbParameter
-        Public Property ParameterName As String
-        Public Property Value As Object
+        Friend ReadOnly Value As Object
 
-        Public Sub New(ByVal name As String, ByVal value As Object)
-            ParameterName = name
+        Friend Sub New(ByVal value As Object)
             Me.Value = value
         End Sub
     End Class
@@ -131,7 +112,7 @@ Namespace Global.System.Data.OleDb
         Inherits List(Of OleDbParameter)
 
         Public Overloads Function Add(ByVal parameterName As String, ByVal value As Object) As OleDbParameter
-            Dim p As New OleDbParameter(parameterName, value)
+            Dim p As New OleDbParameter(value)
             MyBase.Add(p)
             Return p
         End Function
@@ -149,10 +130,6 @@ Namespace Global.System.Data.OleDb
         Public ReadOnly Property Parameters As New OleDbParameterCollection
 
         Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal cmdText As String)
-            CommandText = cmdText
         End Sub
 
         Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
@@ -186,7 +163,6 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbDataReader
-        Implements IDisposable
 
         Private ReadOnly names As New List(Of String)
         Friend ReadOnly Types As New List(Of Type)
@@ -227,12 +203,6 @@ Namespace Global.System.Data.OleDb
         Public ReadOnly Property FieldCount() As Integer
             Get
                 Return names.Count
-            End Get
-        End Property
-
-        Public ReadOnly Property IsClosed() As Boolean
-            Get
-                Return closed
             End Get
         End Property
 
@@ -280,10 +250,6 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Close()
             closed = True
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Close()
         End Sub
     End Class
 

@@ -75,6 +75,7 @@ Public Class CertificatiTests
         Ui.Run(Sub() t.txtTesto.Text = nuovo)
         Ui.Click(If(salva, t.btnSalva, t.btnAnnulla))
         Ui.Finish(h)
+        Riprende(box.FindForm())
         Return prima
     End Function
 
@@ -89,6 +90,12 @@ Public Class CertificatiTests
                End Sub)
         Ui.Click(d.btnSalva)
         Ui.Finish(h)
+        Riprende(button.FindForm())
+    End Sub
+
+    ' After a dialog the certificate screen takes input again.
+    Private Shared Sub Riprende(ByVal f As Form)
+        Assert.True(Ui.Run(Function() f.Enabled), f.Name & " stayed disabled after the dialog.")
     End Sub
 
     Private Shared Function Xml() As Xml.XmlDocument
@@ -145,7 +152,7 @@ Public Class CertificatiTests
     Public Sub C3_NewIntroductoryCertificateIsSavedWithItsFile()
         Dim l As FrmCert_AcquisizioneMain = Lista()
         Dim c As FrmCert_Certificato = Avanti(Anagrafica(Of FrmCert_Anagrafica)(l.btnNuovo, PazienteCF, "ROSSI", "MARIO"))
-        Assert.True(Ui.Run(Function() c.gbxICD9.Visible AndAlso c.txtAnamnesi.Visible AndAlso Not c.gbxGiustificativo.Visible))
+        Assert.True(Ui.Run(Function() c.gbxICD9.Visible AndAlso c.txtAnamnesi.Visible AndAlso Not c.gbxGiustificativo.Visible AndAlso c.lnkElencoANFFAS.Bottom <= c.gbxCertifica.Height))
         DatiMinimi(c)
         Icd9Progressivo(c.btnICD9_1)
         Dim codice As String = Ui.Run(Function() c.txtICD9_1.Text)
@@ -180,6 +187,8 @@ Public Class CertificatiTests
         Dim l As FrmCert_AcquisizioneMain = Lista()
         Dim c As FrmCert_Certificato = Avanti(Anagrafica(Of FrmCert_Anagrafica_Med)(l.btnNuovo_Int, PazienteCF, "ROSSI", "MARIO"))
         Assert.True(Ui.Run(Function() c.gbxGiustificativo.Visible AndAlso c.PanelAssistenza.Visible AndAlso Not c.gbxICD9.Visible AndAlso Not c.txtAnamnesi.Visible))
+        ' Only the accompaniment panels show in the group: the ANFFAS answers lie below its edge.
+        Assert.True(Ui.Run(Function() c.PanelAssistenza.Bottom <= c.gbxCertifica.Height AndAlso c.rbAnffasSI.Top >= c.gbxCertifica.Height AndAlso c.lnkElencoANFFAS.Top >= c.gbxCertifica.Height))
         Ui.Click(c.btnPrev)
         c = Avanti(Ui.WaitFor(Of FrmCert_Anagrafica_Med)())
         DatiMinimi(c, False)
@@ -247,6 +256,7 @@ Public Class CertificatiTests
         Ui.Click(d.btnSalva)
         Ui.Finish(h)
         Assert.Equal("0030", Ui.Run(Function() c.txtICD9_2.Text))
+        Riprende(c)
 
         Ui.Run(Sub() c.CheckBox1.Checked = True)
         Icd9Progressivo(c.btnCodicePatologiaPsichiatrica)
@@ -299,6 +309,9 @@ Public Class CertificatiTests
         Dim c As FrmCert_Certificato = Avanti(Ui.WaitFor(Of FrmCert_Anagrafica)())
         DatiMinimi(c)
         Fine(c, False)
+        ' The other "Nuovo" button, left at once, does not change this certificate's type.
+        Ui.Click(l.btnNuovo_Int)
+        Ui.Click(Ui.WaitFor(Of FrmCert_Anagrafica)().btnAnnulla)
         Seleziona(l, 0)
         h = Ui.Begin(Sub() l.GeneraXMLToolStripMenuItem.PerformClick())
         Assert.Equal("File creato correttamente.", Ui.Answer())
@@ -306,18 +319,8 @@ Public Class CertificatiTests
         Dim x As Xml.XmlDocument = Xml()
         Assert.Equal("MARIO", x.SelectSingleNode("InvCiv2010/Anagrafica/NomePaziente").InnerText)
         Assert.Equal("4", x.SelectSingleNode("InvCiv2010/Provenienza/CodiceOperatore").InnerText)
-    End Sub
-
-    <Fact>
-    Public Sub ConfigSaveKeepsTheCertificateKeys()
-        Dim f As FrmConfig = Ui.Run(Function() Forms.FrmConfig)
-        Ui.Run(Sub() f.Show())
-        Dim h As IAsyncResult = Ui.BeginClick(f.btnSalva)
-        Assert.Equal("Dati salvati con successo.", Ui.Answer())
-        Ui.Finish(h)
-        Dim ini As String = IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "InvCivConfig.ini"))
-        Assert.Contains("[ArchivioCert]=ArchivioCert", ini)
-        Assert.Contains("[Patronato]=4", ini)
+        Assert.Equal("0", x.SelectSingleNode("InvCiv2010/CertificatoMedico/tipoCertif").InnerText)
+        Assert.Equal("false", x.SelectSingleNode("InvCiv2010/CertificatoMedico/IllecitoTerzi").InnerText)
     End Sub
 
     <Fact>

@@ -162,7 +162,7 @@ Public Class DomandeTests
     End Sub
 
     Private Shared Function Count(ByVal num As String) As Integer
-        Return {"dati_domanda where Num_Domanda", "dati_dichiarazione where Num_Domanda", "dati_visita where Num_Domanda", "dati_soggetto where Num_Pratica"}.Sum(Function(t) Ui.Rows("select * from " & t & " = '" & num & "'").Rows.Count)
+        Return {"dati_domanda where Num_Domanda", "dati_dichiarazione where Num_Domanda", "dati_visita where Num_Domanda", "dati_soggetto where Num_Pratica"}.Sum(Function(t) Ui.Rows("select * from " & t & " = ?", num).Rows.Count)
     End Function
 
     <Fact>
@@ -176,18 +176,27 @@ Public Class DomandeTests
         Ui.Run(Sub() p.txtufficio.Text = "UFF2")
         Ui.Click(p.txtsalva)
         Ui.Finish(h)
-        Assert.Equal(2, Ui.Rows("select * from dati_patronato where cod_patronato = '001'").Rows.Count)
+        Assert.Equal(2, Ui.Rows("select * from dati_patronato where cod_patronato = ?", "001").Rows.Count)
         Assert.Equal("UFF2", Ui.Run(Function() list.txtUfficio.Text))
     End Sub
 
-    <Fact>
-    Public Sub A2_A4_A5_A6_A7_SearchModifyViewDeleteAndTheListsFile()
+    ' The first application, 201 of Rossi (and with the second, 202 of Verdi); returns the list.
+    Private Shared Function Domande(ByVal ParamArray numeri As String()) As FrmAcquisizioneMain
         Dim list As FrmAcquisizioneMain = OpenList()
-        Nuova(list, "201", Rossi, "Rossi", "Mario")
-        list = OpenList(False)
-        Nuova(list, "202", Verdi, "Verdi", "Luca")
-        list = OpenList(False)
-        ' A2: by number range, by acquisition date, by surname.
+        For Each num As String In numeri
+            If num = "201" Then Nuova(list, num, Rossi, "Rossi", "Mario") Else Nuova(list, num, Verdi, "Verdi", "Luca")
+            list = OpenList(False)
+        Next
+        Return list
+    End Function
+
+    Private Shared Function Valore(ByVal sql As String, ByVal ParamArray values As Object()) As String
+        Return CStr(Ui.Rows(sql, values).Rows(0)(0))
+    End Function
+
+    <Fact>
+    Public Sub A2_SearchByNumberDateAndSurname()
+        Dim list As FrmAcquisizioneMain = Domande("201", "202")
         Dim found = Function(setup As Action) As String()
                         Ui.Run(Sub()
                                    list.chknumero.Checked = False : list.chkdata.Checked = False : list.chkcognome.Checked = False
@@ -208,12 +217,17 @@ Public Class DomandeTests
         Assert.Equal({"201 Rossi"}, found(Sub()
                                               list.chkcognome.Checked = True : list.txtcognome.Text = "oss"
                                           End Sub))
+    End Sub
 
-        ' A4: modify 201 from the grid's menu: contacts and civil status, then the assessment.
+    <Fact>
+    Public Sub A4_ModifyByDoubleClickOnTheGrid()
+        Dim list As FrmAcquisizioneMain = Domande("201")
+        Ui.Click(list.btnCerca)
         Ui.Run(Sub() list.dgwDomande.Rows(0).Selected = True)
-        Ui.Finish(Menu(list.mnuModifica))
+        Ui.Run(Sub() GetType(DataGridView).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(list.dgwDomande, {EventArgs.Empty}))
         Dim a As FrmAnagrafica = Ui.WaitFor(Of FrmAnagrafica)()
-        Assert.Equal({"Rossi", "15/03/1960", "061234567", "True", "LUIGI"}, Ui.Run(Function() {a.txtCognome.Text, a.mskDatNas.Text, a.txtTelefono.Text, a.chkConsenso.Checked.ToString, a.txtNominativo1.Text}))
+        Assert.True(Ui.Run(Function() list.IsDisposed))
+        Assert.Equal({"Rossi", "15/03/1960", "061234567", "True", "LUIGI", "True"}, Ui.Run(Function() {a.txtCognome.Text, a.mskDatNas.Text, a.txtTelefono.Text, a.chkConsenso.Checked.ToString, a.txtNominativo1.Text, a.btnSalva.Visible.ToString}))
         Ui.Run(Sub()
                    a.txtSecCognome.Text = "Neri"
                    a.rdbconiugato.Checked = True
@@ -232,45 +246,50 @@ Public Class DomandeTests
         Ui.Click(Ui.WaitFor(Of FrmBraille)().btnSalva)
         Assert.Equal("Dati Accertamento correttamente salvati", Ui.Answer())
         Ui.Finish(h)
-        Ui.BeginClick(f.btnNext)
-        Ui.Answer("No")
-        Ui.Answer()
-        Assert.Equal({"Neri", "2", "3331234567"}, {CStr(Ui.Rows("select Secondo_Cognome from dati_soggetto where Num_Pratica = '201'").Rows(0)(0)),
-                                                   CStr(Ui.Rows("select Stato_Civile from dati_soggetto where Num_Pratica = '201'").Rows(0)(0)),
-                                                   CStr(Ui.Rows("select Num_Tel_Cell from dati_dichiarazione where Num_Domanda = '201'").Rows(0)(0))})
-        Assert.Equal({"S", "1"}, {CStr(Ui.Rows("select Accertamento_SordoCiv from dati_domanda where Num_Domanda = '201'").Rows(0)(0)), CStr(Ui.Rows("select SA_mattina from dati_visita where Num_Domanda = '201'").Rows(0)(0))})
+        Assert.Equal({"Neri", "2", "3331234567", "S", "1"}, {Valore("select Secondo_Cognome from dati_soggetto where Num_Pratica = ?", "201"),
+                                                             Valore("select Stato_Civile from dati_soggetto where Num_Pratica = ?", "201"),
+                                                             Valore("select Num_Tel_Cell from dati_dichiarazione where Num_Domanda = ?", "201"),
+                                                             Valore("select Accertamento_SordoCiv from dati_domanda where Num_Domanda = ?", "201"),
+                                                             Valore("select SA_mattina from dati_visita where Num_Domanda = ?", "201")})
+    End Sub
 
-        ' A5: view 202 read-only: nothing can be saved, Fine writes no file.
-        list = OpenList(False)
+    <Fact>
+    Public Sub A5_ViewReadOnlySavesNothing()
+        Dim list As FrmAcquisizioneMain = Domande("202")
         Ui.Run(Sub() list.txtNumDomanda.Text = "202")
         Ui.Click(list.btnVis)
-        a = Ui.WaitFor(Of FrmAnagrafica)()
+        Dim a As FrmAnagrafica = Ui.WaitFor(Of FrmAnagrafica)()
         Assert.Equal({"Verdi", "False", "False"}, Ui.Run(Function() {a.txtCognome.Text, a.btnSalva.Visible.ToString, a.gbxAnagrafica.Enabled.ToString}))
         Ui.Click(a.btnNext)
-        f = Ui.WaitFor(Of FrmAccertamento)()
+        Dim f As FrmAccertamento = Ui.WaitFor(Of FrmAccertamento)()
         Assert.Equal({"True", "False"}, Ui.Run(Function() {f.chkInvCiv.Checked.ToString, (f.btnSalva.Enabled And f.btnSalva.Visible).ToString}))
         Ui.Click(f.btnNext)
         Assert.Empty(IO.Directory.GetFiles(IO.Path.Combine(Ui.Folder, "Archivio")))
+    End Sub
 
-        ' A7 from the list: the file of 201 holds the modified data; no check program.
-        list = OpenList(False)
-        Ui.Run(Sub() list.txtFile.Text = "201")
-        Ui.BeginClick(list.btnOkFile)
-        Assert.Equal("File generato con successo", Ui.Answer())
-        Assert.Contains("controllo del file", Ui.Answer("No"))
-        Assert.Equal("Sessione terminata con successo.", Ui.Answer())
-        Dim xml As String = IO.File.ReadAllText(IO.Directory.GetFiles(IO.Path.Combine(Ui.Folder, "Archivio"), "Rossi_*.xml").Single())
-        For Each part As String In {"<NumeroDomanda>201</NumeroDomanda>", "<SordoCivile>S</SordoCivile>", "<StatoCivile>2</StatoCivile>", "<EsclusioneSaMattina>S</EsclusioneSaMattina>", "<NumeroTelefonoMobile>3331234567</NumeroTelefonoMobile>"}
-            Assert.Contains(part, xml)
-        Next
-
-        ' A6: delete 202, every row of it.
+    <Fact>
+    Public Sub A6_DeleteRemovesEveryRowOfThatApplicationOnly()
+        Dim list As FrmAcquisizioneMain = Domande("201", "202")
         Ui.Run(Sub() list.txtNumDomanda.Text = "202")
         Ui.BeginClick(list.btnDel)
         Assert.Contains("La domanda N° 202 verrà eliminata", Ui.Answer("Yes"))
         Assert.Contains("La domanda N° 202 è stata eliminata", Ui.Answer())
         Assert.Equal(0, Count("202"))
         Assert.Equal(4, Count("201"))
+    End Sub
+
+    <Fact>
+    Public Sub A7_ListButtonWritesTheApplicationFile()
+        Dim list As FrmAcquisizioneMain = Domande("201")
+        Ui.Run(Sub() list.txtFile.Text = "201")
+        Ui.BeginClick(list.btnOkFile)
+        Assert.Equal("File generato con successo", Ui.Answer())
+        Assert.Contains("controllo del file", Ui.Answer("No"))
+        Assert.Equal("Sessione terminata con successo.", Ui.Answer())
+        Dim xml As String = IO.File.ReadAllText(IO.Directory.GetFiles(IO.Path.Combine(Ui.Folder, "Archivio"), "Rossi_*.xml").Single())
+        For Each part As String In {"<NumeroDomanda>201</NumeroDomanda>", "<CodiceFiscale>" & Rossi & "</CodiceFiscale>", "<CiecoCivile>S</CiecoCivile>", "<EsclusioneLuMattina>S</EsclusioneLuMattina>"}
+            Assert.Contains(part, xml)
+        Next
     End Sub
 
     <Fact>
@@ -308,15 +327,15 @@ Public Class DomandeTests
         Assert.Equal("R0", Ui.Run(Function() CStr(a.cboTipSog.SelectedValue)))
         Dim f As FrmAccertamento = Accertamento(a)
 
-        Dim s As DataTable = Ui.Rows("select Tipologia_soggetto, Cognome, Nome, Sesso, Data_Nascita, Via, CAP, CodAslRes from dati_soggetto where Num_Pratica = '101' order by Tipologia_soggetto")
+        Dim s As DataTable = Ui.Rows("select Tipologia_soggetto, Cognome, Nome, Sesso, Data_Nascita, Via, CAP, CodAslRes from dati_soggetto where Num_Pratica = ? order by Tipologia_soggetto", "101")
         Assert.Equal(2, s.Rows.Count)
         Assert.Equal({"R0", "ROSSI", "MARIO", "M"}, {s.Rows(0)(0), CStr(s.Rows(0)(1)).ToUpper, CStr(s.Rows(0)(2)).ToUpper, s.Rows(0)(3)})
         Assert.Equal({"T0", "F", "VIA MILANO"}, {s.Rows(1)(0), s.Rows(1)(3), s.Rows(1)(5)})
-        Dim d As DataTable = Ui.Rows("select Consenso, Nominativo1, Via_Dimora, Denom_Ist_Ricovero, Via_Com, Cognome_Com, CodASLDim from dati_dichiarazione where Num_Domanda = '101'")
+        Dim d As DataTable = Ui.Rows("select Consenso, Nominativo1, Via_Dimora, Denom_Ist_Ricovero, Via_Com, Cognome_Com, CodASLDim from dati_dichiarazione where Num_Domanda = ?", "101")
         Assert.Equal({"1", "LUIGI", "VIA DEL MARE", "CLINICA SOLE", "VIALE EUROPA", "NERI", "120106"}, d.Rows(0).ItemArray.Select(Function(o) CStr(o)).ToArray())
-        Dim m As DataTable = Ui.Rows("select Accertamento_InvCiv, Accertamento_CiecoCiv, Accertamento_CheckBraille, Accertamento_MailBraille from dati_domanda where Num_Domanda = '101'")
+        Dim m As DataTable = Ui.Rows("select Accertamento_InvCiv, Accertamento_CiecoCiv, Accertamento_CheckBraille, Accertamento_MailBraille from dati_domanda where Num_Domanda = ?", "101")
         Assert.Equal({"S", "S", "S", "braille@example.it"}, m.Rows(0).ItemArray.Select(Function(o) CStr(o)).ToArray())
-        Dim v As DataTable = Ui.Rows("select LU_mattina, LU_pomeriggio, VE_pomeriggio from dati_visita where Num_Domanda = '101'")
+        Dim v As DataTable = Ui.Rows("select LU_mattina, LU_pomeriggio, VE_pomeriggio from dati_visita where Num_Domanda = ?", "101")
         Assert.Equal({"1", "0", "1"}, v.Rows(0).ItemArray.Select(Function(o) CStr(o)).ToArray())
 
         ' A7 from Fine: the file, then the check program on it.
@@ -413,7 +432,7 @@ Public Class DomandeTests
                End Sub)
         Ui.BeginClick(f.btnSalva)
         Assert.Equal("E' necessario selezionare la sede di gestione.", Ui.Answer())
-        Assert.True(Ui.Rows("select Cod_Sede_INPS from dati_domanda where Num_Domanda = '402'").Rows(0).IsNull(0))
+        Assert.True(Ui.Rows("select Cod_Sede_INPS from dati_domanda where Num_Domanda = ?", "402").Rows(0).IsNull(0))
     End Sub
 
     <Fact>

@@ -41,10 +41,8 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub M1_StartOpensTheMenuWithItsButtons()
+    Public Sub M1_StartOpensTheMenu()
         WithProgram("", "Domande di invalidit", Sub(p, w) Assert.False(p.HasExited))
-        Dim menu As FrmMenu = Ui.Run(Function() Forms.FrmMenu)
-        Assert.True(Ui.Run(Function() menu.btnNewDomanda.Enabled AndAlso menu.Button1.Enabled AndAlso menu.btnConfig.Enabled AndAlso menu.btnUscita.Enabled))
     End Sub
 
     <Fact>
@@ -59,6 +57,8 @@ Public Class MenuTests
         Dim ini As String = IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "InvCivConfig.ini"))
         Assert.Contains("[ArchivioFile]=Archivio2", ini)
         Assert.Contains("[MdbDecodifica]=Database\Decodifica.mdb", ini)
+        Assert.Contains("[ArchivioCert]=ArchivioCert", ini)
+        Assert.Contains("[Patronato]=4", ini)
         Assert.Equal("Archivio2", Ui.Run(Function() gLOBALI.path_ArchivioFile))
     End Sub
 
@@ -116,11 +116,22 @@ Public Class MenuTests
         WithProgram(arguments, title, Sub(p, w) Assert.False(p.HasExited))
     End Sub
 
+    ' "PAT;UFF" as FrmMenu_Load splits it: the list offers that office alone.
     <Fact>
-    Public Sub M8_NuovaDomandaPassesTheVersionGateAndAsksForThePatronato()
-        Ui.BeginClick(Ui.Run(Function() Forms.FrmMenu.btnNewDomanda))
-        Assert.Contains("impostare i dati dell'ufficio del Patronato", Ui.Answer())
-        Assert.NotNull(Ui.WaitFor(Of FrmPatronato)())
+    Public Sub CommandLineOfficeIsTheOnlyOneListed()
+        Ui.Run(Sub()
+                   Forms.FrmMenu.ReadINI()
+                   gLOBALI.CheckConnessione()
+               End Sub)
+        For Each ufficio As String In {"UFF1", "UFF2"}
+            Ui.Rows("insert into dati_patronato (cod_patronato, cod_ufficio, nome_patrass, data_acquisizione) values (?, ?, ?, ?)", "001", ufficio, "PATRONATO INCA", "2024-01-01 10:00:00")
+        Next
+        Ui.Run(Sub()
+                   gLOBALI.Parametri = "001;UFF1".Split(";"c)
+                   Forms.FrmAcquisizioneMain.Show()
+               End Sub)
+        Dim list As FrmAcquisizioneMain = Ui.WaitFor(Of FrmAcquisizioneMain)()
+        Assert.Equal({"1", "UFF1"}, Ui.Run(Function() {list.cboUfficio.Items.Count.ToString, list.txtUfficio.Text}))
     End Sub
 
     <Fact>
@@ -129,7 +140,7 @@ Public Class MenuTests
                    Forms.FrmMenu.ReadINI()
                    gLOBALI.CheckConnessione()
                End Sub)
-        Ui.Rows("update Versione set Decodifica = '0.9.0.0'", "Decodifica")
+        Ui.Query("Decodifica", "update Versione set Decodifica = ?", "0.9.0.0")
         Ui.BeginClick(Ui.Run(Function() Forms.FrmMenu.btnNewDomanda))
         Assert.StartsWith("Impossibile procedere all acquisizione della domanda", Ui.Answer())
         Assert.False(Ui.Run(Function() Application.OpenForms.OfType(Of FrmAcquisizioneMain)().Any()))

@@ -33,8 +33,8 @@ Public Class SurrogheTests
         Return String.Join(" / ", msgs)
     End Function
 
-    Private Shared Function Riga(ByVal sql As String) As DataRow
-        Dim t As DataTable = Ui.Rows(sql)
+    Private Shared Function Riga(ByVal sql As String, ByVal ParamArray values As Object()) As DataRow
+        Dim t As DataTable = Ui.Rows(sql, values)
         Assert.Equal(1, t.Rows.Count)
         Return t.Rows(0)
     End Function
@@ -135,21 +135,20 @@ Public Class SurrogheTests
         Descrizione(q.Btn_DescEvento, "TAMPONAMENTO")
         Incaricato(q.Btn_IncRisarcimento)
 
-        Dim a As DataRow = Riga("select * from Surroga_A where Numero_Domanda = '1'")
+        Dim a As DataRow = Riga("select * from Surroga_A where Numero_Domanda = ?", "1")
         Assert.Equal({"H501", "10:30", "V", "True", "T", "", "TAMPONAMENTO", "S", "S", "BIANCHI", "FURGONE", "MOTO"},
                      {a("Cod_Fisco_Comune"), a("Ora"), a("Mezzo_Causante"), a("Is_Identificato"), a("TipoInfortunato"), a("TargaMezzo"), a("DescrizioneEvento"), a("Denuncia"), a("reato"), a("CognProf"), a("TipoMezzo_Responsabile"), a("TipoMezzo_CondInfortunato")})
-        Assert.Equal("A", Riga("select Indice_Surroga from Dati_domanda where Num_Domanda = '1'")(0))
-        Assert.Equal(2, Ui.Rows("select * from Dati_SoggettoSurroga where Num_Domanda = '1'").Rows.Count)
+        Assert.Equal("A", Riga("select Indice_Surroga from Dati_domanda where Num_Domanda = ?", "1")(0))
+        Assert.Equal(2, Ui.Rows("select * from Dati_SoggettoSurroga where Num_Domanda = ?", "1").Rows.Count)
         Assert.Equal(2, Ui.Rows("select * from Assicurazione").Rows.Count)
 
         Assert.Equal("La Surroga Quadro A della domanda verrà eliminata definitivamente. Proseguire con l'operazione? / La domanda di surroga A è stata eliminata definitivamente.", Clic(q.btnCancella))
         Assert.Equal(0, Ui.Rows("select * from Surroga_A").Rows.Count + Ui.Rows("select * from Dati_SoggettoSurroga").Rows.Count + Ui.Rows("select * from Assicurazione").Rows.Count)
-        Assert.Equal(" ", Riga("select Indice_Surroga from Dati_domanda where Num_Domanda = '1'")(0))
+        Assert.Equal(" ", Riga("select Indice_Surroga from Dati_domanda where Num_Domanda = ?", "1")(0))
     End Sub
 
-    <Fact>
-    Public Sub S2_SectionBWithItsTwoSubForms()
-        Dim f As FrmAccertamento = Accertamento("2")
+    ' Section B's own data, its responsible party GIALLI PIO, then its two sub-forms.
+    Private Shared Function QuadroB(ByVal f As FrmAccertamento) As FrmQuadroB
         Ui.BeginClick(f.Btn_SurrogheQuadroB)
         Dim q As FrmQuadroB = Ui.WaitFor(Of FrmQuadroB)()
         Ui.Run(Sub()
@@ -165,11 +164,34 @@ Public Class SurrogheTests
         Assert.Equal("Dati correttamente salvati", Clic(q.btnSalva))
         Descrizione(q.Btn_DescEvento, "CADUTA DA IMPALCATURA")
         Incaricato(q.Btn_IncRisarcimento)
+        Return q
+    End Function
 
-        Dim b As DataRow = Riga("select * from Surroga_B where Numero_Pratica = '2'")
-        Assert.Equal({"G811", "00040", "08:15", "CADUTA DA IMPALCATURA", "S", "BIANCHI"}, {b("Cod_Fisco_Comune"), b("Cap"), b("Ora"), b("DescrizioneEvento"), b("Denuncia"), b("CognProf")})
-        Assert.Equal("GIALLI", Riga("select Cognome from Dati_SoggettoSurroga where ID_SoggettoSurroga = " & b("IdSoggettoSurroga").ToString)(0))
-        Assert.Equal("B", Riga("select Indice_Surroga from Dati_domanda where Num_Domanda = '2'")(0))
+    <Fact>
+    Public Sub S2_SectionBWithItsTwoSubFormsIsEnteredThenDeleted()
+        Dim q As FrmQuadroB = QuadroB(Accertamento("2"))
+        Dim b As DataRow = Riga("select * from Surroga_B where Numero_Pratica = ?", "2")
+        Assert.Equal({"G811", "00040", "08:15", "CADUTA DA IMPALCATURA", "S", "BIANCHI", "1"}, {b("Cod_Fisco_Comune"), b("Cap"), b("Ora"), b("DescrizioneEvento"), b("Denuncia"), b("CognProf"), b("IdSoggettoSurroga")})
+        Assert.Equal("GIALLI", Riga("select Cognome from Dati_SoggettoSurroga where ID_SoggettoSurroga = ?", b("IdSoggettoSurroga"))(0))
+        Assert.Equal("B", Riga("select Indice_Surroga from Dati_domanda where Num_Domanda = ?", "2")(0))
+
+        Assert.Equal("La Surroga Quadro B della domanda verrà eliminata definitivamente. Proseguire con l'operazione? / La domanda di surroga B è stata eliminata definitivamente.", Clic(q.btnCancella))
+        Assert.Equal(0, Ui.Rows("select * from Surroga_B").Rows.Count + Ui.Rows("select * from Dati_SoggettoSurroga").Rows.Count)
+        Assert.Equal(" ", Riga("select Indice_Surroga from Dati_domanda where Num_Domanda = ?", "2")(0))
+    End Sub
+
+    ' The first responsible party of section B on an empty database reaches the file.
+    <Fact>
+    Public Sub QuadroBReachesTheXmlWithItsResponsibleParty()
+        Dim f As FrmAccertamento = Accertamento("6")
+        Ui.Click(QuadroB(f).btnAnnulla)
+        Assert.Contains("File generato con successo", Clic(f.btnNext, "Yes", "No"))
+        Dim x As New XmlDocument()
+        x.Load(IO.Directory.GetFiles(IO.Path.Combine(Ui.Folder, "Archivio"), "*.xml").Single())
+        Dim r As XmlNode = x.SelectSingleNode("//Surroghe/QuadroB/ResponsabileIllecitoProfessionale")
+        Assert.NotNull(r)
+        Assert.Equal({"GIALLI", "PIO"}, {r.Attributes("Cognome").Value, r.Attributes("Nome").Value})
+        Assert.Equal("CADUTA DA IMPALCATURA", x.SelectSingleNode("//Surroghe/NotizieGenerali/DescrizioneEvento").InnerText)
     End Sub
 
     <Fact>
@@ -203,7 +225,7 @@ Public Class SurrogheTests
         Assert.Equal(domanda, Clic(f.Btn_SurrogheQuadroB, "Yes"))
         Ui.WaitFor(Of FrmQuadroB)()
         Assert.Equal(0, Ui.Rows("select * from Surroga_A").Rows.Count)
-        Assert.Equal("NULL", Riga("select quote(Indice_Surroga) from Dati_domanda where Num_Domanda = '4'")(0))
+        Assert.Equal("NULL", Riga("select quote(Indice_Surroga) from Dati_domanda where Num_Domanda = ?", "4")(0))
     End Sub
 
     ' Each form's own check stops the save at one harmless mistake, with nothing written.
@@ -218,7 +240,6 @@ Public Class SurrogheTests
                    a.txtDataInfortunio.Text = Date.Today.AddDays(1).ToString("dd/MM/yyyy")
                    a.txtOraInfortunio.Text = "10:30"
                End Sub)
-        Process.Start("import", "-window root /tmp/surr_quadroA.png").WaitForExit()
         Assert.Equal("La data infortunio non può essere maggiore della data odierna", Clic(a.btnSalva))
         Assert.Equal(0, Ui.Rows("select * from Surroga_A").Rows.Count)
         Ui.Click(a.btnAnnulla)
@@ -232,7 +253,6 @@ Public Class SurrogheTests
         Ui.Click(q.Btn_Infortunato)
         Dim i As Frm_Infortunato = Ui.WaitFor(Of Frm_Infortunato)()
         Ui.Run(Sub() i.TxtScadTrasportato.Text = "31/02/2024")
-        Process.Start("import", "-window root /tmp/surr_infortunato.png").WaitForExit()
         Assert.Equal("La data non è congruente", Clic(i.btnSalvaTrasp))
         Ui.Click(q.Btn_DescEvento)
         Assert.Equal("Inserire la descrizione dell'evento", Clic(Ui.WaitFor(Of Frm_DescEvento_A)().btnSalva))

@@ -135,22 +135,29 @@ Friend Module Ui
         Next
     End Sub
 
-    ' The rows that a query on the applications database (or the decoding one) returns.
-    Public Function Rows(ByVal sql As String, Optional ByVal database As String = "Domande") As DataTable
+    ' The rows that a query on the applications database returns, its values bound to the ? in turn.
+    Public Function Rows(ByVal sql As String, ByVal ParamArray values As Object()) As DataTable
+        Return Query("Domande", sql, values)
+    End Function
+
+    Public Function Query(ByVal database As String, ByVal sql As String, ByVal ParamArray values As Object()) As DataTable
         Dim t As New DataTable()
         Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(Folder, "Database", database & ".mdb"))
             cn.Open()
             Using cmd As New Mono.Data.Sqlite.SqliteCommand(sql, cn)
+                For Each v As Object In values
+                    cmd.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter() With {.Value = v})
+                Next
                 Using r As Mono.Data.Sqlite.SqliteDataReader = cmd.ExecuteReader()
                     For i As Integer = 0 To r.FieldCount - 1
                         t.Columns.Add(r.GetName(i), GetType(Object))
                     Next
                     While r.Read()
-                        Dim values(r.FieldCount - 1) As Object
+                        Dim row(r.FieldCount - 1) As Object
                         For i As Integer = 0 To r.FieldCount - 1
-                            values(i) = If(r.IsDBNull(i), Nothing, CObj(CStr(r.GetValue(i).ToString())))
+                            row(i) = If(r.IsDBNull(i), Nothing, CObj(CStr(r.GetValue(i).ToString())))
                         Next
-                        t.Rows.Add(values)
+                        t.Rows.Add(row)
                     End While
                 End Using
             End Using
