@@ -199,6 +199,11 @@ Public Class SurrogheTests
         Dim f As FrmAccertamento = Accertamento("3")
         Dim q As FrmQuadroA = QuadroA(f, "C")
         Descrizione(q.Btn_DescEvento, "URTO IN INCROCIO")
+        ' Opened again, the section shows what was saved, the injured driver's own policy too.
+        Ui.Click(q.btnAnnulla)
+        Ui.BeginClick(f.Btn_SurrogheQuadroA)
+        q = Ui.WaitFor(Of FrmQuadroA)()
+        Assert.Equal({"ASSICURA SPA", "P-77", "10:30"}, Ui.Run(Function() {q.TxtCompagnia.Text, q.TxtPolizza.Text, q.txtOraInfortunio.Text}))
         Ui.Click(q.btnAnnulla)
         Assert.Contains("Si vuole procedere alla creazione del file? / File generato con successo", Clic(f.btnNext, "Yes", "No"))
 
