@@ -118,12 +118,8 @@ Public Class FrmCert_Anagrafica
         ' refused by getDatiNascita with its own message.
         Dim Nascita As DatiNascita = CodiceFiscaleUtil.getDatiNascita(CFSog)
         If Nascita Is Nothing Then Exit Sub
-        ' The day of birth is raised by 40 for women; omocode letters stand for digits.
-        Dim Giorno As String = CFSog.Substring(9, 2)
-        For i As Integer = 0 To 9
-            Giorno = Giorno.Replace("LMNPQRSTUV".Substring(i, 1), i.ToString)
-        Next
-        txtSesso.Text = If(CInt(Giorno) > 40, "F", "M")
+        ' The day of birth is raised by 40 for women, as FrmAnagrafica reads it.
+        txtSesso.Text = If(CInt(CFSog.Substring(9, 2)) > 31, "F", "M")
         txtDataNascita.Text = Nascita.Data.ToString("dd/MM/yyyy")
         txtLuogoNascita.Text = Nascita.Comune
 

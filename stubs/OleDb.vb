@@ -42,7 +42,7 @@ Namespace Global.System.Data.OleDb
             If create Then
                 Try
                     ' Jet compares text without regard to case or trailing spaces.
-                    Dim sql As String = Regex.Replace(IO.File.ReadAllText(script), "(?im)^(\s+[\w\u00C0-\u00FF]+\s+(TEXT|MEMO))\b", "$1 COLLATE JET")
+                    Dim sql As String = Regex.Replace(IO.File.ReadAllText(script), "(?im)^(\s+[\w\u00C0-\u00FF]+\s+TEXT)\b", "$1 COLLATE JET")
                     Using tx As SqliteTransaction = cn.BeginTransaction()
                         Using cmd As New SqliteCommand(sql, cn, tx)
                             cmd.ExecuteNonQuery()
@@ -425,11 +425,11 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Private Shared Function IsDate(ByVal type As String) As Boolean
-            Return type.StartsWith("DATE") OrElse type = "TIME" OrElse type = "TIMESTAMP" OrElse type = "SMALLDATE"
+            Return type = "DATETIME"
         End Function
 
         Private Shared Function IsBoolean(ByVal type As String) As Boolean
-            Return type = "BOOLEAN" OrElse type = "BIT" OrElse type = "YESNO" OrElse type = "BOOL" OrElse type = "LOGICAL"
+            Return type = "BOOLEAN"
         End Function
 
         ' A value given to a column of the type, as Jet stores it.
@@ -448,8 +448,8 @@ Namespace Global.System.Data.OleDb
             If IsBoolean(type) Then
                 If TypeOf value Is Boolean Then Return If(CBool(value), 1, 0)
                 Dim s As String = CStr(value).Trim()
-                If s.Equals("True", StringComparison.OrdinalIgnoreCase) OrElse s.Equals("Vero", StringComparison.OrdinalIgnoreCase) Then Return 1
-                If s.Equals("False", StringComparison.OrdinalIgnoreCase) OrElse s.Equals("Falso", StringComparison.OrdinalIgnoreCase) Then Return 0
+                If s.Equals("True", StringComparison.OrdinalIgnoreCase) Then Return 1
+                If s.Equals("False", StringComparison.OrdinalIgnoreCase) Then Return 0
                 Return If(Val(s) <> 0, 1, 0)
             End If
             If TypeOf value Is Date Then
@@ -479,8 +479,7 @@ Namespace Global.System.Data.OleDb
             Dim type As String = If(declared, "").ToUpperInvariant()
             If IsDate(type) Then Return GetType(Date)
             If IsBoolean(type) Then Return GetType(Boolean)
-            If type.Contains("INT") OrElse type = "LONG" Then Return GetType(Integer)
-            If type = "DOUBLE" OrElse type = "FLOAT" OrElse type = "REAL" Then Return GetType(Double)
+            If type = "INTEGER" Then Return GetType(Integer)
             If type = "" Then Return GetType(Object)
             Return GetType(String)
         End Function
