@@ -280,6 +280,10 @@ Public Class FrmCert_AcquisizioneMain
             ' A null acquisition date becomes "" through ToString, so the certificate is not
             ' exported.
             If r.Cells(3).Value.ToString <> "" Then
+                ' Fine stored both accompaniment answers, and the certificate screen reloads them
+                ' as answered; the file takes them as reopening and Fine would.
+                Glob_Deambulazione = True
+                Glob_Assistenza = True
                 CreaXML.GeneraXMLCertMed(Glob_NumeroCertificato)
             Else
                 MsgBox("Attenzione! E' obbligatorio inserire i dati del certificato medico", MsgBoxStyle.Critical)

@@ -202,6 +202,22 @@ Public Class CertificatiTests
         Assert.Equal("true", x.SelectSingleNode("InvCiv2010/CertificatoMedico/PossDeamb_CertifCSS").InnerText)
         Assert.Equal("false", x.SelectSingleNode("InvCiv2010/CertificatoMedico/Capac_Attend_Assist").InnerText)
         Assert.Equal(r(3), x.SelectSingleNode("InvCiv2010/CertificatoMedico/patolConcDomanda").InnerText)
+
+        ' After another one saved without the two answers, the list still writes the first one's.
+        c = Avanti(Anagrafica(Of FrmCert_Anagrafica_Med)(l.btnNuovo_Int, "VRDGPP45C41H501X", "VERDI", "GIUSEPPINA"))
+        DatiMinimi(c, False)
+        Ui.Run(Sub()
+                   c.chkGiustificativo.Checked = True
+                   c.RdbDeambulazioneImpossibilita.Checked = False : c.RdbAssistenzaNo.Checked = False
+               End Sub)
+        Fine(c, False)
+        IO.File.Delete(IO.Directory.GetFiles(IO.Path.Combine(Ui.Folder, "ArchivioCert"), "*.xml")(0))
+        Seleziona(l, 0)
+        Dim h As IAsyncResult = Ui.Begin(Sub() l.GeneraXMLToolStripMenuItem.PerformClick())
+        Assert.Equal("File creato correttamente.", Ui.Answer())
+        Ui.Finish(h)
+        x = Xml()
+        Assert.Equal(New Object() {"true", "false"}, New Object() {x.SelectSingleNode("InvCiv2010/CertificatoMedico/PossDeamb_CertifCSS")?.InnerText, x.SelectSingleNode("InvCiv2010/CertificatoMedico/Capac_Attend_Assist")?.InnerText})
     End Sub
 
     <Fact>
