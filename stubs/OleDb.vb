@@ -424,18 +424,10 @@ Namespace Global.System.Data.OleDb
             Return ""
         End Function
 
-        Private Shared Function IsDate(ByVal type As String) As Boolean
-            Return type = "DATETIME"
-        End Function
-
-        Private Shared Function IsBoolean(ByVal type As String) As Boolean
-            Return type = "BOOLEAN"
-        End Function
-
         ' A value given to a column of the type, as Jet stores it.
         Friend Shared Function Convert(ByVal value As Object, ByVal type As String) As Object
             If value Is Nothing OrElse value Is DBNull.Value Then Return DBNull.Value
-            If IsDate(type) Then
+            If type = "DATETIME" Then
                 If TypeOf value Is String AndAlso CStr(value).Trim() = "" Then Return DBNull.Value
                 Dim d As Date
                 If TypeOf value Is Date Then
@@ -445,7 +437,7 @@ Namespace Global.System.Data.OleDb
                 End If
                 Return d.ToString(Iso, CultureInfo.InvariantCulture)
             End If
-            If IsBoolean(type) Then
+            If type = "BOOLEAN" Then
                 If TypeOf value Is Boolean Then Return If(CBool(value), 1, 0)
                 Dim s As String = CStr(value).Trim()
                 If s.Equals("True", StringComparison.OrdinalIgnoreCase) Then Return 1
@@ -456,7 +448,7 @@ Namespace Global.System.Data.OleDb
                 If type = "" Then Return CDate(value).ToString(Iso, CultureInfo.InvariantCulture)
                 Return CStr(value)
             End If
-            If TypeOf value Is Boolean Then Return If(type.Contains("CHAR") OrElse type.Contains("TEXT"), CStr(value), If(CBool(value), -1, 0))
+            If TypeOf value Is Boolean Then Return If(type = "TEXT", CStr(value), If(CBool(value), -1, 0))
             Return value
         End Function
 
@@ -477,8 +469,8 @@ Namespace Global.System.Data.OleDb
 
         Friend Shared Function ClrType(ByVal declared As String) As Type
             Dim type As String = If(declared, "").ToUpperInvariant()
-            If IsDate(type) Then Return GetType(Date)
-            If IsBoolean(type) Then Return GetType(Boolean)
+            If type = "DATETIME" Then Return GetType(Date)
+            If type = "BOOLEAN" Then Return GetType(Boolean)
             If type = "INTEGER" Then Return GetType(Integer)
             If type = "" Then Return GetType(Object)
             Return GetType(String)

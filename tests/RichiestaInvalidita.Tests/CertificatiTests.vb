@@ -1,29 +1,14 @@
-Imports System.Reflection
-
 ' The medical certificates (C1-C9) through FrmCert_AcquisizioneMain, opened from the menu, and the
 ' forms it opens; then the checks they rest on.
 Public Class CertificatiTests
-    Implements IDisposable
+    Inherits UiTest
 
     Private Const PazienteCF As String = "RSSMRA80A01H501U"
     Private Const MedicoCF As String = "BNCLGU70M15F205G"
 
-    Public Sub New()
-        Ui.Reset()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Ui.Reset()
-    End Sub
-
     Private Shared Function Lista() As FrmCert_AcquisizioneMain
         Ui.Click(Ui.Run(Function() Forms.FrmMenu.Button1))
         Return Ui.WaitFor(Of FrmCert_AcquisizioneMain)()
-    End Function
-
-    ' Calls a protected On... method of a control, as the user's gesture raises it.
-    Private Shared Function Raise(ByVal c As Control, ByVal method As String, ByVal args As EventArgs) As IAsyncResult
-        Return Ui.Begin(Sub() c.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {args}))
     End Function
 
     ' Fills the first screen and saves it; returns the screen, its Avanti enabled.
@@ -69,7 +54,7 @@ Public Class CertificatiTests
     End Sub
 
     Private Shared Function Testo(ByVal box As RichTextBox, ByVal nuovo As String, Optional ByVal salva As Boolean = True) As String
-        Dim h As IAsyncResult = Raise(box, "OnDoubleClick", EventArgs.Empty)
+        Dim h As IAsyncResult = Ui.Raise(box, "OnDoubleClick", EventArgs.Empty)
         Dim t As FrmText = Ui.WaitFor(Of FrmText)()
         Dim prima As String = Ui.Run(Function() t.txtTesto.Text)
         Ui.Run(Sub() t.txtTesto.Text = nuovo)
@@ -303,7 +288,7 @@ Public Class CertificatiTests
         Dim old As IO.TextWriter = Console.Out
         Console.SetOut(outp)
         Try
-            Ui.Finish(Raise(c.lnkElencoANFFAS, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(c.lnkElencoANFFAS.Links(0))))
+            Ui.Finish(Ui.Raise(c.lnkElencoANFFAS, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(c.lnkElencoANFFAS.Links(0))))
         Finally
             Console.SetOut(old)
         End Try

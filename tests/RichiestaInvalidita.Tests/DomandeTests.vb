@@ -3,15 +3,7 @@ Imports System.ComponentModel
 ' The applications' jobs (A1-A8) through the program's forms, as FrmMenu's "Nuova domanda" opens
 ' them, and the rules they rest on.
 Public Class DomandeTests
-    Implements IDisposable
-
-    Public Sub New()
-        Ui.Reset()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Ui.Reset()
-    End Sub
+    Inherits UiTest
 
     ' A tax code with its check letter, for the surname/name/birth part given.
     Private Shared Function Cf(ByVal first15 As String) As String
@@ -30,13 +22,9 @@ Public Class DomandeTests
     Private Shared ReadOnly Verdi As String = Cf("VRDLCU75E10G811")
 
     Private Shared Sub Validate(ByVal c As Control)
-        Ui.Run(Sub() GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New CancelEventArgs()}))
+        Ui.Finish(Ui.Raise(c, "OnValidating", New CancelEventArgs()), 60)
     End Sub
 
-    ' Clicks a menu item without waiting.
-    Private Shared Function Menu(ByVal item As ToolStripItem) As IAsyncResult
-        Return Ui.Begin(Sub() GetType(ToolStripItem).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(item, {EventArgs.Empty}))
-    End Function
 
     ' Nuova domanda from the menu: the first time the patronato and office are set in FrmPatronato.
     Friend Shared Function OpenList(Optional ByVal first As Boolean = True) As FrmAcquisizioneMain
@@ -96,7 +84,7 @@ Public Class DomandeTests
             Validate(a.txtCodfisc)
         Else
             ' Born in this century: the two year digits are ambiguous and the date is typed.
-            Ui.Begin(Sub() GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a.txtCodfisc, {New CancelEventArgs()}))
+            Ui.Raise(a.txtCodfisc, "OnValidating", New CancelEventArgs())
             Assert.Equal("Codice fiscale ambiguo, controllare la data di nascita.", Ui.Answer())
             Ui.Run(Sub() a.mskDatNas.Text = nato)
         End If
@@ -170,7 +158,7 @@ Public Class DomandeTests
         Dim list As FrmAcquisizioneMain = OpenList()
         Assert.Equal({"001", "UFF1", "PATRONATO INCA"}, Ui.Rows("select cod_patronato, cod_ufficio, nome_patrass from dati_patronato").Rows(0).ItemArray.Select(Function(o) CStr(o)).ToArray())
         Assert.Equal({"001", "UFF1"}, Ui.Run(Function() {list.txtPatronato.Text, list.txtUfficio.Text}))
-        Dim h As IAsyncResult = Menu(list.mnuInsPatronato)
+        Dim h As IAsyncResult = Ui.BeginClick(list.mnuInsPatronato)
         Dim p As FrmPatronato = Ui.WaitFor(Of FrmPatronato)()
         Assert.Equal({"001", "False"}, Ui.Run(Function() {p.txtcodpatr.Text, p.cbopatronato.Enabled.ToString}))
         Ui.Run(Sub() p.txtufficio.Text = "UFF2")
@@ -224,7 +212,7 @@ Public Class DomandeTests
         Dim list As FrmAcquisizioneMain = Domande("201")
         Ui.Click(list.btnCerca)
         Ui.Run(Sub() list.dgwDomande.Rows(0).Selected = True)
-        Ui.Run(Sub() GetType(DataGridView).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(list.dgwDomande, {EventArgs.Empty}))
+        Ui.Finish(Ui.Raise(list.dgwDomande, "OnDoubleClick", EventArgs.Empty), 60)
         Dim a As FrmAnagrafica = Ui.WaitFor(Of FrmAnagrafica)()
         Assert.True(Ui.Run(Function() list.IsDisposed))
         Assert.Equal({"Rossi", "15/03/1960", "061234567", "True", "LUIGI", "True"}, Ui.Run(Function() {a.txtCognome.Text, a.mskDatNas.Text, a.txtTelefono.Text, a.chkConsenso.Checked.ToString, a.txtNominativo1.Text, a.btnSalva.Visible.ToString}))
@@ -295,7 +283,7 @@ Public Class DomandeTests
     <Fact>
     Public Sub A8_AboutBoxFromTheList()
         Dim list As FrmAcquisizioneMain = OpenList()
-        Dim h As IAsyncResult = Menu(list.VersioneToolStripMenuItem1)
+        Dim h As IAsyncResult = Ui.BeginClick(list.VersioneToolStripMenuItem1)
         Dim about As FrmAbout = Ui.WaitFor(Of FrmAbout)()
         Assert.StartsWith("Versione " & GetType(FrmAbout).Assembly.GetName().Version.ToString, Ui.Run(Function() about.LabelVersion.Text))
         Assert.StartsWith("Informazioni su", Ui.Run(Function() about.Text))

@@ -3,15 +3,7 @@ Imports System.Diagnostics
 ' The menu's jobs (M1-M8) through FrmMenu. The start, the exit and the command line run the
 ' program itself; the other jobs click FrmMenu's buttons in the test host.
 Public Class MenuTests
-    Implements IDisposable
-
-    Public Sub New()
-        Ui.Reset()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Ui.Reset()
-    End Sub
+    Inherits UiTest
 
     Private Shared Function Tool(ByVal name As String, ByVal arguments As String) As String
         Dim x As New Process()

@@ -5,15 +5,7 @@ Imports System.Xml
 ' application's XML file. Each application is set up through the program's own ModQuery
 ' functions; FrmAccertamento is then filled and saved as a user does.
 Public Class SurrogheTests
-    Implements IDisposable
-
-    Public Sub New()
-        Ui.Reset()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Ui.Reset()
-    End Sub
+    Inherits UiTest
 
     ' Clicks the button and answers every message it brings (OK, or to the questions the given
     ' answers in turn, then Yes); returns the messages' texts.

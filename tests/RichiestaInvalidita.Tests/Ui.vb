@@ -57,15 +57,21 @@ Friend Module Ui
         Return pump.BeginInvoke(action)
     End Function
 
+    ' Raises an event of a control or menu item as the user's gesture does, through its protected
+    ' On... method, without waiting.
+    Public Function Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs) As IAsyncResult
+        Return Begin(Sub() target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {args}))
+    End Function
+
     ' Clicks the control as a user does, also on a form that is not shown: FrmMenu is never shown
     ' in the test host, whose own arguments its Load would take for the program's command line.
-    Public Sub Click(ByVal control As Control)
-        Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty}))
+    Public Sub Click(ByVal control As Object)
+        Finish(BeginClick(control), 60)
     End Sub
 
     ' Clicks it without waiting, for a click that opens a modal window.
-    Public Function BeginClick(ByVal control As Control) As IAsyncResult
-        Return Begin(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty}))
+    Public Function BeginClick(ByVal control As Object) As IAsyncResult
+        Return Raise(control, "OnClick", EventArgs.Empty)
     End Function
 
     Public Sub Finish(ByVal started As IAsyncResult, Optional ByVal seconds As Integer = 20)
@@ -166,3 +172,16 @@ Friend Module Ui
     End Function
 
 End Module
+
+' Each test starts and ends on a clean program folder.
+Public MustInherit Class UiTest
+    Implements IDisposable
+
+    Public Sub New()
+        Ui.Reset()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Reset()
+    End Sub
+End Class
