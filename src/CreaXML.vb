@@ -63,6 +63,7 @@ Public Module CreaXML
         End If
 
         reader.Close()
+        If String.IsNullOrEmpty(NomeFileXml) Then Return False
 
 
         ' After RemoveAll the document is empty, so DocumentElement is Nothing and InsertBefore
@@ -338,6 +339,7 @@ Public Module CreaXML
                             If Nodo_SurrogaA(QuadroA, NotizieGenerali, annoDomanda, Cod_PatrAss, Cod_Ufficio, Num_Domanda) = True Then
                                 Surroghe.RemoveChild(QuadroB)
                             Else
+                                reader.Close()
                                 Return False
                             End If
                         ElseIf (valReader = "B") Then
@@ -345,6 +347,7 @@ Public Module CreaXML
                                 Surroghe.RemoveChild(QuadroA)
 
                             Else
+                                reader.Close()
                                 Return False
                             End If
                         Else
@@ -1264,6 +1267,7 @@ Public Module CreaXML
             If reader.Read AndAlso reader.HasRows Then
                 attrorig.InnerText = reader("codice_xml")
             End If
+            reader.Close()
             Return True
 
         Catch ex As Exception
@@ -1551,6 +1555,9 @@ Public Module CreaXML
 
 #Region "Certificato medico"
 
+    ' Path of the certificate file written by GeneraXMLCertMed, reused by the helper subs below.
+    Private PathFileCertificato As String
+
     'crea l'XML del certificato medico
     Public Function GeneraXMLCertMed(ByVal idCertMed As String)
 
@@ -1561,6 +1568,7 @@ Public Module CreaXML
         ' The XSD is loaded from the executable's folder, so it must be shipped beside it.
         Dim directory As String = Application.StartupPath
         Dim reader As OleDb.OleDbDataReader
+        PathFileCertificato = ""
 
         ' Any exception in this block shows a message box and returns False before the three
         ' helper subs run. A file already written by WriteXml therefore stays on disk without the
@@ -1589,7 +1597,9 @@ Public Module CreaXML
                 ' paziente>_yyyy-MM-dd-HH-mm.xml. Two certificates for the same patient in the
                 ' same minute write to the same file.
                 Dim pathfile As String = path_ArchivioCertificati & "\" & CodFiscPaziente & "_" & Date.Now.ToString("yyyy-MM-dd-HH-mm") & ".xml"
+                PathFileCertificato = pathfile
 
+                reader.Close()
                 reader = NuovoComando("select * from Cert_Soggetto where CodiceFiscale = ?", Cn_Domande, CodFiscPaziente.Trim).ExecuteReader
                 If reader.Read AndAlso reader.HasRows Then
 
@@ -1613,6 +1623,7 @@ Public Module CreaXML
                     If Not reader(6).ToString = "" Then dataSet1.Tables(0).Rows(0).Item(6) = reader(6).ToString ' indirizzoPaz
                 End If
 
+                reader.Close()
                 reader = NuovoComando("select * from Cert_Medico where CodiceFiscale = ?", Cn_Domande, codFiscMedico).ExecuteReader
                 If reader.Read AndAlso reader.HasRows Then
 
@@ -1624,6 +1635,7 @@ Public Module CreaXML
                     dataSet1.Tables(1).Rows(0).Item(3) = reader(3).ToString ' Via
                     dataSet1.Tables(1).Rows(0).Item(4) = reader(4).ToString ' TelAbitazMedico
                 End If
+                reader.Close()
 
                 reader = New OleDbCommand("select * from Cert_Certificato where IdCertificato = " & getValue(Glob_NumeroCertificato.Trim, Nothing), Cn_Domande).ExecuteReader
                 If reader.Read AndAlso reader.HasRows Then
@@ -1645,9 +1657,8 @@ Public Module CreaXML
                     If Not reader(9).ToString.Trim = "" Then dataSet1.Tables(2).Rows(0).Item(5) = reader(9).ToString ' coddPatol4
                     If Not reader(10).ToString.Trim = "" Then dataSet1.Tables(2).Rows(0).Item(6) = reader(10).ToString ' coddPatol5
 
-                    ' Item(7) is written only when column 29 is non-empty, even when the value
-                    ' itself comes from column 12.
-                    If Not reader(29).ToString.Trim = "" Then
+                    ' Item(7) is written only when its source column, 29 or 12, is non-empty.
+                    If Not reader(If(Glob_Intrasportabilità = True, 29, 12)).ToString.Trim = "" Then
                         If Glob_Intrasportabilità = True Then dataSet1.Tables(2).Rows(0).Item(7) = reader(29) Else dataSet1.Tables(2).Rows(0).Item(7) = reader(12)  ' patolConcDomanda
                     End If
 
@@ -1714,6 +1725,7 @@ Public Module CreaXML
 
 
                 End If
+                reader.Close()
                 ' IgnoreSchema writes only the data, without an inline schema. The file is then
                 ' reopened to trim the date values.
                 dataSet1.WriteXml(pathfile, XmlWriteMode.IgnoreSchema)
@@ -1757,9 +1769,11 @@ Public Module CreaXML
 
         End Try
 
-        ' These three subs each rebuild the file name from Date.Now. They find the file written
-        ' above only if they run in the same clock minute in which pathfile was built; in a later
-        ' minute they look for a different path. They append ICD9, TipoDomanda and Provenienza to
+        ' With no certificate row no file was written, so the three subs are skipped.
+        If PathFileCertificato = "" Then Return False
+
+        ' These three subs each reopen the file written above, at the path kept in
+        ' PathFileCertificato. They append ICD9, TipoDomanda and Provenienza to
         ' the root element in this order.
         CreaNodiICD9(CodFiscPaziente)
         CreaNodiTipoDomanda(CodFiscPaziente)
@@ -1788,7 +1802,7 @@ Public Module CreaXML
                     Dim xmlelementRadiceRet As Object
                     Dim child1, child2, child3, child4, child5 As XmlElement
 
-                    nomefile = path_ArchivioCertificati & "/" & CodFiscPaziente & "_" & Date.Now.ToString("yyyy-MM-dd-HH-mm") & ".xml"
+                    nomefile = PathFileCertificato
 
                     xmlDoc1 = New XmlDocument()
                     xmlDoc1.Load(nomefile)
@@ -1830,6 +1844,7 @@ Public Module CreaXML
                     xmlDoc1.Save(nomefile)
                 End If
             End If
+            reader.Close()
         Catch ex As Exception
             MsgBox("Creazione XML Err:" & ex.Message, MsgBoxStyle.Critical)
         End Try
@@ -1855,7 +1870,7 @@ Public Module CreaXML
                     Dim xmlelementRadice As Object
                     Dim xmlelementRadiceRet As Object
                     Dim child1, child2, child3, child4, child5, child6 As XmlElement
-                    nomefile = path_ArchivioCertificati & "/" & CodFiscPaziente & "_" & Date.Now.ToString("yyyy-MM-dd-HH-mm") & ".xml"
+                    nomefile = PathFileCertificato
 
                     xmlDoc1 = New XmlDocument()
                     xmlDoc1.Load(nomefile)
@@ -1898,6 +1913,7 @@ Public Module CreaXML
 
                 End If
             End If
+            reader.Close()
         Catch ex As Exception
             MsgBox("Creazione XML Err:" & ex.Message, MsgBoxStyle.Critical)
         End Try
@@ -1913,7 +1929,7 @@ Public Module CreaXML
         Dim xmlelementRadice As Object
         Dim xmlelementRadiceRet As Object
         Dim child1 As XmlElement
-        nomefile = path_ArchivioCertificati & "/" & CodFiscPaziente & "_" & Date.Now.ToString("yyyy-MM-dd-HH-mm") & ".xml"
+        nomefile = PathFileCertificato
         xmlDoc1 = New XmlDocument()
         xmlDoc1.Load(nomefile)
         xmlelementRadice = xmlDoc1.CreateElement("Provenienza")
@@ -2173,6 +2189,7 @@ Public Module CreaXML
 
                 reader.Close()
             End If
+            reader.Close()
 
             ' CreaNodoNotizieGenerali reads Surroga_A again by itself. Its errors are shown but do
             ' not make this function return False.
