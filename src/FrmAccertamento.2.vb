@@ -62,6 +62,9 @@ Partial Public Class FrmAccertamento
                         cmdSoggettoDF.Parameters.AddWithValue("@domanda", If(gLOBALI.Glob_NumeroDomanda, ""))
                         cmdSoggettoDF.ExecuteNonQuery()
                     Catch ex As Exception
+                        Me.Cursor = Cursors.Arrow
+                        MsgBox(ex.Message, MsgBoxStyle.Critical)
+                        Exit Sub
                     End Try
                     If Not gLOBALI.Parametri Is Nothing Then
                         ' UBound > 2 means Parametri has at least four entries; when the first
@@ -327,6 +330,7 @@ Partial Public Class FrmAccertamento
             End If
         End If
         rdrSogg.Close()
+        rdrAge.Close()
 
         If DataMin.AddMonths(MeseMin).AddDays(GiornoMin) > CDate(txtDisplayDatAcq.Text) Then
             msg = "Legge N. 68/1999: Per questa prestazione il limite minimo di età è di " & AnnoMin & " anni "
@@ -339,7 +343,7 @@ Partial Public Class FrmAccertamento
             Else
                 Return False
             End If
-        ElseIf DataMax.AddMonths(MeseMax).AddDays(GiornoMax) < CDate(txtDisplayDatAcq.Text) Then
+        ElseIf DataMax <> Date.MinValue AndAlso DataMax.AddMonths(MeseMax).AddDays(GiornoMax) < CDate(txtDisplayDatAcq.Text) Then
             msg = "Legge N. 68/1999: Per questa prestazione il limite massimo di età è di " & AnnoMax & " anni "
             If Not MeseMax = 0 Then msg = msg & "e " & MeseMax & " mesi "
             If Not GiornoMax = 0 Then msg = msg & "e " & GiornoMax & " giorni "
@@ -415,6 +419,7 @@ Partial Public Class FrmAccertamento
                 Return False
             End If
         End If
+        rdr.Close()
         Return False
     End Function
 
