@@ -257,7 +257,7 @@ Partial Class FrmAccertamento
             CntSel = CntSel + 1
         End If
 
-        If Me.chkInvCivColloc.Checked = True And Decimal.Parse(Me.txtInvCivPerc.Text.Trim) = 0 Then
+        If Me.chkInvCivColloc.Checked = True AndAlso Decimal.Parse(Me.txtInvCivPerc.Text.Trim) = 0 Then
             MsgBox("E' necessario che si indichi la percentuale di invalidità.", MsgBoxStyle.Information)
             Return False
         End If
