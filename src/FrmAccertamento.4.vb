@@ -321,7 +321,7 @@ Partial Public Class FrmAccertamento
             End If
 
             cmd.Parameters.AddWithValue("@Rived_InvCiv", getValue(no_InvRiv, Nothing))
-            cmd.Parameters.AddWithValue("@Rived_InvCivPerc", getValue(txtpercRiv.Text, Nothing))
+            cmd.Parameters.AddWithValue("@Rived_InvCivPerc", getValue(PercRIV, Nothing))
             cmd.Parameters.AddWithValue("@Rived_MinPsi", getValue(No_MinPsiRiv, Nothing))
             cmd.Parameters.AddWithValue("@Rived_InvCiv_Verb", getValue(Nothing, Nothing))
             cmd.Parameters.AddWithValue("@Rived_InvCiv_DatVerb", getValue(datVerInvRiv, Nothing))
