@@ -29,11 +29,15 @@ Partial Public Class FrmAccertamento
         cmdVisita.Parameters.AddWithValue("@Num_Domanda", Glob_NumeroDomanda)
         Dim rsVisita As OleDbDataReader = cmdVisita.ExecuteReader
 
-        If rsVisita.Read = False OrElse rsVisita.HasRows = False Then
-            Return False
-        Else
-            Return True
-        End If
+        Try
+            If rsVisita.Read = False OrElse rsVisita.HasRows = False Then
+                Return False
+            Else
+                Return True
+            End If
+        Finally
+            rsVisita.Close()
+        End Try
     End Function
 
 
@@ -92,6 +96,8 @@ Partial Public Class FrmAccertamento
 
                 End Try
             End If
+        Else
+            rsAsl.Close()
         End If
 
         ' The match is exact and untrimmed. This code only disables the options and never
