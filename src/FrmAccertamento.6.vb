@@ -9,9 +9,9 @@ Partial Public Class FrmAccertamento
     ''' must be open, before this is called.
     ''' </summary>
     Public Sub CaricaDati()
-        Dim dtrDatiAnag As OleDbDataReader
-        Dim dtrDatiVisita As OleDbDataReader
-        Dim dtrDichiarazione As OleDbDataReader
+        Dim dtrDatiAnag As OleDbDataReader = Nothing
+        Dim dtrDatiVisita As OleDbDataReader = Nothing
+        Dim dtrDichiarazione As OleDbDataReader = Nothing
         ' An exception at any step skips every step after it. The form keeps whatever was set
         ' before the failure, and the caller is not told.
         Try
@@ -534,6 +534,10 @@ Partial Public Class FrmAccertamento
             dtrDichiarazione.Close()
 
         Catch ex As Exception
+        Finally
+            If dtrDatiAnag IsNot Nothing AndAlso Not dtrDatiAnag.IsClosed Then dtrDatiAnag.Close()
+            If dtrDatiVisita IsNot Nothing AndAlso Not dtrDatiVisita.IsClosed Then dtrDatiVisita.Close()
+            If dtrDichiarazione IsNot Nothing AndAlso Not dtrDichiarazione.IsClosed Then dtrDichiarazione.Close()
         End Try
 
     End Sub
