@@ -107,6 +107,8 @@ Partial Public Class FrmAccertamento
             End If
             rsCheck.Close()
 
+        Else
+            rsCheck.Close()
         End If
 
     End Sub
@@ -173,6 +175,7 @@ Partial Public Class FrmAccertamento
 
             rs_Surroga.Close()
         Else
+            rs_Surroga.Close()
             Surroghe = "T"
         End If
 
@@ -192,6 +195,8 @@ Partial Public Class FrmAccertamento
 
             If rs_Surroga_B.Read AndAlso rs_Surroga_B.HasRows Then
                 Surroghe = "B"
+                rs_Surroga_B.Close()
+            Else
                 rs_Surroga_B.Close()
             End If
         End If
