@@ -37,8 +37,10 @@ Public Class FrmAcquisizioneMain
         sqlReader = sqlCommand.ExecuteReader
 
         If sqlReader.Read AndAlso sqlReader.HasRows Then
+            sqlReader.Close()
             Return True
         Else
+            sqlReader.Close()
             Return False
         End If
 
@@ -133,7 +135,7 @@ Public Class FrmAcquisizioneMain
         If chkdata.Checked Then
             ' The dates go into the SQL as # literals, not parameters, so they add no ? to the
             ' parameter order.
-            condiz_data = " and ( d.Data_Acquisizione between  #" & daData & "# and #" & aData & "# ) "
+            condiz_data = " and ( d.Data_Acquisizione between  #" & CDate(daData).ToString("MM\/dd\/yyyy") & "# and #" & CDate(aData).ToString("MM\/dd\/yyyy") & "# ) "
         Else
             condiz_data = ""
         End If
@@ -194,6 +196,7 @@ Public Class FrmAcquisizioneMain
             If CheckConnessione() = False Then
                 MsgBox("Impossibile connettersi al DataBase!", MsgBoxStyle.Critical)
                 Me.Close()
+                Exit Sub
             End If
 
             'Se il primo parametro è vuoto, blocco
@@ -542,8 +545,9 @@ Public Class FrmAcquisizioneMain
         Dim riga As DataGridViewRow
 
 
-        ' MultiSelect is off, so this loop runs at most once. With no row selected, the globals
-        ' keep whatever values earlier actions left.
+        ' MultiSelect is off, so this loop runs at most once. With no row selected, nothing is
+        ' opened.
+        If dgwDomande.SelectedRows.Count = 0 Then Exit Sub
         For Each riga In dgwDomande.SelectedRows
             ' Cells(3) and Cells(0) rely on the column order of the search SELECT. Substring(6, 4)
             ' takes the year from a text such as "15/03/2021 00:00:00", which gives "2021".
@@ -564,6 +568,7 @@ Public Class FrmAcquisizioneMain
 
         Dim Riga As DataGridViewRow
 
+        If dgwDomande.SelectedRows.Count = 0 Then Exit Sub
         For Each Riga In dgwDomande.SelectedRows
             ' This uses the same column order and year position as in mnuModifica, but it opens
             ' the application in view mode.
@@ -582,6 +587,7 @@ Public Class FrmAcquisizioneMain
     Private Sub dgwDomande_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgwDomande.DoubleClick
         Dim riga As DataGridViewRow
 
+        If dgwDomande.SelectedRows.Count = 0 Then Exit Sub
         For Each riga In dgwDomande.SelectedRows
             ' Double click follows the mnuModifica path and opens the application in edit mode.
             gLOBALI.Glob_AnnoCorrente = riga.Cells(3).Value.ToString.Substring(6, 4)

@@ -327,7 +327,10 @@ Namespace Global.System.Data.OleDb
                         Dim v As Object = Convert(s, type)
                         If TypeOf v Is String Then toks(i) = "'" & CStr(v).Replace("'", "''") & "'" Else toks(i) = If(v Is DBNull.Value, "NULL", CStr(v))
                     Else
-                        toks(i) = "'" & CDate(Convert(t.Trim("#"c), "DATETIME")).ToString(Iso, CultureInfo.InvariantCulture) & "'"
+                        ' Jet reads a #date# month first, and day first only when that is no date.
+                        Dim d As Date
+                        If Not Date.TryParse(t.Trim("#"c), CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then d = CDate(Convert(t.Trim("#"c), "DATETIME"))
+                        toks(i) = "'" & d.ToString(Iso, CultureInfo.InvariantCulture) & "'"
                     End If
                 End If
             Next

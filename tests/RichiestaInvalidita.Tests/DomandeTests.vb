@@ -205,6 +205,11 @@ Public Class DomandeTests
         Assert.Equal({"201 Rossi"}, found(Sub()
                                               list.chkcognome.Checked = True : list.txtcognome.Text = "oss"
                                           End Sub))
+        ' A day of 12 or less must still be read day first: 5 March, not 3 May.
+        Ui.Rows("update dati_domanda set Data_Acquisizione = ? where Num_Domanda = ?", "2021-03-05 00:00:00", "201")
+        Assert.Equal({"201 Rossi"}, found(Sub()
+                                              list.chkdata.Checked = True : list.mskDataDa.Text = "04/03/2021" : list.mskDataA.Text = "06/03/2021"
+                                          End Sub))
     End Sub
 
     <Fact>
