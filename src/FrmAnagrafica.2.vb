@@ -46,6 +46,7 @@ Partial Public Class FrmAnagrafica
             ' CDate throws if Data_Nascita is DBNull.
             DataNascita = CDate(ReadDataNasc("Data_Nascita"))
         End If
+        ReadDataNasc.Close()
 
         DataDa = System.DateTime.Today.AddYears(-18).AddDays(1)
 
@@ -208,8 +209,10 @@ Partial Public Class FrmAnagrafica
                                                " ", Glob_AnnoCorrente, Glob_CodicePatronato, Glob_CodiceUfficio, Glob_NumeroDomanda).ExecuteReader
 
         If esiste.Read AndAlso esiste.HasRows Then
+            esiste.Close()
             Return True
         Else
+            esiste.Close()
             Return False
         End If
 
@@ -228,8 +231,10 @@ Partial Public Class FrmAnagrafica
                                                Glob_AnnoCorrente, Glob_CodicePatronato, Glob_CodiceUfficio, Glob_NumeroDomanda, TipoSoggetto).ExecuteReader
 
         If esiste.Read AndAlso esiste.HasRows Then
+            esiste.Close()
             Return True
         Else
+            esiste.Close()
             Return False
         End If
 
@@ -245,8 +250,10 @@ Partial Public Class FrmAnagrafica
                                                Glob_AnnoCorrente, Glob_CodicePatronato, Glob_CodiceUfficio, Glob_NumeroDomanda).ExecuteReader
 
         If esiste.Read AndAlso esiste.HasRows Then
+            esiste.Close()
             Return True
         Else
+            esiste.Close()
             Return False
         End If
 
@@ -273,6 +280,7 @@ Partial Public Class FrmAnagrafica
                 Or IsDBNull(Residenza("Civico")) _
                 Or IsDBNull(Residenza("CAP")) Then
 
+                Residenza.Close()
                 Return False
             End If
         End If
