@@ -90,11 +90,15 @@ Partial Public Class FrmAnagrafica
                         MsgBox("La data di scadenza del permesso di soggiorno non risulta corretta.", MsgBoxStyle.Exclamation)
                         Return False
 
-                    ElseIf mskdatpermesso.Text.Replace("/", "").Trim <> "" AndAlso CDate(mskdatpermesso.Text) < Date.Now Then
+                    ElseIf mskdatpermesso.Text.Replace("/", "").Trim <> "" AndAlso CDate(mskdatpermesso.Text) < Date.Today Then
 
                         ' An expired permit is accepted only with a renewal request date on or
                         ' before now.
                         If mskDatRicRinnovo.Text.Replace("/", "").Trim <> "" Then
+                            If Not IsDate(mskDatRicRinnovo.Text) Then
+                                MsgBox("La data di Rinnovo non risulta corretta.", MsgBoxStyle.Exclamation)
+                                Return False
+                            End If
                             If CDate(mskDatRicRinnovo.Text) > Date.Now Then
                                 MsgBox("Permesso scaduto. La data di Rinnovo non può essere successiva alla data odierna.", MsgBoxStyle.Exclamation)
                                 Return False
@@ -109,10 +113,14 @@ Partial Public Class FrmAnagrafica
                         MsgBox("La data di scadenza della carta di soggiorno non risulta corretta.", MsgBoxStyle.Exclamation)
                         Return False
 
-                    ElseIf mskdatcarta.Text.Replace("/", "").Trim <> "" AndAlso CDate(mskdatcarta.Text) < Date.Now Then
+                    ElseIf mskdatcarta.Text.Replace("/", "").Trim <> "" AndAlso CDate(mskdatcarta.Text) < Date.Today Then
 
                         ' An expired card follows the same renewal rule as the permit.
                         If mskDatRicRinnovo.Text.Replace("/", "").Trim <> "" Then
+                            If Not IsDate(mskDatRicRinnovo.Text) Then
+                                MsgBox("La data di Rinnovo non risulta corretta.", MsgBoxStyle.Exclamation)
+                                Return False
+                            End If
 
                             If CDate(mskDatRicRinnovo.Text) > Date.Now Then
                                 MsgBox("Carta di soggiorno scaduta. La data di Rinnovo non può essere successiva alla data odierna.", MsgBoxStyle.Exclamation)
@@ -135,9 +143,13 @@ Partial Public Class FrmAnagrafica
                         Return False
 
                     End If
-                    If mskdatpermesso.Text.Replace("/", "").Trim <> "" AndAlso CDate(mskdatpermesso.Text) < Date.Now Then
+                    If mskdatpermesso.Text.Replace("/", "").Trim <> "" AndAlso CDate(mskdatpermesso.Text) < Date.Today Then
 
                         If mskDatRicRinnovo.Text.Replace("/", "").Trim <> "" Then
+                            If Not IsDate(mskDatRicRinnovo.Text) Then
+                                MsgBox("La data di Rinnovo non risulta corretta.", MsgBoxStyle.Exclamation)
+                                Return False
+                            End If
                             If CDate(mskDatRicRinnovo.Text) > Date.Now Then
                                 MsgBox("Permesso scaduto. La data di Rinnovo non può essere successiva alla data odierna.", MsgBoxStyle.Exclamation)
                                 Return False
