@@ -12,7 +12,7 @@ Partial Public Class FrmAnagrafica
 
         ' An empty tax code clears the derived birth data and defaults sex to male.
         If txtCodfisc.Text.Trim = "" Then
-            cboProvNas.SelectedItem = -1
+            cboProvNas.SelectedIndex = -1
             mskDatNas.Text = ""
             rdbMaschio.Checked = True
         Else
@@ -56,7 +56,7 @@ Partial Public Class FrmAnagrafica
 
             Else
                 ' When no birth data can be derived, the same reset as for an empty code applies.
-                cboProvNas.SelectedItem = -1
+                cboProvNas.SelectedIndex = -1
                 mskDatNas.Text = ""
                 rdbMaschio.Checked = True
             End If
@@ -470,6 +470,7 @@ Partial Public Class FrmAnagrafica
             Exit Sub
         End If
 
+        rdd.Close()
         caricaTipoSoggetti(False)
         ' The form is cleared and the type made selectable so the new subject starts empty.
         gLOBALI.FormClear(gbxAnagrafica)
