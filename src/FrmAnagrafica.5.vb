@@ -36,6 +36,17 @@ Partial Public Class FrmAnagrafica
             txtSecCognome.Text = ""
             ' Citizenship is reset to value 0 here, while adding a subject resets it to index -1.
             cboCittadinanza.SelectedValue = 0
+            txtpermsogg.Text = ""
+            mskdatpermesso.Text = ""
+            txtcarsogg.Text = ""
+            mskdatcarta.Text = ""
+            mskIscAna.Text = ""
+            txtIscrizioneCom.Text = ""
+            rdbcelibe.Checked = False
+            rdbconiugato.Checked = False
+            rdbvedovo.Checked = False
+            rdbseparato.Checked = False
+            rdbdivorziato.Checked = False
 
             If Not IsDBNull(RdrSogg("Tipologia_soggetto")) Then
                 StrTipSogg = RdrSogg("Tipologia_soggetto")
@@ -246,6 +257,7 @@ Partial Public Class FrmAnagrafica
             MsgBox("Ogni domanda non può avere più di due soggetti", MsgBoxStyle.Information)
             Exit Sub
         End If
+        RdrSogg.Close()
 
         txtMail.Text = ""
         txtCellulare.Text = ""
