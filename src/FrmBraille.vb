@@ -128,6 +128,7 @@ Public Class FrmBraille
                       " where anno = ? and Cod_PatrAss = ? and Cod_Ufficio = ? and Num_Domanda = ? " & _
                       " ", gLOBALI.Cn_Domande)
                     AggiungiParametriDomanda(cmConta)
+                    drLeggi.Close()
                     drLeggi = cmConta.ExecuteReader
 
                     If drLeggi.Read AndAlso drLeggi.HasRows Then
@@ -135,6 +136,7 @@ Public Class FrmBraille
                     End If
                 End If
             End If
+            drLeggi.Close()
             ' When dati_domanda has no row, the controls show the values the globals already held.
             chkBraille.Checked = gLOBALI.Accertamento_CheckBraille
             TxtMailBraille.Text = gLOBALI.Accertamento_MailBraille
@@ -155,6 +157,7 @@ Public Class FrmBraille
                      " where anno = ? and Cod_PatrAss = ? and Cod_Ufficio = ? and Num_Domanda = ? " & _
                      " ", gLOBALI.Cn_Domande)
                     AggiungiParametriDomanda(cmConta)
+                    drLeggi.Close()
                     drLeggi = cmConta.ExecuteReader
 
                     If drLeggi.Read AndAlso drLeggi.HasRows Then
@@ -162,6 +165,7 @@ Public Class FrmBraille
                     End If
                 End If
             End If
+            drLeggi.Close()
             chkBraille.Checked = gLOBALI.CollocMirato_CheckBraille
             TxtMailBraille.Text = gLOBALI.CollocMirato_MailBraille
         ElseIf Prestazione = "2" Then
@@ -180,6 +184,7 @@ Public Class FrmBraille
                       " where anno = ? and Cod_PatrAss = ? and Cod_Ufficio = ? and Num_Domanda = ? " & _
                       " ", gLOBALI.Cn_Domande)
                     AggiungiParametriDomanda(cmConta)
+                    drLeggi.Close()
                     drLeggi = cmConta.ExecuteReader
 
                     If drLeggi.Read AndAlso drLeggi.HasRows Then
@@ -187,6 +192,7 @@ Public Class FrmBraille
                     End If
                 End If
             End If
+            drLeggi.Close()
             chkBraille.Checked = gLOBALI.Rived_CheckBraille
             TxtMailBraille.Text = gLOBALI.Rived_MailBraille
         End If
