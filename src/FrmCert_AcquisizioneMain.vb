@@ -47,6 +47,7 @@ Public Class FrmCert_AcquisizioneMain
         L_dtr = ck.ExecuteReader
         L_dtr.Read()
         VersDb = L_dtr.Item("Decodifica_Cert_Medico").ToString
+        L_dtr.Close()
         If VersDb.Trim <> VersExe.Trim Then
             MsgBox("Impossibile procedere all' acquisizione del certificato medico, in quanto la versione dell eseguibile non è aggiornata.", MsgBoxStyle.Critical)
             Return False
@@ -109,8 +110,7 @@ Public Class FrmCert_AcquisizioneMain
 
     Private Sub FrmCert_AcquisizioneMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ReadINI()
-        CheckConnessione()
-        If InitForm() Then
+        If Not CheckConnessione() OrElse InitForm() Then
             Try
                 If Not CheckConnessione() Then
                     MsgBox("Impossibile connettersi al DataBase! Configurare i percorsi di sistema.", MsgBoxStyle.Critical)
@@ -118,7 +118,7 @@ Public Class FrmCert_AcquisizioneMain
                     CheckConnessione()
                 End If
                 ' Runs the version check again, because FrmConfig may have changed the paths.
-                InitForm()
+                If Not InitForm() Then Me.Close()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical)
                 Exit Sub
@@ -135,10 +135,11 @@ Public Class FrmCert_AcquisizioneMain
     Sub ReadINI()
         Dim t As String
         Dim strErr As String
+        Dim f As StreamReader = Nothing
         Try
             Dim strPath As String
             strPath = My.Application.Info.DirectoryPath & "\InvCivConfig.ini"
-            Dim f As StreamReader = New StreamReader(strPath)
+            f = New StreamReader(strPath)
             Do While f.Peek() >= 0
                 t = f.ReadLine()
                 ' The tag must open the line and be followed by exactly one separator character,
@@ -173,7 +174,10 @@ Public Class FrmCert_AcquisizioneMain
                 End If
             End If
         Catch ex As Exception
-
+            If Not f Is Nothing Then f.Close()
+            If MsgBox("Errore nella lettura della configurazione: " & ex.Message & vbCrLf & "Aprire il pannello relativo?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                FrmConfig.ShowDialog()
+            End If
         End Try
 
     End Sub
@@ -256,15 +260,19 @@ Public Class FrmCert_AcquisizioneMain
 
         L_dtr = ck.ExecuteReader
 
-        If L_dtr.Read Then
-            If L_dtr.HasRows Then
-                Return True
+        Try
+            If L_dtr.Read Then
+                If L_dtr.HasRows Then
+                    Return True
+                Else
+                    Return False
+                End If
             Else
                 Return False
             End If
-        Else
-            Return False
-        End If
+        Finally
+            L_dtr.Close()
+        End Try
     End Function
 
     Private Sub GeneraXMLToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GeneraXMLToolStripMenuItem.Click
