@@ -434,7 +434,7 @@ Public Class FrmCert_Certificato
         With New OleDb.OleDbCommand("select * from cert_certificato   " & _
         " where idCertificato = " & gLOBALI.Glob_NumeroCertificato & " ", gLOBALI.Cn_Domande)
 
-            Dim Dr As OleDb.OleDbDataReader = .ExecuteReader
+            Using Dr As OleDb.OleDbDataReader = .ExecuteReader
 
             ' When no certificate row exists, every control keeps its designer default and the
             ' layout switch below is skipped.
@@ -620,6 +620,7 @@ Public Class FrmCert_Certificato
 
             End If
 
+            End Using
         End With
 
 

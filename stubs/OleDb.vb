@@ -163,6 +163,7 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbDataReader
+        Implements IDisposable
 
         Private ReadOnly names As New List(Of String)
         Friend ReadOnly Types As New List(Of Type)
@@ -256,6 +257,10 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Close()
             closed = True
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Close()
         End Sub
     End Class
 
