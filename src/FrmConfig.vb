@@ -44,30 +44,26 @@ Public Class FrmConfig
         ' Clears the previous choice so the dialog doesn't open with another field's file
         ' preselected.
         ofdFiles.FileName = ""
-        ofdFiles.ShowDialog()
-        txtContrStampa.Text = ofdFiles.FileName
+        If ofdFiles.ShowDialog() = Windows.Forms.DialogResult.OK Then txtContrStampa.Text = ofdFiles.FileName
     End Sub
 
     Private Sub btnDomande_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDomande.Click
-        fdgFolders.ShowDialog()
-        txtDomande.Text = fdgFolders.SelectedPath
+        If fdgFolders.ShowDialog() = Windows.Forms.DialogResult.OK Then txtDomande.Text = fdgFolders.SelectedPath
     End Sub
 
     Private Sub btnRiallinea_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRiallinea.Click
         ofdFiles.FileName = ""
-        ofdFiles.ShowDialog()
-        txtRiallinea.Text = ofdFiles.FileName
+        If ofdFiles.ShowDialog() = Windows.Forms.DialogResult.OK Then txtRiallinea.Text = ofdFiles.FileName
     End Sub
 
     Private Sub btnDBDomande_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDBDomande.Click
         ofdFiles.FileName = ""
-        ofdFiles.ShowDialog()
-        txtDBDomande.Text = ofdFiles.FileName
+        If ofdFiles.ShowDialog() = Windows.Forms.DialogResult.OK Then txtDBDomande.Text = ofdFiles.FileName
     End Sub
 
     Private Sub btnDBdecod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDBdecod.Click
-        ofdFiles.ShowDialog()
-        txtDBdecod.Text = ofdFiles.FileName
+        ofdFiles.FileName = ""
+        If ofdFiles.ShowDialog() = Windows.Forms.DialogResult.OK Then txtDBdecod.Text = ofdFiles.FileName
     End Sub
 
     Private Sub btnSalva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalva.Click
