@@ -18,7 +18,7 @@ Public Class FrmMenu
     CheckConnessione()
     '** Prendo la versione dell'eseguibile
     Dim cmd As New OleDbCommand("select Decodifica from Versione", Cn_Decod)
-    Dim reader As OleDb.OleDbDataReader = cmd.ExecuteReader()
+    Using reader As OleDb.OleDbDataReader = cmd.ExecuteReader()
     ' Only the first row is used; if the table is empty, the next line throws.
     reader.Read()
     VersioneAtt = reader.Item("Decodifica").ToString
@@ -30,6 +30,7 @@ Public Class FrmMenu
       FrmAcquisizioneMain.Show()
       Me.WindowState = FormWindowState.Minimized
     End If
+    End Using
   End Sub
 
   Private Sub btnConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConfig.Click
@@ -88,8 +89,8 @@ Public Class FrmMenu
     ' previous values.
     Try
 
-      Dim strFileName As String = Application.StartupPath & "\InvCivConfig.ini" _
-           , objReader As New System.IO.StreamReader(strFileName)
+      Dim strFileName As String = Application.StartupPath & "\InvCivConfig.ini"
+      Using objReader As New System.IO.StreamReader(strFileName)
       Do While objReader.Peek() >= 0
         ''Legge Riga Per Riga
         strLine = objReader.ReadLine()
@@ -105,6 +106,7 @@ Public Class FrmMenu
         If strLine.IndexOf("[MdbDecodifica]") > -1 Then path_MdbDecodifica = strLine.Remove(0, 16)
       Loop
       If Not objReader Is Nothing Then objReader.Close()
+      End Using
       StringaErrore = ""
       ' A path that was never set is Nothing, which VB also treats as equal to "", so it is
       ' reported as missing too.
