@@ -106,6 +106,7 @@ Public Class FrmPatronato
                 inserisci.ExecuteNonQuery()
             Catch ex As Exception
                 MsgBox("Errore Imprevisto: " & ex.Message, MsgBoxStyle.Critical)
+                Exit Sub
             End Try
         End If
 
