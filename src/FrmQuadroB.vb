@@ -194,12 +194,14 @@ Public Class FrmQuadroB
         cmddac = New OleDbCommand(stringasql, Cn_Domande)
         CheckSurroga = cmddac.ExecuteReader
         If CheckSurroga.Read AndAlso CheckSurroga.HasRows Then
+            CheckSurroga.Close()
             FlagInserimento = False
             Aggiornadati()
             btnSalva.Enabled = True
             Btn_IncRisarcimento.Enabled = True
             Btn_DescEvento.Enabled = True
         Else
+            CheckSurroga.Close()
             FlagInserimento = True
             cmdca = New OleDbCommand("Select max(Id_SoggettoSurroga)as MaxId from Dati_SoggettoSurroga", Cn_Domande)
             ReadInc = cmdca.ExecuteReader
@@ -280,6 +282,14 @@ Public Class FrmQuadroB
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
                     MsgBox("Errore Imprevisto: " & ex.Message, MsgBoxStyle.Critical)
+                    Dim cmdAnnullaEvento As New OleDbCommand("DELETE FROM Surroga_B WHERE Anno = ? AND Cod_Patronato = ? AND Cod_Ufficio = ? AND Numero_Pratica = ? AND IdSoggettoSurroga = ?", Cn_Domande)
+                    cmdAnnullaEvento.Parameters.Add("@Anno", Glob_AnnoCorrente)
+                    cmdAnnullaEvento.Parameters.Add("@cod_patronato", Glob_CodicePatronato)
+                    cmdAnnullaEvento.Parameters.Add("@cod_ufficio", Glob_CodiceUfficio)
+                    cmdAnnullaEvento.Parameters.Add("@Numero_Pratica", Glob_NumeroDomanda)
+                    cmdAnnullaEvento.Parameters.Add("@IdSoggettoSurroga", IdSoggettoSurrogaL)
+                    cmdAnnullaEvento.ExecuteNonQuery()
+                    Exit Sub
                 End Try
 
                 Dim cmdIncaricoPrivato As OleDbCommand
@@ -315,6 +325,7 @@ Public Class FrmQuadroB
                 IdSoggettoSurrogaL = LeggiCodSoggetto(0)
 
             End If
+            LeggiCodSoggetto.Close()
 
             Try
                 Dim cmdEliminaIncidenti As OleDbCommand
@@ -333,6 +344,7 @@ Public Class FrmQuadroB
 
             Catch ex As Exception
                 MsgBox("Errore nella cancellazione: " & ex.Message, MsgBoxStyle.Critical)
+                Exit Sub
             End Try
 
             Try
@@ -354,8 +366,8 @@ Public Class FrmQuadroB
                 MsgBox("Errore: " & ex.Message, MsgBoxStyle.Critical)
             End Try
 
+            Me.Close()
         End If
-        Me.Close()
     End Sub
 
     Private Sub Btn_DescEvento_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_DescEvento.Click
@@ -466,6 +478,7 @@ Public Class FrmQuadroB
             impsu.Close()
 
         End If
+        LeggiSoggettoSurroga.Close()
 
         stringasql = " select * from Surroga_B WHERE Anno = '" & Glob_AnnoCorrente & "' AND Cod_Patronato = '" & Glob_CodicePatronato & "' AND Cod_Ufficio = '" & Glob_CodiceUfficio & "' AND Numero_pratica = '" & Glob_NumeroDomanda & "' "
         cmdb = New OleDbCommand(stringasql, Cn_Domande)
@@ -550,6 +563,7 @@ Public Class FrmQuadroB
 
             End If
         End If
+        CheckIncidente_B.Close()
 
 
         If txtCognome.Text = "IGNOTO" Then
@@ -622,7 +636,7 @@ Public Class FrmQuadroB
             AggiornaSoggetto.Parameters.AddWithValue("@Via", TxtVia.Text)
             AggiornaSoggetto.Parameters.AddWithValue("@civico", txtCiv.Text)
             AggiornaSoggetto.Parameters.AddWithValue("@Cap", CboCAPIncidente.Text)
-            If noncentro = True Then
+            If noncentro = True AndAlso cboCittaIncidente.SelectedValue IsNot Nothing Then
                 AggiornaSoggetto.Parameters.AddWithValue("@Cod_fisco_comune", cboCittaIncidente.SelectedValue.ToString)
             Else
                 AggiornaSoggetto.Parameters.AddWithValue("@Cod_fisco_comune", cboCittaIncidente.Text)
@@ -632,6 +646,7 @@ Public Class FrmQuadroB
 
         Catch ex As Exception
             MsgBox("Errore Imprevisto: " & ex.Message, MsgBoxStyle.Critical)
+            Exit Sub
 
         End Try
 
