@@ -28,7 +28,7 @@ Public Class Frm_Art25
     End Function
 
     Private Sub CaricaDati()
-        Dim resultDichi As OleDbDataReader
+        Dim resultDichi As OleDbDataReader = Nothing
         Try
             Dim CommandDichi As New OleDbCommand("select * from dati_dichiarazione where anno = " & gLOBALI.Glob_AnnoCorrente & _
                                     " and Cod_PatrAss = @Cod_PatrAss and Cod_Ufficio = @Cod_Ufficio" & _
@@ -51,6 +51,8 @@ Public Class Frm_Art25
             End If
         Catch ex As Exception
 
+        Finally
+            If resultDichi IsNot Nothing Then resultDichi.Close()
         End Try
 
     End Sub
