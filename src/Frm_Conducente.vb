@@ -216,7 +216,7 @@ Public Class Frm_Conducente
     Private Sub cboCittaConducente_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCittaConducente.SelectedIndexChanged
 
         ' The flag is raised on entry, so resetting the CAP selection below does not re-enter this
-        ' handler. It is lowered only after the CAP list has been bound.
+        ' handler. It is lowered again before leaving, whether or not a city is selected.
         If Inibisci = False Then
             Inibisci = True
 
@@ -239,8 +239,8 @@ Public Class Frm_Conducente
                 CboCAPConducente.DisplayMember = "cap"
                 Da_cap.Dispose()
                 CboCAPConducente.SelectedIndex = -1
-                Inibisci = False
             End If
+            Inibisci = False
         End If
     End Sub
 
@@ -327,6 +327,7 @@ Public Class Frm_Conducente
             End If
         Catch ex As Exception
             MsgBox("Errore insert dati_soggettoSurroga: " & ex.Message, MsgBoxStyle.Critical)
+            Exit Sub
         End Try
 
         'INSERT sulla tabella Assicurazioni====================================
@@ -347,8 +348,8 @@ Public Class Frm_Conducente
 
             CmdUp.Connection = Cn_Domande
             CmdUp.Parameters.Clear()
-            ' This always inserts a new Assicurazione row. The computed id is returned even when
-            ' the insert shows an error, so the link written below uses it in both cases.
+            ' This always inserts a new Assicurazione row. When the insert shows an error, 0 is
+            ' returned, so the link written below marks no insurance row as linked.
             IdKeyAssConducenteResponsabile = SalvaAssicurazione() ' Qui eseguo l'insert nella tabella Assicurazione e mi restituisce il nuovo ID in Assicurazioni
             CmdUp.Parameters.AddWithValue("@IdCondResponsabile", ModQuery.getValue(IDsogg, Nothing))
             CmdUp.Parameters.AddWithValue("@TipoMezzoResponsabile", ModQuery.getValue(TxtTipoMezzoResp.Text.Trim, Nothing))
@@ -414,6 +415,7 @@ Public Class Frm_Conducente
 
         Catch ex As Exception
             MsgBox("Errore: " & ex.Message, MsgBoxStyle.Critical)
+            id = 0
         End Try
         Return id
     End Function
@@ -471,6 +473,7 @@ Public Class Frm_Conducente
 
         Dim Cognome As String
         Dim Nome As String
+        Dim Riuscito As Boolean = True
         Try
             Cognome = UCase(Trim(txtCognomeConducente.Text))
             Nome = UCase(Trim(TxtNomeConducente.Text))
@@ -512,6 +515,7 @@ Public Class Frm_Conducente
 
         Catch ex As Exception
             MsgBox("Errore modifica dati_soggettoSurroga:: " & ex.Message, MsgBoxStyle.Critical)
+            Riuscito = False
         End Try
 
         Dim CmdUpQuadroA As New OleDb.OleDbCommand
@@ -538,15 +542,21 @@ Public Class Frm_Conducente
 
         Catch ex As Exception
             MsgBox("Errore modifica Surroga_A: " & ex.Message, MsgBoxStyle.Critical)
+            Riuscito = False
         End Try
 
         ' With no linked insurance, the insurance fields typed on the form are not saved in this
         ' path.
         If IdKeyAssResponsabile <> 0 Then
-            ModificaAssicurazione(IdKeyAssResponsabile)
+            If ModificaAssicurazione(IdKeyAssResponsabile) = False Then
+                Riuscito = False
+            End If
         End If
-        ' This message appears after all three steps, whatever each one reported.
-        MsgBox("Effettuata modifica Conducente Responsabile", MsgBoxStyle.Exclamation)
+        ' This message appears after all three steps, only when none of them reported an error.
+        If Riuscito Then
+            MsgBox("Effettuata modifica Conducente Responsabile", MsgBoxStyle.Exclamation)
+        End If
+        Return Riuscito
     End Function
 
     Public Function ModificaAssicurazione(ByVal id_assicurazione)
@@ -569,9 +579,11 @@ Public Class Frm_Conducente
             cmd.Parameters.AddWithValue("@Numero_Polizza", ModQuery.getValue(txtPolizConducente.Text.Trim, Nothing))
             cmd.Parameters.AddWithValue("@Scadenza", ModQuery.getValue(txtScadenzaPolizzaCond.Text.Trim, Nothing))
             cmd.ExecuteNonQuery()
+            Return True
 
         Catch ex As Exception
             MsgBox("Errore modifica Assicurazione: " & ex.Message, MsgBoxStyle.Critical)
+            Return False
         End Try
 
     End Function
