@@ -70,6 +70,7 @@ Public Class Frm_DescEvento
           max = dr("MaxId")
         End If
       End If
+      dr.Close()
 
       InsertComm = New OleDbCommand
 
@@ -147,6 +148,7 @@ Public Class Frm_DescEvento
     SelectComm.Parameters.AddWithValue("@Cod_Ufficio", Glob_CodiceUfficio & "")
     SelectComm.Parameters.AddWithValue("@Numero_pratica", Glob_NumeroDomanda & "")
     dr = SelectComm.ExecuteReader
+    Try
 
     ' With no matching row, the fields keep their designer values.
     If dr.Read AndAlso dr.HasRows Then
@@ -179,8 +181,10 @@ Public Class Frm_DescEvento
         TxtUfficioGiudiziario.Text = dr("ufficioGiudiziario").ToString
       End If
 
-      dr.Close()
     End If
+    Finally
+      dr.Close()
+    End Try
   End Sub
 
   ''' <summary>
@@ -214,6 +218,7 @@ Public Class Frm_DescEvento
         max = dr("MaxId")
       End If
     End If
+    dr.Close()
 
     UpdateComm = New OleDbCommand
 
