@@ -33,6 +33,7 @@ Public Class Frm_DescEvento_A
                 End If
             End If
         End If
+        dtrGen.Close()
 
         Dim MyCommand As New OleDbCommand
         Try
@@ -122,8 +123,10 @@ Public Class Frm_DescEvento_A
         dtrGen = cmd.ExecuteReader()
         ' When no row matches, the fields keep their designer defaults.
         If Not dtrGen.Read() Then
+            dtrGen.Close()
             Exit Sub
         ElseIf Not dtrGen.HasRows Then
+            dtrGen.Close()
             Exit Sub
         Else
 
@@ -169,6 +172,7 @@ Public Class Frm_DescEvento_A
                     End If
                 End If
             End If
+            dtrGen.Close()
             ' *** fine carica ID Soggetto ***
 
             Dim MyCommand As New OleDbCommand
