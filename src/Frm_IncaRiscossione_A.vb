@@ -29,8 +29,9 @@ Public Class Frm_IncaRiscossione_A
         Call InitForm()
 
         ' This runs after InitForm, which in mode 0 enables txtMisura unconditionally. The
-        ' checkbox loaded by CaricaDati then decides the final state.
-        If Me.ChkMisuraRisarcimento.Checked = True Then
+        ' checkbox loaded by CaricaDati then decides the final state, except in mode 1 where it
+        ' stays locked.
+        If Me.ChkMisuraRisarcimento.Checked = True AndAlso ModalitaFlusso <> 1 Then
             Me.txtMisura.Enabled = True
         Else
             Me.txtMisura.Enabled = False
@@ -94,6 +95,8 @@ Public Class Frm_IncaRiscossione_A
             End If
         End If
 
+
+        Rs.Close()
 
         comSurroga = New OleDbCommand
         Try
@@ -310,8 +313,8 @@ Public Class Frm_IncaRiscossione_A
             End If
             Prov_Prof = Rs("ProvProf").ToString
             Com_Prof = CmbCAPProfessionista.SelectedValue = Rs("CapProf").ToString
-            Rs.Close()
         End If
+        Rs.Close()
     End Sub
     ''' <summary>
     ''' Returns False at the first empty required field, so only one message is shown. The street
@@ -385,6 +388,8 @@ Public Class Frm_IncaRiscossione_A
             End If
         End If
 
+
+        Rs.Close()
 
         comSurroga = New OleDbCommand
         Try
