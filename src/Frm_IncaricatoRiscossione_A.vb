@@ -109,6 +109,7 @@ Public Class Frm_IncaricatoRiscossione_A
                 id_progressivo = RST("MaxId") + 1
             End If
         End If
+        RST.Close()
 
         Dim RecordCmd_soggSurroga As OleDbCommand
         RecordCmd_soggSurroga = New OleDbCommand
@@ -294,8 +295,8 @@ Public Class Frm_IncaricatoRiscossione_A
 
             Prov_Prof = Tabella("ProvProf").ToString
             Com_Prof = CmbCAPProfessionista.SelectedValue = Tabella("CapProf").ToString
-            Tabella.Close()
         End If
+        Tabella.Close()
     End Sub
 
     ''' <summary>
@@ -342,6 +343,7 @@ Public Class Frm_IncaricatoRiscossione_A
                 id_progressivo = RST("MaxId") + 1
             End If
         End If
+        RST.Close()
 
 
         Dim RecordCmd_soggSurroga As OleDbCommand
