@@ -194,8 +194,8 @@ Public Class Frm_Infortunato
                 CmbCAPTrasportato.DisplayMember = "cap"
                 CmbCAP.Dispose()
                 CmbCAPTrasportato.SelectedIndex = -1
-                Inibisci = False
             End If
+            Inibisci = False
 
         End If
     End Sub
@@ -269,6 +269,7 @@ Public Class Frm_Infortunato
             ' The insurer row is inserted first so its id can be written into
             ' idAssicurazione_CondInfortunato. The same id is kept in Glob_idSurr.
             Dim ID_Ass As Integer = SalvaAssicurazione()
+            If ID_Ass = 0 Then Exit Sub
             Cm4.Parameters.AddWithValue("@IdConducente_Infortunato", getValue(ID_Soggetto, Nothing))
             Cm4.Parameters.AddWithValue("@TipoMezzo_CondInfortunato", getValue(TxtTipoMezzoCond.Text.Trim, Nothing))
             Cm4.Parameters.AddWithValue("@TargaMezzo_CondInfortunato", getValue(txtTargaMezzoCond.Text.Trim, Nothing))
@@ -278,6 +279,9 @@ Public Class Frm_Infortunato
             ' The key parameters go last because their placeholders follow the SET list.
             AggiungiParametriDomanda(Cm4)
             Cm4.ExecuteNonQuery()
+            SoggettoSurroga = True
+            idSurr = ID_Soggetto
+            idAssicurazione_CondInfortunato = ID_Ass
             MsgBox("Effettuato inserimento Conducente", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
         Catch ex As Exception
             MsgBox("Errore: " & ex.Message, MsgBoxStyle.Critical)
@@ -286,13 +290,13 @@ Public Class Frm_Infortunato
 
     ''' <summary>
     ''' This inserts a new insurer row and returns its id as the table maximum plus one. On an empty
-    ''' table the id stays 0. The id is returned even when the insert fails; that error is only
-    ''' shown in a message box.
+    ''' table the id is 1. When the insert fails, the error is shown in a message box and 0 is
+    ''' returned.
     ''' </summary>
     Function SalvaAssicurazione() As Integer
 
         'SELEZIONO VALORE CHIAVE TABELLA ASSICURAZIONE
-        Dim ID_Assicurazione As Integer = 0
+        Dim ID_Assicurazione As Integer = 1
         Dim Rs As OleDbDataReader = New OleDbCommand("select  max(IDAssicurazione) AS IDAssicurazione from  Assicurazione", Cn_Domande).ExecuteReader
         If Rs.Read AndAlso Rs.HasRows AndAlso Not IsDBNull(Rs(0)) Then
             If Not IsDBNull(Rs.Item("IDAssicurazione")) Then
@@ -324,6 +328,7 @@ Public Class Frm_Infortunato
             Cm.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox("Errore: " & ex.Message, MsgBoxStyle.Critical)
+            Return 0
         End Try
         Return ID_Assicurazione
     End Function
@@ -376,8 +381,8 @@ Public Class Frm_Infortunato
 
     ''' <summary>
     ''' This updates the subject row, then the vehicle fields in Surroga_A, then the insurer only if
-    ''' one was loaded. Each step has its own Try, so a failure shows a message and the later steps
-    ''' still run. The final success message is always shown.
+    ''' one was loaded. A failure in the subject or Surroga_A step shows a message and skips the
+    ''' later steps and the success message.
     ''' </summary>
     Private Function ModificaInfortunato(ByVal id_soggetto, ByVal ID_ASS)
         Dim Cognome As String = UCase(Trim(TxtCognomeTrasp.Text))
@@ -415,6 +420,7 @@ Public Class Frm_Infortunato
             Cm2.Dispose()
         Catch ex As Exception
             MsgBox("Errore: " & ex.Message, MsgBoxStyle.Critical)
+            Exit Function
         End Try
 
         'UPDATE DATI_SURROGA (CONDUCENTE)
@@ -440,6 +446,7 @@ Public Class Frm_Infortunato
 
         Catch ex As Exception
             MsgBox("Errore: " & ex.Message, MsgBoxStyle.Critical)
+            Exit Function
         End Try
 
         ' With no insurer loaded, insurer fields typed on this path are not saved.
@@ -522,10 +529,9 @@ Public Class Frm_Infortunato
             Try
                 Dim cmd3 As New OleDbCommand
                 cmd3.Connection = Cn_Domande
-                ' This uses the id loaded in CaricaDati, so it targets IDAssicurazione 0 when no
-                ' insurer was linked.
+                ' This uses the id loaded in CaricaDati and is skipped when no insurer was linked.
                 cmd3.CommandText = " delete  from  Assicurazione  where IDAssicurazione = " & idAssicurazione_CondInfortunato & ""
-                cmd3.ExecuteNonQuery()
+                If Not idAssicurazione_CondInfortunato = 0 Then cmd3.ExecuteNonQuery()
                 cmd3.Dispose()
                 MsgBox("Cancellazione correttamente effettuata", MsgBoxStyle.Exclamation)
             Catch ex As Exception

@@ -124,6 +124,7 @@ Public Class SurrogheTests
                    i.TxtAssiTrasportato.Text = "TERZA SPA"
                End Sub)
         Assert.Equal("Effettuato inserimento Conducente", Clic(i.btnSalvaTrasp))
+        Assert.Equal("Modifica correttamente effettuata", Clic(i.btnSalvaTrasp))
         Descrizione(q.Btn_DescEvento, "TAMPONAMENTO")
         Incaricato(q.Btn_IncRisarcimento)
 
