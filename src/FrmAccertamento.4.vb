@@ -418,7 +418,7 @@ Partial Public Class FrmAccertamento
             Else
                 ' The twelve slot values are passed in the same day and half-day order as the
                 ' update above. Keep both lists aligned when adding a slot.
-                INSERISCIDatiVisita(Glob_AnnoCorrente, Glob_CodicePatronato, Glob_CodiceUfficio, Glob_NumeroDomanda, B_To_S(Lunedi_Mattina.Checked), B_To_S(Lunedi_Pomeriggio.Checked), B_To_S(Martedi_Mattina.Checked), B_To_S(Martedi_Pomeriggio.Checked), B_To_S(Mercoledi_Mattina.Checked), B_To_S(Mercoledi_Pomeriggio.Checked), B_To_S(Giovedi_Mattina.Checked), B_To_S(Giovedi_Pomeriggio.Checked), B_To_S(Venerdi_Mattina.Checked), B_To_S(Venerdi_Pomeriggio.Checked), B_To_S(Sabato_Mattina.Checked), B_To_S(Sabato_Pomeriggio.Checked))
+                If Not INSERISCIDatiVisita(Glob_AnnoCorrente, Glob_CodicePatronato, Glob_CodiceUfficio, Glob_NumeroDomanda, B_To_S(Lunedi_Mattina.Checked), B_To_S(Lunedi_Pomeriggio.Checked), B_To_S(Martedi_Mattina.Checked), B_To_S(Martedi_Pomeriggio.Checked), B_To_S(Mercoledi_Mattina.Checked), B_To_S(Mercoledi_Pomeriggio.Checked), B_To_S(Giovedi_Mattina.Checked), B_To_S(Giovedi_Pomeriggio.Checked), B_To_S(Venerdi_Mattina.Checked), B_To_S(Venerdi_Pomeriggio.Checked), B_To_S(Sabato_Mattina.Checked), B_To_S(Sabato_Pomeriggio.Checked)) Then Exit Sub
             End If
             MsgBox("Dati Accertamento correttamente salvati", MsgBoxStyle.Information)
 

@@ -231,7 +231,7 @@ Partial Public Class FrmAnagrafica
                 ' A new application is created only for an "R0" subject with no existing
                 ' application. Its date is passed as text in dd/MM/yyyy form.
                 If cboTipSog.SelectedValue = "R0" And Not DomandaEsistente() Then
-                    INSERISCIDomanda(gLOBALI.Glob_AnnoCorrente, gLOBALI.Glob_CodicePatronato, gLOBALI.Glob_CodiceUfficio, gLOBALI.Glob_NumeroDomanda, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, txtCognome.Text.Trim, txtCodfisc.Text, Date.Now.ToString("dd/MM/yyyy"))
+                    If Not INSERISCIDomanda(gLOBALI.Glob_AnnoCorrente, gLOBALI.Glob_CodicePatronato, gLOBALI.Glob_CodiceUfficio, gLOBALI.Glob_NumeroDomanda, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, txtCognome.Text.Trim, txtCodfisc.Text, Date.Now.ToString("dd/MM/yyyy")) Then Exit Sub
                 End If
 
                 ' The row is matched on TipoSoggetto_Ori, the type it was last saved with, while
@@ -284,7 +284,7 @@ Partial Public Class FrmAnagrafica
                     TipoSoggetto_Ori = cboTipSog.SelectedValue
 
                 Else
-                    INSERISCISoggetto(gLOBALI.Glob_AnnoCorrente, gLOBALI.Glob_CodicePatronato, gLOBALI.Glob_CodiceUfficio, gLOBALI.Glob_NumeroDomanda, Nothing, txtCodfisc.Text, cboTipSog.SelectedValue, txtCognome.Text, txtNome.Text, mskDatNas.Text, txtSecCognome.Text, sesso, cboProvNas.SelectedValue, Nothing, Nothing, Nothing, Nothing, Nothing, StatoC, txtDisplayDatAcq.Text)
+                    If Not INSERISCISoggetto(gLOBALI.Glob_AnnoCorrente, gLOBALI.Glob_CodicePatronato, gLOBALI.Glob_CodiceUfficio, gLOBALI.Glob_NumeroDomanda, Nothing, txtCodfisc.Text, cboTipSog.SelectedValue, txtCognome.Text, txtNome.Text, mskDatNas.Text, txtSecCognome.Text, sesso, cboProvNas.SelectedValue, Nothing, Nothing, Nothing, Nothing, Nothing, StatoC, txtDisplayDatAcq.Text) Then Exit Sub
 
                     ' The display fields are refreshed only when a new "R0" subject is inserted.
                     If cboTipSog.SelectedValue = "R0" Then
@@ -365,7 +365,7 @@ Partial Public Class FrmAnagrafica
                         ' success message, so OkNextSog ends up True either way.
                         OkNextSog = True
                     Else
-                        INSERISCIDichiarazione(gLOBALI.Glob_AnnoCorrente, gLOBALI.Glob_CodicePatronato, gLOBALI.Glob_CodiceUfficio, gLOBALI.Glob_NumeroDomanda, cboCittadinanza.SelectedValue, txtpermsogg.Text.Trim, DatPerm, txtcarsogg.Text.Trim, DatCart, txtprofessione.Text.Trim, txtDisplayDatAcq.Text, txtMail.Text.Trim, txtTelefono.Text.Trim, txtCellulare.Text.Trim, datIscAna, txtIscrizioneCom.Text.Trim, StrConsenso, txtNominativo1.Text.Trim, txtNominativo2.Text.Trim, DatRic)
+                        If Not INSERISCIDichiarazione(gLOBALI.Glob_AnnoCorrente, gLOBALI.Glob_CodicePatronato, gLOBALI.Glob_CodiceUfficio, gLOBALI.Glob_NumeroDomanda, cboCittadinanza.SelectedValue, txtpermsogg.Text.Trim, DatPerm, txtcarsogg.Text.Trim, DatCart, txtprofessione.Text.Trim, txtDisplayDatAcq.Text, txtMail.Text.Trim, txtTelefono.Text.Trim, txtCellulare.Text.Trim, datIscAna, txtIscrizioneCom.Text.Trim, StrConsenso, txtNominativo1.Text.Trim, txtNominativo2.Text.Trim, DatRic) Then Exit Sub
 
                     End If
 

@@ -47,8 +47,8 @@ Module ModQuery
                     Return DBNull.Value
                 Else
                     'gestione errore data
-                    If field > CDate("31/12/2049 23:59:00") Then
-                        Return CDate("31/12/2049 23:59:00")
+                    If field > New DateTime(2049, 12, 31, 23, 59, 0) Then
+                        Return New DateTime(2049, 12, 31, 23, 59, 0)
                     Else
                         Return field
                     End If
@@ -109,13 +109,13 @@ Module ModQuery
 
             '--- esecuzione comando
             cmd.ExecuteNonQuery()
+            Return True
 
 
         Catch ex As Exception
             '--- gestione errori
             MsgBox("Errore: " & ex.Message, MsgBoxStyle.Critical)
-            ' Success and failure both return Nothing. The message box is the only sign that the
-            ' insert did not happen.
+            ' Success returns True and failure returns Nothing, after the message box.
             Return Nothing
         End Try
     End Function
@@ -182,6 +182,7 @@ Module ModQuery
 
             '--- esecuzione comando
             cmd.ExecuteNonQuery()
+            Return True
 
 
         Catch ex As Exception
@@ -255,6 +256,7 @@ Module ModQuery
             cmd.Parameters.AddWithValue("@Data_Ric_Rinnovo", (getValue(Data_Ric_Rinnovo)))
             '--- esecuzione comando
             cmd.ExecuteNonQuery()
+            Return True
 
 
         Catch ex As Exception
@@ -320,6 +322,7 @@ Module ModQuery
 
             '--- esecuzione comando
             cmd.ExecuteNonQuery()
+            Return True
 
         Catch ex As Exception
             '--- gestione errori
