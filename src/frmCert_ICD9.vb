@@ -230,6 +230,10 @@ Public Class FrmCert_ICD9
 
         ' The two radio buttons are exclusive, so only one of these two assignments runs.
         If rdbDescr.Checked = True Then
+            If cboCercaPatologie.SelectedValue Is Nothing Then
+                MsgBox("Attenzione! Selezionare una Patologia.", MsgBoxStyle.Exclamation)
+                Exit Sub
+            End If
             idCodice = cboCercaPatologie.SelectedValue.ToString
         End If
 

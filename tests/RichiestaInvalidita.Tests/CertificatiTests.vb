@@ -252,6 +252,9 @@ Public Class CertificatiTests
                    d.rdbDescr.Checked = True
                    d.txtRicerca.Text = "salmonella"
                End Sub)
+        Dim s As IAsyncResult = Ui.BeginClick(d.btnSalva)
+        Assert.Equal("Attenzione! Selezionare una Patologia.", Ui.Answer())
+        Ui.Finish(s)
         Ui.Click(d.btnCerca)
         Ui.Run(Sub() d.cboCercaPatologie.SelectedIndex = 0)
         Ui.Click(d.btnSalva)
