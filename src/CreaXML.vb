@@ -718,21 +718,21 @@ Public Module CreaXML
 
             If reader.Read AndAlso reader.HasRows Then
 
-                Dim UmaDomandaImp As XmlNode
+                Dim NodoInteressato As XmlNode
                 ' The reader is closed before the nested calls open their own readers on
                 ' Cn_Domande. Their return values are ignored, so a failure inside them, already
                 ' shown in a message box, does not stop this function from returning True.
                 Select Case CInt(reader(0))
                     Case 1
                         reader.Close()
-                        UmaDomandaImp = nodo.AppendChild(XmlDomanda.CreateElement("Maggiorenne"))
-                        Nodo_AnagraficaInteressato(UmaDomandaImp, anno, Cod_PatrAss, Cod_Ufficio, Num_Domanda)
+                        NodoInteressato = nodo.AppendChild(XmlDomanda.CreateElement("Maggiorenne"))
+                        Nodo_AnagraficaInteressato(NodoInteressato, anno, Cod_PatrAss, Cod_Ufficio, Num_Domanda)
 
                     Case Is > 1
                         reader.Close()
-                        UmaDomandaImp = nodo.AppendChild(XmlDomanda.CreateElement("MinorenneOInterdetto"))
-                        Nodo_AnagraficaInteressato(UmaDomandaImp, anno, Cod_PatrAss, Cod_Ufficio, Num_Domanda)
-                        Nodo_Responsabile(UmaDomandaImp, anno, Cod_PatrAss, Cod_Ufficio, Num_Domanda)
+                        NodoInteressato = nodo.AppendChild(XmlDomanda.CreateElement("MinorenneOInterdetto"))
+                        Nodo_AnagraficaInteressato(NodoInteressato, anno, Cod_PatrAss, Cod_Ufficio, Num_Domanda)
+                        Nodo_Responsabile(NodoInteressato, anno, Cod_PatrAss, Cod_Ufficio, Num_Domanda)
 
                 End Select
             End If
@@ -2127,9 +2127,9 @@ Public Module CreaXML
                         CreaNodoConducente(Responsabile, IdConducResp)
 
                         If Not IsDBNull(reader("Proprietario")) AndAlso CStr(reader("Proprietario")) <> "" Then
-                            Dim DordAutore As XmlAttribute
-                            DordAutore = Responsabile.Attributes.Append(XmlDomanda.CreateAttribute("DatiProprietario"))
-                            DordAutore.InnerText = reader("Proprietario")
+                            Dim attrProprietario As XmlAttribute
+                            attrProprietario = Responsabile.Attributes.Append(XmlDomanda.CreateAttribute("DatiProprietario"))
+                            attrProprietario.InnerText = reader("Proprietario")
                         End If
 
                         ' tipo e targa del responsabile
@@ -2164,9 +2164,9 @@ Public Module CreaXML
                     CreaNodoConducente(trasportato, IdConducTrasp)
 
                     If Not IsDBNull(reader("Proprietario_CondInfortunato")) AndAlso CStr(reader("Proprietario_CondInfortunato")) <> "" Then
-                        Dim DordAutore As XmlAttribute
-                        DordAutore = trasportato.Attributes.Append(XmlDomanda.CreateAttribute("DatiProprietario"))
-                        DordAutore.InnerText = reader("Proprietario_CondInfortunato")
+                        Dim attrProprietario As XmlAttribute
+                        attrProprietario = trasportato.Attributes.Append(XmlDomanda.CreateAttribute("DatiProprietario"))
+                        attrProprietario.InnerText = reader("Proprietario_CondInfortunato")
                     End If
 
                     ' tipo e targa del mezzo del conducente

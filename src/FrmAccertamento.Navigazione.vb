@@ -9,7 +9,7 @@ Partial Public Class FrmAccertamento
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
 
         Dim bPrimoSi As Boolean = rdbSi.Checked
-        Dim aaa1 As String
+        Dim filePath As String
 
         ' In ModalitaFlusso 1 InitForm disables data entry, so Next only closes and restores the
         ' menu, skipping the checks and file creation.
@@ -26,9 +26,9 @@ Partial Public Class FrmAccertamento
         Dim sceltaCrea As DialogResult = MsgBox("Acquisizione Domanda terminata. Si vuole procedere alla creazione del file?", MsgBoxStyle.YesNo)
         If sceltaCrea = MsgBoxResult.Yes Then
             Me.Cursor = Cursors.WaitCursor
-            ' aaa1 is passed to CreaFileDomanda and then given, quoted, to the checker as its
+            ' filePath is passed to CreaFileDomanda and then given, quoted, to the checker as its
             ' argument.
-            CreaXML.CreaFileDomanda(gLOBALI.Glob_AnnoCorrente, gLOBALI.Glob_CodicePatronato, gLOBALI.Glob_CodiceUfficio, gLOBALI.Glob_NumeroDomanda, gLOBALI.path_ArchivioFile, aaa1)
+            CreaXML.CreaFileDomanda(gLOBALI.Glob_AnnoCorrente, gLOBALI.Glob_CodicePatronato, gLOBALI.Glob_CodiceUfficio, gLOBALI.Glob_NumeroDomanda, gLOBALI.path_ArchivioFile, filePath)
 
             Dim sceltaCtrl As DialogResult
             sceltaCtrl = MsgBox("Si vuole procedere al controllo del file appena generato?", MsgBoxStyle.YesNo)
@@ -39,7 +39,7 @@ Partial Public Class FrmAccertamento
                     ' Wait is True, so the form blocks until the checker process exits and only
                     ' then marks the application as checked. Chr(34) keeps the file path as one
                     ' argument even when it contains spaces.
-                    Shell(gLOBALI.path_ControlloFile & " " & Chr(34) & aaa1 & Chr(34), AppWinStyle.NormalFocus, True)
+                    Shell(gLOBALI.path_ControlloFile & " " & Chr(34) & filePath & Chr(34), AppWinStyle.NormalFocus, True)
                     Try
                         Dim cmdSoggettoDF As New OleDbCommand
                         cmdSoggettoDF.Connection = gLOBALI.Cn_Domande

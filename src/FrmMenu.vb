@@ -4,9 +4,9 @@ Public Class FrmMenu
 
 
   Private Sub btnPatronati_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPatronati.Click
-    Dim ie As Object
-    ie = CreateObject("shell.application")
-    ie.open("http://www.inps.it/servizi/patronati/main.htm")
+    Dim shellApp As Object
+    shellApp = CreateObject("shell.application")
+    shellApp.open("http://www.inps.it/servizi/patronati/main.htm")
   End Sub
 
   Private Sub btnNewDomanda_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewDomanda.Click
