@@ -237,7 +237,7 @@ Partial Public Class FrmAccertamento
                     End If
 
                     If Not IsDBNull(dtrDatiAnag.Item("Data_Sentenza")) Then
-                        mskDatSent.Text = CStr(dtrDatiAnag.Item("Data_Sentenza")).ToString
+                        mskDatSent.Text = CStr(dtrDatiAnag.Item("Data_Sentenza"))
                     End If
 
                     'RIVEDIBILITA
@@ -249,7 +249,7 @@ Partial Public Class FrmAccertamento
                         If CStr(dtrDatiAnag.Item("Rived_InvCiv")).Trim.ToUpper = "S" Then
                             chkInvRiv.Checked = True
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_InvCivPerc")) Then
-                                txtpercRiv.Text = CStr(dtrDatiAnag.Item("Rived_InvCivPerc")).ToString
+                                txtpercRiv.Text = CStr(dtrDatiAnag.Item("Rived_InvCivPerc"))
                             End If
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_MinPsi")) Then
                                 If CStr(dtrDatiAnag.Item("Rived_MinPsi")).Trim.ToUpper = "S" Then
@@ -261,10 +261,10 @@ Partial Public Class FrmAccertamento
                             ' verbale, expiry and sentenza date of each review are cleared
                             ' separately.
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_InvCiv_DatVerb")) Then
-                                mskDatVerInvRiv.Text = CStr(dtrDatiAnag.Item("Rived_InvCiv_DatVerb")).ToString
+                                mskDatVerInvRiv.Text = CStr(dtrDatiAnag.Item("Rived_InvCiv_DatVerb"))
                             End If
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_InvCiv_DatScad")) Then
-                                mskDatScaInvRiv.Text = CStr(dtrDatiAnag.Item("Rived_InvCiv_DatScad")).ToString
+                                mskDatScaInvRiv.Text = CStr(dtrDatiAnag.Item("Rived_InvCiv_DatScad"))
                             End If
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_InvCiv_FlagSent")) Then
                                 If CStr(dtrDatiAnag.Item("Rived_InvCiv_FlagSent")).Trim.ToUpper = "S" Then
@@ -277,7 +277,7 @@ Partial Public Class FrmAccertamento
                                 End If
                             End If
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_InvCiv_DatSent")) Then
-                                mskDatSenInvRiv.Text = CStr(dtrDatiAnag.Item("Rived_InvCiv_DatSent")).ToString
+                                mskDatSenInvRiv.Text = CStr(dtrDatiAnag.Item("Rived_InvCiv_DatSent"))
                             End If
 
                         End If
@@ -290,10 +290,10 @@ Partial Public Class FrmAccertamento
                             chkCiecoRiv.Checked = True
 
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_Cieco_DatVerb")) Then
-                                mskDatVerCieRiv.Text = CStr(dtrDatiAnag.Item("Rived_Cieco_DatVerb")).ToString
+                                mskDatVerCieRiv.Text = CStr(dtrDatiAnag.Item("Rived_Cieco_DatVerb"))
                             End If
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_Cieco_DatScad")) Then
-                                mskDatScaCieRiv.Text = CStr(dtrDatiAnag.Item("Rived_Cieco_DatScad")).ToString
+                                mskDatScaCieRiv.Text = CStr(dtrDatiAnag.Item("Rived_Cieco_DatScad"))
                             End If
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_Cieco_FlagSent")) Then
                                 If CStr(dtrDatiAnag.Item("Rived_Cieco_FlagSent")).Trim.ToUpper = "S" Then
@@ -306,7 +306,7 @@ Partial Public Class FrmAccertamento
                                 End If
                             End If
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_Cieco_DatSent")) Then
-                                mskDatSenCieRiv.Text = CStr(dtrDatiAnag.Item("Rived_Cieco_DatSent")).ToString
+                                mskDatSenCieRiv.Text = CStr(dtrDatiAnag.Item("Rived_Cieco_DatSent"))
                             End If
 
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_CheckBraille")) Then
@@ -325,10 +325,10 @@ Partial Public Class FrmAccertamento
                             chkSordoRiv.Checked = True
 
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_Sordo_DatVerb")) Then
-                                mskDatVerSorRiv.Text = CStr(dtrDatiAnag.Item("Rived_Sordo_DatVerb")).ToString
+                                mskDatVerSorRiv.Text = CStr(dtrDatiAnag.Item("Rived_Sordo_DatVerb"))
                             End If
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_Sordo_DatScad")) Then
-                                mskDatScaSorRiv.Text = CStr(dtrDatiAnag.Item("Rived_Sordo_DatScad")).ToString
+                                mskDatScaSorRiv.Text = CStr(dtrDatiAnag.Item("Rived_Sordo_DatScad"))
                             End If
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_Sordo_FlagSent")) Then
                                 If CStr(dtrDatiAnag.Item("Rived_Sordo_FlagSent")).Trim.ToUpper = "S" Then
@@ -341,7 +341,7 @@ Partial Public Class FrmAccertamento
                                 End If
                             End If
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_Sordo_DatSent")) Then
-                                mskDatSenSorRiv.Text = CStr(dtrDatiAnag.Item("Rived_Sordo_DatSent")).ToString
+                                mskDatSenSorRiv.Text = CStr(dtrDatiAnag.Item("Rived_Sordo_DatSent"))
                             End If
                         End If
                     End If
@@ -356,10 +356,10 @@ Partial Public Class FrmAccertamento
                                 End If
                             End If
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_Hand_DatVerb")) Then
-                                mskDatVerHanRiv.Text = CStr(dtrDatiAnag.Item("Rived_Hand_DatVerb")).ToString
+                                mskDatVerHanRiv.Text = CStr(dtrDatiAnag.Item("Rived_Hand_DatVerb"))
                             End If
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_Hand_DatScad")) Then
-                                mskDatScaHanRiv.Text = CStr(dtrDatiAnag.Item("Rived_Hand_DatScad")).ToString
+                                mskDatScaHanRiv.Text = CStr(dtrDatiAnag.Item("Rived_Hand_DatScad"))
                             End If
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_Hand_FlagSent")) Then
                                 If CStr(dtrDatiAnag.Item("Rived_Hand_FlagSent")).Trim.ToUpper = "S" Then
@@ -372,7 +372,7 @@ Partial Public Class FrmAccertamento
                                 End If
                             End If
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_Hand_DatSent")) Then
-                                mskDatSenHanRiv.Text = CStr(dtrDatiAnag.Item("Rived_Hand_DatSent")).ToString
+                                mskDatSenHanRiv.Text = CStr(dtrDatiAnag.Item("Rived_Hand_DatSent"))
                             End If
                         End If
                     End If
@@ -381,10 +381,10 @@ Partial Public Class FrmAccertamento
                         If CStr(dtrDatiAnag.Item("Rived_Disab")).Trim.ToUpper = "S" Then
                             chkDisabRiv.Checked = True
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_Disab_DatVerb")) Then
-                                mskDatVerDisRiv.Text = CStr(dtrDatiAnag.Item("Rived_Disab_DatVerb")).ToString
+                                mskDatVerDisRiv.Text = CStr(dtrDatiAnag.Item("Rived_Disab_DatVerb"))
                             End If
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_Disab_DatScad")) Then
-                                mskDatScaDisRiv.Text = CStr(dtrDatiAnag.Item("Rived_Disab_DatScad")).ToString
+                                mskDatScaDisRiv.Text = CStr(dtrDatiAnag.Item("Rived_Disab_DatScad"))
                             End If
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_Disab_FlagSent")) Then
                                 If CStr(dtrDatiAnag.Item("Rived_Disab_FlagSent")).Trim.ToUpper = "S" Then
@@ -397,7 +397,7 @@ Partial Public Class FrmAccertamento
                                 End If
                             End If
                             If Not IsDBNull(dtrDatiAnag.Item("Rived_Disab_DatSent")) Then
-                                mskDatSenDisRiv.Text = CStr(dtrDatiAnag.Item("Rived_Disab_DatSent")).ToString
+                                mskDatSenDisRiv.Text = CStr(dtrDatiAnag.Item("Rived_Disab_DatSent"))
                             End If
                         End If
                     End If

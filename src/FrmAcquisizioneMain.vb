@@ -157,8 +157,8 @@ Public Class FrmAcquisizioneMain
         ' SQL: ufficio first, then the number range, then the surname.
         cboCmd.SelectCommand.Parameters.AddWithValue("?", txtUfficio.Text.Trim)
         If chknumero.Checked Then
-            cboCmd.SelectCommand.Parameters.AddWithValue("?", txtNumDa.Text.Trim.ToString)
-            cboCmd.SelectCommand.Parameters.AddWithValue("?", txtNumA.Text.Trim.ToString)
+            cboCmd.SelectCommand.Parameters.AddWithValue("?", txtNumDa.Text.Trim)
+            cboCmd.SelectCommand.Parameters.AddWithValue("?", txtNumA.Text.Trim)
         End If
         If chkcognome.Checked Then
             ' The wildcards on both sides make this a "contains" match: "ROSS" also matches

@@ -99,7 +99,7 @@ Public Class FrmPatronato
             Try
                 inserisci.CommandText = "insert into dati_patronato (cod_patronato, cod_ufficio, nome_patrass, data_acquisizione) values (@cod_patronato, @cod_ufficio, @nome_patrass, @data_acquisizione)"
                 inserisci.Connection = Cn_Domande
-                inserisci.Parameters.Add("@cod_patronato", txtcodpatr.Text.ToString.Trim.ToUpper)
+                inserisci.Parameters.Add("@cod_patronato", txtcodpatr.Text.Trim.ToUpper)
                 inserisci.Parameters.Add("@cod_ufficio", txtufficio.Text.Trim.ToUpper)
                 inserisci.Parameters.Add("@nome_patrass", cbopatronato.Text.Trim.ToUpper)
                 inserisci.Parameters.Add("@data_acquisizione", Date.Now.ToString)
