@@ -13,7 +13,7 @@ Partial Public Class FrmAccertamento
 
         ' In ModalitaFlusso 1 InitForm disables data entry, so Next only closes and restores the
         ' menu, skipping the checks and file creation.
-        If gLOBALI.ModalitaFlusso = 1 Then
+        If gLOBALI.ModalitaFlusso = TipoModalitaFlusso.Consultazione Then
             FrmMenu.WindowState = FormWindowState.Normal
             Close()
             Exit Sub
@@ -225,7 +225,7 @@ Partial Public Class FrmAccertamento
     ''' </summary>
     Public Sub InitForm()
         Select Case gLOBALI.ModalitaFlusso
-            Case 0
+            Case TipoModalitaFlusso.Variazione
                 gbxTipAcc.Visible = True
                 gbxCertificati.Visible = True
                 gbxMirato.Visible = False
@@ -240,7 +240,7 @@ Partial Public Class FrmAccertamento
                 rdbRiv.Checked = False
                 rdbRiv.Visible = False
 
-            Case 1
+            Case TipoModalitaFlusso.Consultazione
                 btnSalva.Visible = False
                 gbxAccertamento.Enabled = False
                 cboASL.BackColor = gLOBALI.Disabilitato

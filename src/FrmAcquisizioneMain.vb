@@ -222,7 +222,7 @@ Public Class FrmAcquisizioneMain
 
                 ' ModalitaFlusso 0 is the value every insert/modify path sets before opening
                 ' FrmAnagrafica; only the view paths set 1.
-                gLOBALI.ModalitaFlusso = 0
+                gLOBALI.ModalitaFlusso = TipoModalitaFlusso.Variazione
                 FrmAnagrafica.Show()
                 Me.Close()
 
@@ -399,7 +399,7 @@ Public Class FrmAcquisizioneMain
             gLOBALI.Glob_CodicePatronato = txtPatronato.Text
             gLOBALI.Glob_CodiceUfficio = txtUfficio.Text
             gLOBALI.Glob_NumeroDomanda = UltimaDomanda
-            gLOBALI.ModalitaFlusso = 0
+            gLOBALI.ModalitaFlusso = TipoModalitaFlusso.Variazione
             FrmAnagrafica.Show()
             Me.Close()
         End If
@@ -498,7 +498,7 @@ Public Class FrmAcquisizioneMain
         gLOBALI.Glob_NumeroDomanda = txtNumDomanda.Text.Trim
         ' Inserisci/Modifica does not check whether the number exists; FrmAnagrafica receives it
         ' in mode 0 either way.
-        gLOBALI.ModalitaFlusso = 0
+        gLOBALI.ModalitaFlusso = TipoModalitaFlusso.Variazione
         FrmAnagrafica.Show()
         Me.Close()
     End Sub
@@ -511,7 +511,7 @@ Public Class FrmAcquisizioneMain
         If Not DomandaEsistente() Then
             MsgBox("Domanda inesistente", MsgBoxStyle.Information)
         Else
-            gLOBALI.ModalitaFlusso = 1
+            gLOBALI.ModalitaFlusso = TipoModalitaFlusso.Consultazione
             FrmAnagrafica.Show()
             Me.Close()
         End If
@@ -558,7 +558,7 @@ Public Class FrmAcquisizioneMain
 
         gLOBALI.Glob_CodicePatronato = txtPatronato.Text
         gLOBALI.Glob_CodiceUfficio = txtUfficio.Text
-        gLOBALI.ModalitaFlusso = 0
+        gLOBALI.ModalitaFlusso = TipoModalitaFlusso.Variazione
         FrmAnagrafica.Show()
         Me.Close()
 
@@ -579,7 +579,7 @@ Public Class FrmAcquisizioneMain
 
         gLOBALI.Glob_CodicePatronato = txtPatronato.Text
         gLOBALI.Glob_CodiceUfficio = txtUfficio.Text
-        gLOBALI.ModalitaFlusso = 1
+        gLOBALI.ModalitaFlusso = TipoModalitaFlusso.Consultazione
         FrmAnagrafica.Show()
         Me.Close()
 
@@ -596,7 +596,7 @@ Public Class FrmAcquisizioneMain
         Next
         gLOBALI.Glob_CodicePatronato = txtPatronato.Text
         gLOBALI.Glob_CodiceUfficio = txtUfficio.Text
-        gLOBALI.ModalitaFlusso = 0
+        gLOBALI.ModalitaFlusso = TipoModalitaFlusso.Variazione
         FrmAnagrafica.Show()
         Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
     End Sub

@@ -171,7 +171,7 @@ Partial Public Class FrmAnagrafica
         mskDatNas.Enabled = False
 
         Select Case gLOBALI.ModalitaFlusso
-            Case 0 ' - Acquisizione
+            Case TipoModalitaFlusso.Variazione ' - Acquisizione
 
                 cboProvNas.Enabled = True
                 rdbcelibe.Checked = True
@@ -198,7 +198,7 @@ Partial Public Class FrmAnagrafica
 
                 txtCodfisc.Focus()
                 btnSalva.Visible = True
-            Case 1 ' - Consultazione
+            Case TipoModalitaFlusso.Consultazione ' - Consultazione
 
                 gbxAnagrafica.Enabled = False
                 btnSalva.Visible = False

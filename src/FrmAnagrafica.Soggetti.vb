@@ -217,7 +217,7 @@ Partial Public Class FrmAnagrafica
             Else
                 ' The reminder is shown only when ModalitaFlusso is 0. In any other mode the
                 ' refusal is silent.
-                If ModalitaFlusso = 0 Then
+                If ModalitaFlusso = TipoModalitaFlusso.Variazione Then
                     MsgBox("E' necessario salvare i dati relativi all'anagrafica per inserire i dati di residenza e domicilio.", MsgBoxStyle.Information)
                 End If
             End If

@@ -7,7 +7,7 @@ Public Class FrmCert_AcquisizioneMain
     Private Sub btnSalva_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNuovo.Click
         Glob_Intrasportabilità = False
         Glob_Modifica = False
-        ModalitaFlusso = 0
+        ModalitaFlusso = TipoModalitaFlusso.Variazione
         ' Type 1 is the introductory certificate and type 2 the supplementary one. The empty
         ' number clears any certificate left from an earlier edit or view.
         Glob_TipoCertificato = 1
@@ -20,7 +20,7 @@ Public Class FrmCert_AcquisizioneMain
     Private Sub btnNuovo_Int_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNuovo_Int.Click
         Glob_Intrasportabilità = True
         Glob_Modifica = False
-        ModalitaFlusso = 0
+        ModalitaFlusso = TipoModalitaFlusso.Variazione
         Glob_TipoCertificato = 2
         Glob_NumeroCertificato = ""
         ' Only values 4, 5 and 2 open a form; any other value opens nothing, but the menu is still
@@ -209,7 +209,7 @@ Public Class FrmCert_AcquisizioneMain
 
     Private Sub mnuModifica_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuModifica.Click
         Dim r As DataGridViewRow
-        ModalitaFlusso = 0
+        ModalitaFlusso = TipoModalitaFlusso.Variazione
         Glob_Modifica = True
 
         For Each r In dgwDomande.SelectedRows
@@ -234,7 +234,7 @@ Public Class FrmCert_AcquisizioneMain
     Private Sub MnuVisualizza_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuVisualizza.Click
         Dim r As DataGridViewRow
         ' ModalitaFlusso is 1 only when viewing; new and edit use 0.
-        ModalitaFlusso = 1
+        ModalitaFlusso = TipoModalitaFlusso.Consultazione
         Glob_Modifica = False
         For Each r In dgwDomande.SelectedRows
             Glob_NumeroCertificato = r.Cells(0).Value.ToString

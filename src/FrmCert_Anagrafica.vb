@@ -30,7 +30,7 @@ Public Class FrmCert_Anagrafica
     ''' </summary>
     Sub InitForm()
         Select Case ModalitaFlusso
-            Case 0
+            Case TipoModalitaFlusso.Variazione
                 txtCodiceFiscaleSog.BackColor = Obbligatorio
                 txtCognomeSog.BackColor = Obbligatorio
                 txtNomeSog.BackColor = Obbligatorio
@@ -40,7 +40,7 @@ Public Class FrmCert_Anagrafica
                 gbxSoggetto.Enabled = True
                 gbxMedico.Enabled = True
                 btnSalva.Enabled = True
-            Case 1
+            Case TipoModalitaFlusso.Consultazione
                 gbxSoggetto.Enabled = False
                 gbxMedico.Enabled = False
                 btnSalva.Enabled = False

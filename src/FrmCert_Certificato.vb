@@ -62,7 +62,7 @@ Public Class FrmCert_Certificato
         CaricaDati()
 
         Select Case gLOBALI.ModalitaFlusso
-            Case 0
+            Case TipoModalitaFlusso.Variazione
                 ' A new certificate starts with all Si/No radio pairs cleared, even if CaricaDati
                 ' set them from stored values.
                 If Not gLOBALI.Glob_Modifica Then
@@ -86,7 +86,7 @@ Public Class FrmCert_Certificato
                     End If
                 End If
 
-            Case 1
+            Case TipoModalitaFlusso.Consultazione
                 If Not chkGiustificativo.Enabled Then
                     txtDiagnosi.Enabled = False
                     txtLuogo.Enabled = False
@@ -103,7 +103,7 @@ Public Class FrmCert_Certificato
     ''' </summary>
     Sub InitForm()
         Select Case gLOBALI.ModalitaFlusso
-            Case 0
+            Case TipoModalitaFlusso.Variazione
                 ' The Obbligatorio colour marks the fields that CheckForm requires in mode 0.
                 cboAsl.BackColor = gLOBALI.Obbligatorio
                 cboProv.BackColor = gLOBALI.Obbligatorio
@@ -124,7 +124,7 @@ Public Class FrmCert_Certificato
 
 
             ' Mode 1 is a view-only pass: every input group and free-text field is disabled.
-            Case 1
+            Case TipoModalitaFlusso.Consultazione
                 gbxASL.Enabled = False
                 gbxICD9.Enabled = False
                 gbxTipodom.Enabled = False
@@ -298,7 +298,7 @@ Public Class FrmCert_Certificato
         Dim DataAcq As String
 
         ' In mode 1 the form is read-only. Fine closes it without validating or saving.
-        If gLOBALI.ModalitaFlusso = 1 Then
+        If gLOBALI.ModalitaFlusso = TipoModalitaFlusso.Consultazione Then
             Me.Close()
             FrmCert_AcquisizioneMain.WindowState = FormWindowState.Normal
             Exit Sub
@@ -758,7 +758,7 @@ Public Class FrmCert_Certificato
     Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         ' The code group follows the checkbox only in mode 0. Unticking it clears the code so no
         ' stale code is saved with the flag off.
-        If gLOBALI.ModalitaFlusso = 0 Then
+        If gLOBALI.ModalitaFlusso = TipoModalitaFlusso.Variazione Then
             gbxPatologia.Enabled = CheckBox1.Checked
             If Not CheckBox1.Checked Then
                 txtCodicePatologiaPsichiatrica.Text = ""

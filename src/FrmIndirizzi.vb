@@ -122,7 +122,7 @@ Public Class FrmIndirizzi
     ''' </summary>
     Public Sub InitForm()
         Select Case ModalitaFlusso
-            Case 0
+            Case TipoModalitaFlusso.Variazione
                 gbxres.Enabled = True
                 If FrmAnagrafica.cboTipSog.SelectedValue = "R0" Then
                     gbxdim.Enabled = True
@@ -139,7 +139,7 @@ Public Class FrmIndirizzi
                 txtcivres.BackColor = Obbligatorio
                 CboASLRes.BackColor = Obbligatorio
                 btnsalva.Visible = True
-            Case 1
+            Case TipoModalitaFlusso.Consultazione
                 btnsalva.Visible = False
                 gbxres.Enabled = False
                 gbxdim.Enabled = False
@@ -697,7 +697,7 @@ Public Class FrmIndirizzi
 
     Private Sub btnannulla_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnannulla.Click
         Select Case ModalitaFlusso
-            Case 0
+            Case TipoModalitaFlusso.Variazione
                 ' Mode 0 asks before discarding unless the data was saved; mode 1 is read-only and
                 ' closes at once.
                 If salvato = True Then
@@ -707,7 +707,7 @@ Public Class FrmIndirizzi
                         Me.Close() : Me.Dispose()
                     End If
                 End If
-            Case 1
+            Case TipoModalitaFlusso.Consultazione
                 Me.Close() : Me.Dispose()
         End Select
     End Sub

@@ -33,7 +33,7 @@ Public Class FrmQuadroA
     Public Sub InitForm()
 
         Select Case ModalitaFlusso
-            Case 1
+            Case TipoModalitaFlusso.Consultazione
                 cboSuProA.Enabled = False
                 cboSuProA.BackColor = Disabilitato
                 cboComInfortunioA.Enabled = False
@@ -359,7 +359,7 @@ Public Class FrmQuadroA
         Else
             CheckIncidente_A.Close()
 
-            If ModalitaFlusso = 1 Then
+            If ModalitaFlusso = TipoModalitaFlusso.Consultazione Then
 
                 MsgBox("La Domanda non ha Surroghe Quadro A", MsgBoxStyle.Information)
                 Me.Close()

@@ -50,7 +50,7 @@ Public Class FrmQuadroB
     Public Sub InitForm()
 
         Select Case ModalitaFlusso
-            Case 1
+            Case TipoModalitaFlusso.Consultazione
                 cboSuProB.Enabled = False
                 cboSuProB.BackColor = Disabilitato
                 txtProvB.Enabled = False
@@ -556,7 +556,7 @@ Public Class FrmQuadroB
 
         Else
 
-            If ModalitaFlusso = 1 Then
+            If ModalitaFlusso = TipoModalitaFlusso.Consultazione Then
 
                 MsgBox("La Domanda non ha Surroghe Quadro B", MsgBoxStyle.Information)
                 Me.Close()

@@ -658,7 +658,7 @@ Public Class Frm_Conducente
         '--** MODALITA FORM VISUALIZZAZIONE/INSERIMENTO **--
 
         Select Case gLOBALI.ModalitaFlusso
-            Case 0
+            Case TipoModalitaFlusso.Variazione
                 '1°CASO:
                 'A) INSERIMENTO
                 '    Quando:
@@ -685,7 +685,7 @@ Public Class Frm_Conducente
                 cboCittaConducente.Enabled = True
                 CboCAPConducente.Enabled = True
 
-            Case 1
+            Case TipoModalitaFlusso.Consultazione
                 '2°CASO:
                 'B) VISUALIZZAZIONE
                 '    Quando:

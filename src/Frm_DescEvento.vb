@@ -17,7 +17,7 @@ Public Class Frm_DescEvento
     ' 0 makes every field editable and shows the save and delete buttons; 1 is read-only
     ' consultation. Any other value leaves the designer state unchanged.
     Select Case ModalitaFlusso
-      Case 0
+      Case TipoModalitaFlusso.Variazione
         TxtDescrizioneEvento.Enabled = True
 
         TxtTestimoni.Enabled = True
@@ -29,7 +29,7 @@ Public Class Frm_DescEvento
         btnCancella.Visible = True
         btnSalva.Visible = True
 
-      Case 1 'lettura
+      Case TipoModalitaFlusso.Consultazione 'lettura
         TxtDescrizioneEvento.Enabled = False
 
         TxtTestimoni.Enabled = False

@@ -78,7 +78,7 @@ Public Class Frm_DescEvento_A
         ' 0 makes every field editable and shows the action buttons. 1 is read-only. Any other
         ' value leaves the designer state unchanged.
         Select Case ModalitaFlusso
-            Case Is = 0
+            Case TipoModalitaFlusso.Variazione
 
                 Me.TxtDescrizioneEvento.Enabled = True
                 Me.TxtTestimoni.Enabled = True
@@ -88,7 +88,7 @@ Public Class Frm_DescEvento_A
                 Me.TxtUfficioGiudiziario.Enabled = True
                 Me.btnCancella.Visible = True
                 Me.btnSalva.Visible = True
-            Case Is = 1
+            Case TipoModalitaFlusso.Consultazione
 
                 Me.btnSalva.Enabled = False
                 Me.TxtDescrizioneEvento.Enabled = False

@@ -31,7 +31,7 @@ Public Class Frm_IncaRiscossione_A
         ' This runs after InitForm, which in mode 0 enables txtMisura unconditionally. The
         ' checkbox loaded by CaricaDati then decides the final state, except in mode 1 where it
         ' stays locked.
-        If Me.ChkMisuraRisarcimento.Checked = True AndAlso ModalitaFlusso <> 1 Then
+        If Me.ChkMisuraRisarcimento.Checked = True AndAlso ModalitaFlusso <> TipoModalitaFlusso.Consultazione Then
             Me.txtMisura.Enabled = True
         Else
             Me.txtMisura.Enabled = False
@@ -41,7 +41,7 @@ Public Class Frm_IncaRiscossione_A
         ' Mode 0 makes every field editable. Mode 1 locks them and hides Salva and Cancella. Any
         ' other value leaves the designer defaults.
         Select Case ModalitaFlusso
-            Case 0  'gestione
+            Case TipoModalitaFlusso.Variazione  'gestione
                 btnSalva.Enabled = True
                 Me.TxtCognomeProfessionista.Enabled = True
                 Me.TxtNomeProfessionista.Enabled = True
@@ -58,7 +58,7 @@ Public Class Frm_IncaRiscossione_A
                 Me.ChkPenaleInCorso.Enabled = True
                 Me.btnCancella.Visible = True
                 Me.btnSalva.Visible = True
-            Case 1  'invio
+            Case TipoModalitaFlusso.Consultazione  'invio
                 btnSalva.Enabled = False
                 Me.TxtCognomeProfessionista.Enabled = False
                 Me.TxtNomeProfessionista.Enabled = False

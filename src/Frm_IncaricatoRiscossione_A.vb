@@ -52,7 +52,7 @@ Public Class Frm_IncaricatoRiscossione_A
     ''' </summary>
     Public Sub InitForm()
         Select Case ModalitaFlusso
-            Case Is = 0 'modifica o inserimento
+            Case TipoModalitaFlusso.Variazione 'modifica o inserimento
                 btnSalva.Enabled = True
                 TxtCognomeProfessionista.Enabled = True
                 TxtNomeProfessionista.Enabled = True
@@ -69,7 +69,7 @@ Public Class Frm_IncaricatoRiscossione_A
                 ChkPenaleInCorso.Enabled = True
                 btnCancella.Visible = True
                 btnSalva.Visible = True
-            Case Is = 1 'visualizzazione
+            Case TipoModalitaFlusso.Consultazione 'visualizzazione
                 btnSalva.Enabled = False
                 TxtCognomeProfessionista.Enabled = False
                 TxtNomeProfessionista.Enabled = False

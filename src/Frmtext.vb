@@ -16,11 +16,11 @@ Public Class FrmText
 
         ' Other values keep the designer default, an editable box.
         Select Case ModalitaFlusso
-            Case 0
+            Case TipoModalitaFlusso.Variazione
                 'update
                 txtTesto.Enabled = True
 
-            Case 1
+            Case TipoModalitaFlusso.Consultazione
                 'sola lettura
                 txtTesto.Enabled = False
         End Select

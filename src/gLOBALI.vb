@@ -6,7 +6,7 @@ Module gLOBALI
         ProgDB1 = 1
     End Enum
 
-    Public ModalitaFlusso As TipoModalitaFlusso = 0
+    Public ModalitaFlusso As TipoModalitaFlusso = TipoModalitaFlusso.Variazione
 
     Public Cn_Domande As New OleDb.OleDbConnection
     Public Cn_Decod As New OleDb.OleDbConnection
