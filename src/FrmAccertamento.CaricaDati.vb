@@ -535,9 +535,9 @@ Partial Public Class FrmAccertamento
 
         Catch ex As Exception
         Finally
-            If dtrDatiAnag IsNot Nothing AndAlso Not dtrDatiAnag.IsClosed Then dtrDatiAnag.Close()
-            If dtrDatiVisita IsNot Nothing AndAlso Not dtrDatiVisita.IsClosed Then dtrDatiVisita.Close()
-            If dtrDichiarazione IsNot Nothing AndAlso Not dtrDichiarazione.IsClosed Then dtrDichiarazione.Close()
+            If dtrDatiAnag IsNot Nothing Then dtrDatiAnag.Close()
+            If dtrDatiVisita IsNot Nothing Then dtrDatiVisita.Close()
+            If dtrDichiarazione IsNot Nothing Then dtrDichiarazione.Close()
         End Try
 
     End Sub

@@ -249,12 +249,6 @@ Namespace Global.System.Data.OleDb
             Return GetValue(i) Is DBNull.Value
         End Function
 
-        Public ReadOnly Property IsClosed() As Boolean
-            Get
-                Return closed
-            End Get
-        End Property
-
         Public Sub Close()
             closed = True
         End Sub
