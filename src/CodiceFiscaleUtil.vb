@@ -71,8 +71,8 @@ Public Class CodiceFiscaleUtil
     End Sub
 
     ''' <summary>
-    ''' On null, wrong-length or bad-check-letter input, a message box is shown and Nothing is
-    ''' returned.
+    ''' On null, wrong-length or bad-check-letter input, or a place code found in no table, a message
+    ''' box is shown and Nothing is returned.
     ''' </summary>
     Public Shared Function getDatiNascita(ByVal cf As String) As DatiNascita
         If cf Is Nothing Then
@@ -99,9 +99,13 @@ Public Class CodiceFiscaleUtil
             cNascita = (CType(listaComuni.Item(codBelfiore.ToUpper), Comune))
             datiNascita = New DatiNascita(CDate(getDataNascita(dataCF)), cNascita)
         Else
-            ' If there is no exact match, the place code is retried with one substitution letter
-            ' turned back into its digit.
+            ' If there is no exact match, the place code is retried with its substitution letters
+            ' turned back into digits.
             Dim BelfioreOmocodico As String = GestisciOmocod(codBelfiore.ToUpper)
+            If Not listaComuni.ContainsKey(BelfioreOmocodico) Then
+                MsgBox("Comune di nascita del Codice Fiscale non trovato")
+                Return Nothing
+            End If
             cNascita = (CType(listaComuni.Item(BelfioreOmocodico), Comune))
             datiNascita = New DatiNascita(CDate(getDataNascita(dataCF)), cNascita)
         End If
@@ -110,26 +114,25 @@ Public Class CodiceFiscaleUtil
 
 
     ''' <summary>
-    ''' In L,M,N,P,Q,R,S,T,U,V, each letter stands for the digit 0 to 9 in that order. Only the
-    ''' first such letter in positions 1 to 3 is mapped, and every occurrence of it in the string is
-    ''' replaced. For example, "L2M4" becomes "L214". If none of those positions holds one of these
-    ''' letters, the result is Nothing.
+    ''' In L,M,N,P,Q,R,S,T,U,V, each letter stands for the digit 0 to 9 in that order. Every such
+    ''' letter in positions 1 to 3 is mapped, and the first character is kept. For example, "L2MQ"
+    ''' becomes "L214".
     ''' </summary>
     Public Shared Function GestisciOmocod(ByVal Belfiore) As String
-        Dim Comune As String
+        Dim Comune As String = Belfiore
 
         For i = 1 To 3
             Select Case Belfiore.Substring(i, 1)
-                Case "L" : Comune = Belfiore.Replace("L", "0") : Exit For
-                Case "M" : Comune = Belfiore.Replace("M", "1") : Exit For
-                Case "N" : Comune = Belfiore.Replace("N", "2") : Exit For
-                Case "P" : Comune = Belfiore.Replace("P", "3") : Exit For
-                Case "Q" : Comune = Belfiore.Replace("Q", "4") : Exit For
-                Case "R" : Comune = Belfiore.Replace("R", "5") : Exit For
-                Case "S" : Comune = Belfiore.Replace("S", "6") : Exit For
-                Case "T" : Comune = Belfiore.Replace("T", "7") : Exit For
-                Case "U" : Comune = Belfiore.Replace("U", "8") : Exit For
-                Case "V" : Comune = Belfiore.Replace("V", "9") : Exit For
+                Case "L" : Comune = Comune.Remove(i, 1).Insert(i, "0")
+                Case "M" : Comune = Comune.Remove(i, 1).Insert(i, "1")
+                Case "N" : Comune = Comune.Remove(i, 1).Insert(i, "2")
+                Case "P" : Comune = Comune.Remove(i, 1).Insert(i, "3")
+                Case "Q" : Comune = Comune.Remove(i, 1).Insert(i, "4")
+                Case "R" : Comune = Comune.Remove(i, 1).Insert(i, "5")
+                Case "S" : Comune = Comune.Remove(i, 1).Insert(i, "6")
+                Case "T" : Comune = Comune.Remove(i, 1).Insert(i, "7")
+                Case "U" : Comune = Comune.Remove(i, 1).Insert(i, "8")
+                Case "V" : Comune = Comune.Remove(i, 1).Insert(i, "9")
             End Select
         Next
 
@@ -138,6 +141,7 @@ Public Class CodiceFiscaleUtil
 
     Public Shared Function getComuneNascita(ByVal cf As String) As String
         Dim datiNascita As DatiNascita = CodiceFiscaleUtil.getDatiNascita(cf)
+        If datiNascita Is Nothing Then Return Nothing
         Dim comune As String = datiNascita.Comune
         Return comune
     End Function
@@ -180,6 +184,7 @@ Public Class CodiceFiscaleUtil
                     myChar = "ABCDEFGHIJKLMNOPQRSTUVWXYZ".Substring(p, 1).ToCharArray.GetValue(0)
                 End If
                 p = "ABCDEFGHIJKLMNOPQRSTUVWXYZ".IndexOf(myChar)
+                If p = -1 Then Return False
                 ' Even k is the 1st, 3rd, 5th... character, which takes its score from dispari.
                 ' Odd k uses pari, which scores a letter by its alphabet index.
                 If (k Mod 2 = 0) Then
@@ -202,7 +207,7 @@ Public Class CodiceFiscaleUtil
     ''' </summary>
     Private Shared Function getDataNascita(ByVal dataCF As String) As String
         Dim data As String
-        Dim anno As Integer = 1900 + CInt(dataCF.Substring(0, 2))
+        Dim anno As Integer = 1900 + CInt(DecodificaOmocodia(dataCF.Substring(0, 2)))
         Dim mese As Integer
         Dim giorno As Integer
         Dim lettera As String = dataCF.Substring(2, 1)
@@ -234,7 +239,7 @@ Public Class CodiceFiscaleUtil
             Case "T"
                 mese = 12
         End Select
-        giorno = CInt(dataCF.Substring(3, 2))
+        giorno = CInt(DecodificaOmocodia(dataCF.Substring(3, 2)))
         ' A day above 40 marks a female holder, and 40 is removed to get the real day.
         If giorno > 40 Then
             giorno = giorno - 40
@@ -244,7 +249,7 @@ Public Class CodiceFiscaleUtil
         ' 19YY is tried first. 20YY is used only when that day, month and year do not form a valid
         ' date.
         If IsDate(data) = False Then
-            anno = 2000 + CInt(dataCF.Substring(0, 2))
+            anno = 2000 + CInt(DecodificaOmocodia(dataCF.Substring(0, 2)))
 
         End If
         Dim tmpDataNascita As Date = New Date(anno, mese, giorno)
@@ -252,6 +257,19 @@ Public Class CodiceFiscaleUtil
         ' with CDate.
         data = CStr(tmpDataNascita)
         Return data
+    End Function
+
+    ''' <summary>
+    ''' Turns the substitution letters L,M,N,P,Q,R,S,T,U,V of a code's digits back into the digits
+    ''' 0 to 9. For example, "6L" becomes "60".
+    ''' </summary>
+    Public Shared Function DecodificaOmocodia(ByVal Cifre As String) As String
+        Dim Risultato As String = ""
+        For Each c As Char In Cifre.ToUpper
+            Dim p As Integer = "LMNPQRSTUV".IndexOf(c)
+            Risultato &= If(p <> -1, CStr(p), CStr(c))
+        Next
+        Return Risultato
     End Function
 
 End Class

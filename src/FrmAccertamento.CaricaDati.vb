@@ -12,8 +12,8 @@ Partial Public Class FrmAccertamento
         Dim dtrDatiAnag As OleDbDataReader = Nothing
         Dim dtrDatiVisita As OleDbDataReader = Nothing
         Dim dtrDichiarazione As OleDbDataReader = Nothing
-        ' An exception at any step skips every step after it. The form keeps whatever was set
-        ' before the failure, and the caller is not told.
+        ' An exception at any step skips every step after it and is shown to the user. The form
+        ' keeps whatever was set before the failure.
         Try
             ' OleDb binds the ? markers by position and ignores the parameter names, so the four
             ' AddWithValue calls must stay in the same order as anno, Cod_PatrAss, Cod_Ufficio and
@@ -534,6 +534,7 @@ Partial Public Class FrmAccertamento
             dtrDichiarazione.Close()
 
         Catch ex As Exception
+            MsgBox("ERRORE: " & ex.Message, MsgBoxStyle.Critical)
         Finally
             If dtrDatiAnag IsNot Nothing Then dtrDatiAnag.Close()
             If dtrDatiVisita IsNot Nothing Then dtrDatiVisita.Close()

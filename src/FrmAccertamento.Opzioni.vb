@@ -382,36 +382,41 @@ Partial Public Class FrmAccertamento
         CmdDatiSoggetto.Parameters.AddWithValue("@num_pratica", CStr(Glob_NumeroDomanda))
         Dim RdrDatiSoggetto As OleDbDataReader = CmdDatiSoggetto.ExecuteReader
 
-        If RdrDatiSoggetto.Read = True Then
-            If RdrDatiSoggetto.HasRows = True Then
-                If IsDBNull(RdrDatiSoggetto(0)) = False Then
-                    esito = 1
+        Try
+            If RdrDatiSoggetto.Read = True Then
+                If RdrDatiSoggetto.HasRows = True Then
+                    If IsDBNull(RdrDatiSoggetto(0)) = False Then
+                        esito = 1
+                    Else
+                        esito = 0
+                    End If
                 Else
                     esito = 0
                 End If
             Else
                 esito = 0
             End If
-        Else
-            esito = 0
-        End If
 
 
-        If esito = 1 Then
-            ' The lower bound is stored in DataFineSostegno and the upper bound in
-            ' DataInizioSostegno. The test below uses them the other way round from what the
-            ' names suggest.
-            DataFineSostegno = DateAdd(DateInterval.Year, 2, RdrDatiSoggetto(0))
-            DataInizioSostegno = DateAdd(DateInterval.Year, 21, RdrDatiSoggetto(0))
+            If esito = 1 Then
+                ' The lower bound is stored in DataFineSostegno and the upper bound in
+                ' DataInizioSostegno. The test below uses them the other way round from what the
+                ' names suggest.
+                DataFineSostegno = DateAdd(DateInterval.Year, 2, RdrDatiSoggetto(0))
+                DataInizioSostegno = DateAdd(DateInterval.Year, 21, RdrDatiSoggetto(0))
 
-            If DataFineSostegno <= RdrDatiSoggetto(1) And DataInizioSostegno >= RdrDatiSoggetto(1) Then
-                Return True
+                If DataFineSostegno <= RdrDatiSoggetto(1) And DataInizioSostegno >= RdrDatiSoggetto(1) Then
+                    Return True
+                Else
+                    Return False
+                End If
             Else
                 Return False
             End If
-        Else
-            Return False
-        End If
+        Finally
+            RdrDatiSoggetto.Close()
+            CmdDatiSoggetto.Dispose()
+        End Try
 
     End Function
 

@@ -46,8 +46,8 @@ Partial Public Class FrmAnagrafica
 
                 ' Characters 10-11 of the tax code hold the birth day, and for women 40 is added
                 ' to it. Any value above 31 therefore means female: 45 is a woman born on the 5th.
-                ' CInt expects two digits at this position.
-                If CInt(txtCodfisc.Text.Substring(9, 2)) > 31 Then
+                ' Substitution letters in these two digits are read as their digits.
+                If CInt(CodiceFiscaleUtil.DecodificaOmocodia(txtCodfisc.Text.Substring(9, 2))) > 31 Then
                     rdbFemmina.Checked = True
                 Else
                     rdbMaschio.Checked = True

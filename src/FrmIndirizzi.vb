@@ -425,7 +425,7 @@ Public Class FrmIndirizzi
     Private Sub CaricaCAP()
         If Inibisci = False Then
             Dim cmd As New OleDbDataAdapter("select distinct(CAP) from CAP_Sedi_NEW where CODICECATASTALE = ? order by cap", Cn_Decod)
-            cmd.SelectCommand.Parameters.AddWithValue("@CODICECATASTALE", cbolocres.SelectedValue.ToString)
+            cmd.SelectCommand.Parameters.AddWithValue("@CODICECATASTALE", Convert.ToString(cbolocres.SelectedValue))
             Dim tabC As New DataTable
             cmd.Fill(tabC)
             cboCapRes.DataSource = tabC
@@ -443,7 +443,7 @@ Public Class FrmIndirizzi
         'carica la combo dei cap per DOMICILIATO A:
         If Inibisci = False Then
             Dim cmd As New OleDbDataAdapter("select distinct(CAP) from CAP_Sedi_NEW where CODICECATASTALE = ? order by cap", Cn_Decod)
-            cmd.SelectCommand.Parameters.AddWithValue("@CODICECATASTALE", cbolocdim.SelectedValue.ToString)
+            cmd.SelectCommand.Parameters.AddWithValue("@CODICECATASTALE", Convert.ToString(cbolocdim.SelectedValue))
             Dim tabC As New DataTable
             cmd.Fill(tabC)
             CboCAPdim.DataSource = tabC
@@ -458,7 +458,7 @@ Public Class FrmIndirizzi
         'carica la combo dei cap Per le Comunicazioni:
         If Inibisci = False Then
             Dim cmd As New OleDbDataAdapter("select distinct(CAP) from CAP_Sedi_NEW where CODICECATASTALE = ? order by cap", Cn_Decod)
-            cmd.SelectCommand.Parameters.AddWithValue("@CODICECATASTALE", cboloccom.SelectedValue.ToString)
+            cmd.SelectCommand.Parameters.AddWithValue("@CODICECATASTALE", Convert.ToString(cboloccom.SelectedValue))
             Dim tabC As New DataTable
             cmd.Fill(tabC)
             Cbocapcom.DataSource = tabC

@@ -79,12 +79,11 @@ Public Class Frm_Art25
 
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
 
-        ' The save runs before moving on, and failures are ignored, so navigation always
-        ' continues.
+        ' The save runs before moving on. If it fails, the error is shown and the form stays open.
         If chkArt25.Checked = True Then
-            UpdateArt25(True)
+            If Not UpdateArt25(True) Then Exit Sub
         Else
-            UpdateArt25(False)
+            If Not UpdateArt25(False) Then Exit Sub
         End If
 
         FrmAccertamento.Show()
@@ -100,7 +99,7 @@ Public Class Frm_Art25
 
     'UpdateArt25 consente di modificare l'articolo 25
 
-    Private Sub UpdateArt25(ByVal Art25 As Boolean)
+    Private Function UpdateArt25(ByVal Art25 As Boolean) As Boolean
         Try
             Dim CommandUpdDichiarazione As New OleDbCommand
 
@@ -132,11 +131,14 @@ Public Class Frm_Art25
             ' This only updates an existing dati_dichiarazione row. With no matching row, nothing
             ' is saved and no error is raised.
             CommandUpdDichiarazione.ExecuteNonQuery()
+            Return True
 
         Catch ex As Exception
+            MsgBox("ERRORE: " & ex.Message, MsgBoxStyle.Critical)
+            Return False
         End Try
 
 
-    End Sub
+    End Function
 
 End Class

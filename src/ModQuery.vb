@@ -36,7 +36,9 @@ Module ModQuery
             ' Numbers and booleans pass through with no default substitution, so 0 and False are
             ' stored as they are, not as null.
             Case GetType(System.Int32).Name, GetType(System.Int64).Name, _
-               GetType(System.Boolean).Name, GetType(System.Double).Name
+               GetType(System.Boolean).Name, GetType(System.Double).Name, _
+               GetType(System.Decimal).Name, GetType(System.Int16).Name, _
+               GetType(System.Single).Name, GetType(System.Byte).Name
                 Return field
             ' A date after the cap is replaced by the cap. For example, 15/03/2050 is stored as
             ' 31/12/2049 23:59:00, while earlier dates pass unchanged.
@@ -59,8 +61,8 @@ Module ModQuery
                 Else
                     Return field
                 End If
-            ' Any type not listed above, such as Decimal, Short or Single, is never stored as
-            ' given. It becomes Vdefault, or DBNull when there is none.
+            ' Any type not listed above is never stored as given. It becomes Vdefault, or DBNull
+            ' when there is none.
             Case Else
                 If Not Vdefault Is Nothing Then
                     Return Vdefault

@@ -131,6 +131,10 @@ Public Class CertificatiTests
         Ui.Click(l.btnCerca)
         Assert.Equal("BIANCHI", Ui.Run(Function() CStr(l.dgwDomande.Rows(0).Cells(1).Value)))
         Assert.Equal(1, Ui.Run(Function() l.dgwDomande.Rows.Count))
+        ' A girl born in Rome on 1 January 2015, her code's last four digits as substitution letters.
+        Chiudi(Anagrafica(Of FrmCert_Anagrafica)(l.btnNuovo, "BNCGLI15A4MHRLME", "BIANCO", "GIULIA"))
+        Dim r As DataRow = Ui.Rows("select DataNascita, Sesso, LuogoNascita from Cert_Soggetto where Cognome = ?", "BIANCO").Rows(0)
+        Assert.Equal(New Object() {New Date(2015, 1, 1), "F", "ROMA"}, New Object() {CDate(r(0)), r(1), r(2)})
     End Sub
 
     <Fact>

@@ -19,6 +19,8 @@ Public Class DomandeTests
 
     Friend Shared ReadOnly Rossi As String = Cf("RSSMRA60C15H501")
     Private Shared ReadOnly Bianchi As String = Cf("BNCNNA65L60H501")
+    ' The same code with its last four digits turned into substitution letters.
+    Private Shared ReadOnly BianchiOmocodia As String = Cf("BNCNNA65L6LHRLM")
     Private Shared ReadOnly Verdi As String = Cf("VRDLCU75E10G811")
 
     Private Shared Sub Validate(ByVal c As Control)
@@ -304,7 +306,7 @@ Public Class DomandeTests
         Ui.Click(a.btn_tsbAggiungi)
         Ui.Run(Sub()
                    a.cboTipSog.SelectedValue = "T0"
-                   a.txtCodfisc.Text = Bianchi
+                   a.txtCodfisc.Text = BianchiOmocodia
                End Sub)
         Validate(a.txtCodfisc)
         Ui.Run(Sub()
@@ -340,7 +342,7 @@ Public Class DomandeTests
         Ui.Finish(h2, 60)
         Dim xml As String = IO.File.ReadAllText(IO.Directory.GetFiles(IO.Path.Combine(Ui.Folder, "Archivio"), "Rossi_*.xml").Single())
         For Each part As String In {"<NumeroDomanda>101</NumeroDomanda>", "<CodiceFiscale>" & Rossi & "</CodiceFiscale>", "<Responsabile TipoResponsabile=""T"">",
-                                    "<CodiceFiscale>" & Bianchi & "</CodiceFiscale>", "<Via>VIA MILANO</Via>", "<CodiceAsl>120101</CodiceAsl>",
+                                    "<CodiceFiscale>" & BianchiOmocodia & "</CodiceFiscale>", "<Via>VIA MILANO</Via>", "<CodiceAsl>120101</CodiceAsl>",
                                     "<DescrizioneIstitutoRicovero>CLINICA SOLE</DescrizioneIstitutoRicovero>", "<Via>VIALE EUROPA</Via>",
                                     "<InvalidoCivile MinoratoPsichico=""N"">S</InvalidoCivile>", "<CiecoCivile>S</CiecoCivile>", "<SordoCivile>N</SordoCivile>",
                                     "CodiceUnivocoCertificato=""12345678901""", "CodiceUnivocoCertificato=""10987654321""", "<Consenso>N</Consenso>",
@@ -362,8 +364,19 @@ Public Class DomandeTests
         Dim nato As Date = Date.Today.AddYears(-17).AddMonths(-9)
         Ui.BeginClick(Anagrafica(list, "301", NatoIl(nato), "Rossi", "Mario", nato.ToString("dd/MM/yyyy")).btnNext)
         Assert.Equal("Codice fiscale ambiguo, controllare la data di nascita.", Ui.Answer())
-        Assert.NotNull(Ui.WaitFor(Of Frm_Art25)())
-        Ui.Run(Sub() Ui.Forms.Frm_Art25.Dispose())
+        Dim art25 As Frm_Art25 = Ui.WaitFor(Of Frm_Art25)()
+        ' While another user's write holds the database, Avanti says the choice is not saved.
+        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(Ui.Folder, "Database", "Domande.mdb"))
+            cn.Open()
+            Using tx As Mono.Data.Sqlite.SqliteTransaction = cn.BeginTransaction()
+                Call New Mono.Data.Sqlite.SqliteCommand("update dati_patronato set nome_patrass = nome_patrass", cn, tx).ExecuteNonQuery()
+                Dim h As IAsyncResult = Ui.BeginClick(art25.btnNext)
+                Assert.StartsWith("ERRORE: ", Ui.Answer(seconds:=60))
+                Ui.Finish(h)
+            End Using
+        End Using
+        Assert.False(Ui.Run(Function() Application.OpenForms.OfType(Of FrmAccertamento)().Any()))
+        Ui.Run(Sub() art25.Dispose())
         list = OpenList(False)
         nato = Date.Today.AddYears(-10)
         Ui.BeginClick(Anagrafica(list, "302", NatoIl(nato), "Rossi", "Mario", nato.ToString("dd/MM/yyyy")).btnNext)
@@ -397,6 +410,10 @@ Public Class DomandeTests
         Assert.Equal("POMEZIA", Ui.Run(Function() CodiceFiscaleUtil.getDatiNascita(Verdi).Comune))
         Ui.Begin(Sub() CodiceFiscaleUtil.getDatiNascita(Rossi.Substring(0, 15) & If(Rossi.EndsWith("A"), "B", "A")))
         Assert.Equal("Codice Fiscale non valido", Ui.Answer())
+        Ui.Begin(Sub() CodiceFiscaleUtil.getDatiNascita("RSSMRA 60C15H501"))
+        Assert.Equal("Codice Fiscale non valido", Ui.Answer())
+        Ui.Begin(Sub() CodiceFiscaleUtil.getDatiNascita(Cf("RSSMRA60C15Z999")))
+        Assert.Equal("Comune di nascita del Codice Fiscale non trovato", Ui.Answer())
     End Sub
 
     <Fact>
@@ -437,6 +454,7 @@ Public Class DomandeTests
         Assert.Equal(DBNull.Value, ModQuery.getValue(New Date()))
         Assert.Equal(New Date(2049, 12, 31, 23, 59, 0), ModQuery.getValue(New Date(2050, 3, 15)))
         Assert.Equal(0, ModQuery.getValue(0))
+        Assert.Equal(2.5D, ModQuery.getValue(2.5D))
     End Sub
 
 End Class
