@@ -119,24 +119,7 @@ Public Class CodiceFiscaleUtil
     ''' becomes "L214".
     ''' </summary>
     Public Shared Function GestisciOmocod(ByVal Belfiore) As String
-        Dim Comune As String = Belfiore
-
-        For i = 1 To 3
-            Select Case Belfiore.Substring(i, 1)
-                Case "L" : Comune = Comune.Remove(i, 1).Insert(i, "0")
-                Case "M" : Comune = Comune.Remove(i, 1).Insert(i, "1")
-                Case "N" : Comune = Comune.Remove(i, 1).Insert(i, "2")
-                Case "P" : Comune = Comune.Remove(i, 1).Insert(i, "3")
-                Case "Q" : Comune = Comune.Remove(i, 1).Insert(i, "4")
-                Case "R" : Comune = Comune.Remove(i, 1).Insert(i, "5")
-                Case "S" : Comune = Comune.Remove(i, 1).Insert(i, "6")
-                Case "T" : Comune = Comune.Remove(i, 1).Insert(i, "7")
-                Case "U" : Comune = Comune.Remove(i, 1).Insert(i, "8")
-                Case "V" : Comune = Comune.Remove(i, 1).Insert(i, "9")
-            End Select
-        Next
-
-        Return Comune
+        Return Belfiore.Substring(0, 1) & DecodificaOmocodia(Belfiore.Substring(1, 3))
     End Function
 
     Public Shared Function getComuneNascita(ByVal cf As String) As String

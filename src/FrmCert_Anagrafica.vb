@@ -118,8 +118,8 @@ Public Class FrmCert_Anagrafica
         ' refused by getDatiNascita with its own message.
         Dim Nascita As DatiNascita = CodiceFiscaleUtil.getDatiNascita(CFSog)
         If Nascita Is Nothing Then Exit Sub
-        ' getDatiNascita gives the year as 19YY. As in FrmAnagrafica, a year that moved on a
-        ' century does not pass this year's is taken as 20YY.
+        ' getDatiNascita gives the year as 19YY. As in FrmAnagrafica, it is taken as 20YY when
+        ' that does not pass this year.
         If Nascita.Data.Year + 100 <= Date.Now.Year Then Nascita.Data = Nascita.Data.AddYears(100)
         ' The day of birth is raised by 40 for women, as FrmAnagrafica reads it.
         txtSesso.Text = If(CInt(CodiceFiscaleUtil.DecodificaOmocodia(CFSog.Substring(9, 2))) > 31, "F", "M")
